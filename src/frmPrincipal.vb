@@ -215,7 +215,7 @@ Public Class frmPrincipal
     Public Function ObtenerRutaMenu() As String
         Dim nivel1 = ""
         Dim cadBuscar As String
-        cadBuscar = "SELECT niveles From usuarios where codUsuario="
+        cadBuscar = "SELECT niveles From usuarios where codUsuario=" & AppHelpers.CurrentPermissions.codigo
         If bd.idCliente > 0 Then
             cadBuscar = cadBuscar & " and codCliente=" & bd.idCliente
             If bd.tienda > 0 Then cadBuscar = cadBuscar & " and CodTienda=" & bd.tienda

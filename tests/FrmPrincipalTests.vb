@@ -1,0 +1,81 @@
+Imports PermisosEmpleado
+
+''' <summary>Menú principal (frmPrincipal): arranque, navegación, apertura de opciones y permisos.</summary>
+Public Class FrmPrincipalTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CerrarVentanas()
+    End Sub
+
+    Private Function MenuConRestriccion(boton As String) As frmPrincipal
+        Dim bd = NuevaConexion()
+        Dim empleado As New PermisosEmpleado.PermisosEmpleado("333", "")
+        empleado.ListaRestricciones.Add(New Permisos("2", "frmPrincipal", boton))
+        Dim menu = frmPrincipal.Instance(bd, NuevasUtilidades(bd), empleado)
+        menu.Show()
+        Return menu
+    End Function
+
+    <Fact>
+    Public Sub ArrancaConElMenuSobreUnaBaseNueva()
+        NuevaConexion()
+        Dim menu As New frmPrincipal()
+        menu.Show()
+        Assert.True(menu.Panel4.Visible)
+        Assert.False(menu.frNuevo.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub AltaGastosMuestraSuPanelYVolverRegresaAlMenuYLuegoCierra()
+        NuevaConexion()
+        Dim menu As New frmPrincipal()
+        menu.Show()
+        menu.cmdAltaGastos.PerformClick()
+        Assert.True(menu.frNuevo.Visible)
+        Assert.False(menu.Panel4.Visible)
+        menu.Button15.PerformClick()
+        Assert.True(menu.Panel4.Visible)
+        Assert.False(menu.IsDisposed)
+        menu.Button15.PerformClick()
+        Assert.True(menu.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub CadaBotonAbreSuVentana()
+        Dim menu = MenuConRestriccion("ninguno")
+        menu.cmdConsultarGastos.PerformClick()
+        Assert.Single(Abiertas(Of frmHistoricoGastos)())
+        menu.Button2.PerformClick()
+        Assert.Single(Abiertas(Of frmPrevision)())
+        menu.cmdDevolverGastos.PerformClick()
+        Assert.Single(Abiertas(Of frmDevolucionGastos)())
+        menu.cmdAltaGastos.PerformClick()
+        menu.cmdGastoFijo.PerformClick()
+        Assert.Single(Abiertas(Of frmAltaGastoFijo)())
+        menu.cmdGastoVariable.PerformClick()
+        Assert.Single(Abiertas(Of frmAltaGastos)())
+        'Sin Cuadro.exe junto al programa no abre nada
+        menu.cmdCuadroGastos.PerformClick()
+        Assert.Equal(6, Application.OpenForms.Count)
+    End Sub
+
+    <Fact>
+    Public Sub UnBotonRestringidoMuestraPermisoDenegadoYNoAbreNada()
+        Dim menu = MenuConRestriccion("cmdDevolverGastos")
+        Dim aviso = CerrarDialogo(Of Avisos.frmPermisoDenegado)(Sub() menu.cmdDevolverGastos.PerformClick())
+        Assert.NotNull(aviso)
+        Assert.Empty(Abiertas(Of frmDevolucionGastos)())
+        menu.Button1.PerformClick()
+        Assert.Single(Abiertas(Of frmHistoricoGastos)())
+    End Sub
+
+    <Fact>
+    Public Sub LaRutaGuardadaDelUsuarioAbreSuOpcionAlCargar()
+        Dim bd = NuevaConexion()
+        bd.Insert_BD_Local("usuarios", "codUsuario=333,niveles=Gastos.cmdDevolverGastos,", "")
+        Dim menu As New frmPrincipal()
+        menu.Show()
+        Assert.Single(Abiertas(Of frmDevolucionGastos)())
+    End Sub
+End Class
