@@ -20,12 +20,15 @@ CREATE TABLE gastosimp (id INTEGER, id_Concepto INTEGER, Concepto TEXT, Impuesto
   codEmpleado INTEGER, Impuesto2 REAL, Prc_Impuesto2 REAL);
 CREATE TABLE caja (id_Gasto INTEGER, Saldo REAL, Fecha DATETIME, id_FPago INTEGER, Precio REAL, Campo_Empleado INTEGER, Terminal TEXT, Tipo TEXT);
 CREATE TABLE formasPago (idFPago INTEGER PRIMARY KEY AUTOINCREMENT, nombre TEXT, idCliente INTEGER, idTienda INTEGER);
-CREATE TABLE dBGastos (idPadre INTEGER, fecha DATETIME);
+CREATE TABLE dBGastos (idPadre INTEGER, fecha DATETIME, numPago INTEGER, FormaPago TEXT, ImportePago REAL, codEmpleado INTEGER, Empleado TEXT);
+CREATE TABLE pagoGastos (id INTEGER, importe REAL, idCliente INTEGER, tienda INTEGER);
 CREATE TABLE movCaja (idFPago INTEGER, nombre TEXT, fecha DATETIME);
 CREATE TABLE Gastos_Detalles (IdGasto INTEGER, TipoImpuesto REAL, PBase REAL, BaseIvaIncluido REAL, ImporteIva REAL, BaseIRPF REAL, PIRPF REAL, Credito REAL, ImporteIrpf REAL);
 CREATE TABLE gastosVar (id INTEGER PRIMARY KEY AUTOINCREMENT, fecha DATETIME, codProveedor INTEGER, codTipoImpuesto REAL, esfijo INTEGER DEFAULT 0, pagado INTEGER DEFAULT 0,
-  idCliente INTEGER, codTienda INTEGER, baseImponible REAL, Impuesto1 REAL, Impuesto2 REAL, Neto REAL, importe REAL);
-CREATE TABLE grgastoscargos (idgasto INTEGER, fecha DATETIME, idpago INTEGER, identificador_oculto TEXT);
+  idCliente INTEGER, codTienda INTEGER, baseImponible REAL, Impuesto1 REAL, Impuesto2 REAL, Neto REAL, importe REAL,
+  concepto TEXT, origen TEXT, cliente TEXT, tipoGasto TEXT, idLitGasto INTEGER DEFAULT 0, codEmpleado INTEGER DEFAULT 0, fechaVto DATETIME);
+CREATE TABLE grgastoscargos (idgasto INTEGER, fecha TEXT, idpago INTEGER PRIMARY KEY AUTOINCREMENT, identificador_oculto TEXT,
+  saldo REAL, idFormaPago INTEGER, importe REAL, codEmpleado INTEGER, terminal TEXT, origen TEXT, estado TEXT);
 CREATE TABLE grgastos (idgasto INTEGER, idproveedor INTEGER, Finicio DATETIME);
 CREATE TABLE proveedoresgastos (idproveedor INTEGER, nombre TEXT);
 CREATE TABLE tblImpuestosGasto (idgasto INTEGER, idimpuesto INTEGER, concepto TEXT, importe REAL, ibase REAL, porcentaje REAL, fecha DATETIME);

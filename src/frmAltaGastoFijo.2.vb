@@ -7,7 +7,7 @@ Partial Public Class frmAltaGastoFijo
 
     Dim conn As ConexionBD.ConexionBD
     Dim idProveedor As Long
-    Private Sub ComponentesFormulario_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComponentesFormulario_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         CogerDefectoIVA()
         ConfigurarInicio()
         LoadExpenses()
@@ -27,6 +27,7 @@ Partial Public Class frmAltaGastoFijo
         ' A null IVA falls back to 22. If no row comes back, ConfigNumber keeps its previous
         ' value.
         If drDatos.Read Then ConfigNumber = IIf(IsDBNull(drDatos("IVA")), 22, drDatos("IVA"))
+        txtTipoImpuesto.Text = ConfigNumber
         drDatos.Close()
     End Sub
 
@@ -85,9 +86,9 @@ Partial Public Class frmAltaGastoFijo
         Dim cont As Integer = 0
         While drDatos.Read()
             objpanel_Proveedor = New PanelTactil.ObjetoPanel()
-            ' Colours cycle through ten palette entries, so the twelfth supplier (cont 11) uses
-            ' entry 1.
-            objpanel_Proveedor = CreatePanelObject(drDatos("ProveedorGasto"), drDatos("idProveedorGasto"), 0, PanelPalette(cont Mod 10))
+            ' Colours cycle through the palette entries, so with four the sixth supplier (cont 5)
+            ' uses entry 1.
+            objpanel_Proveedor = CreatePanelObject(drDatos("ProveedorGasto"), drDatos("idProveedorGasto"), 10, PanelPalette(cont Mod PanelPalette.Length))
             AddHandler objpanel_Proveedor.ClickBoton, AddressOf objpanel_Proveedor_ClickBoton
 
             listaObjeto.Add(objpanel_Proveedor)
@@ -108,11 +109,11 @@ Partial Public Class frmAltaGastoFijo
         txtConcepto.Focus()
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSalir.Click
         Close()
     End Sub
 
-    Private Sub cmdAyuda_Click(sender As Object, e As EventArgs)
+    Private Sub cmdAyuda_Click(sender As Object, e As EventArgs) Handles cmdAyuda.Click
         ' The manual name is the title lowercased with spaces removed. "Alta Gasto Fijo" gives
         ' altagastofijo.pdf.
         If File.Exists(Application.StartupPath & "\Formularios\" & LCase(Replace(lblTitulo.Text, " ", "")) & ".pdf") Then

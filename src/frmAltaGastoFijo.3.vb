@@ -155,9 +155,15 @@ Partial Public Class frmAltaGastoFijo
 
         Dim frm As Proveedores.frmPrincipal = Proveedores.frmPrincipal.Instance(_connection, _utilities, AppHelpers.CurrentPermissions, True)
         Dim resultado As DialogResult = frm.ShowDialog()
-        ' Expenses are reloaded only when the supplier window closes with Yes.
-        If resultado = Windows.Forms.DialogResult.Yes Then LoadExpenses("")
+        ' The supplier panel is reloaded only when the supplier window closes with Yes.
+        If resultado = Windows.Forms.DialogResult.Yes Then CargarProveedoresPanelTactil("")
 
+    End Sub
+
+    Private Sub ResetInputs() Handles cmdNuevoGasto.Click
+        ' Net is cleared first: that writes 0.00 into gross, which InicializaComponentes empties.
+        txtNeto.Text = ""
+        InicializaComponentes()
     End Sub
 
     Private Sub HideSavedInfo(sender As Object, e As EventArgs) Handles tmrInfoGuardado.Tick

@@ -29,10 +29,8 @@ Partial Public Class frmAltaGastoFijo
 
     End Sub
     Private Sub OnGridCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridGastos.CellClick
-        If e.RowIndex > 0 And e.ColumnIndex > 0 Then
-            ' Columns("º") is Nothing unless the grid has a column by that name, and .Index then
-            ' throws.
-            If e.ColumnIndex() = gridGastos.Columns("º").Index Then
+        If e.RowIndex > -1 And e.ColumnIndex > 0 Then
+            If e.ColumnIndex() = Eliminar.Index Then
                 lblConcepto.Text = gridGastos.Rows(e.RowIndex).Cells("CONCEPTO").Value
                 ' This ID is the one DeleteExpense removes. It stays 0 until a row has been
                 ' chosen.
@@ -152,6 +150,6 @@ Partial Public Class frmAltaGastoFijo
     End Sub
 
     Private Sub OnSearchClick(sender As Object, e As EventArgs) Handles txtBuscaNombre.TextChanged
-        LoadExpenses(txtBuscaNombre.Text)
+        CargarProveedoresPanelTactil(txtBuscaNombre.Text)
     End Sub
 End Class

@@ -33,10 +33,15 @@ Partial Public Class frmAltaGastoFijo
     Dim _firstLimit As Long = EmbeddedResources.EmbeddedDataReader.ReadInt32(3792)
     Dim _secondLimit As Long = EmbeddedResources.EmbeddedDataReader.ReadInt32(3796)
     Friend WithEvents objpanel_Proveedor As PanelTactil.ObjetoPanel
+    ' Edition-limit item checked before saving, and the tables the save writes to.
+    Private Const LimiteACE As String = "GASTOS"
+    Private Const TablaGastos As String = "gastosPeriodicos"
+    Private Const TablaLogSistema As String = "LogSistema"
 
     Public Sub New(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1)
 
         _connection = _bd
+        conn = _bd
         _utilities = _ut
 
         ' This must run after both fields are set, because it reads _connection.conexion and

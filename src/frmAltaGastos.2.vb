@@ -9,11 +9,11 @@ Partial Public Class frmAltaGastos
         Me.Close()
     End Sub
 
-    Private Overloads Sub OnFormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Overloads Sub OnFormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         _defaultInstance = Nothing
     End Sub
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs)
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Me.Load
         lblInfoGuardado.BackColor = ColorPalette.ObtenerColor_Foco
         Call ApplyTaxVisibility()
         Call ApplyPanelLayout()
@@ -94,6 +94,17 @@ Partial Public Class frmAltaGastos
         Call OcultarPaneles()
         FirstPanel.Visible = False
 
+    End Sub
+
+    ' Empieza un gasto nuevo: vacía el formulario y las líneas de impuesto y vuelve al primer
+    ' paso (tipo de gasto). No lee e, que llega como Nothing desde Load y desde el guardado.
+    Private Sub OnNewExpenseClick(sender As Object, e As EventArgs) Handles cmdNuevoGasto.Click
+        Call ClearForm()
+        gridImpuesto.Rows.Clear()
+        txtObs.Text = ""
+        frTipoGasto.Visible = True
+        cmdSiguiente.Visible = False
+        cmdAnterior.Visible = False
     End Sub
 
 End Class

@@ -32,7 +32,7 @@ Partial Public Class frmAltaGastos
             objpanel_Proveedor = New PanelTactil.ObjetoPanel
             ' Colours cycle by row index through AppHelpers.PanelPalette, not through _panelColors
             ' as the payment-method buttons do.
-            objpanel_Proveedor = AppHelpers.CreatePanelObject(CStr(lrdDatos("Nombre")), CLng(lrdDatos("IdProveedor")), 0, AppHelpers.PanelPalette(i Mod AppHelpers.PanelPalette.Length))
+            objpanel_Proveedor = AppHelpers.CreatePanelObject(CStr(lrdDatos("Nombre")), CLng(lrdDatos("IdProveedor")), 10, AppHelpers.PanelPalette(i Mod AppHelpers.PanelPalette.Length))
             AddHandler objpanel_Proveedor.ClickBoton, AddressOf OnProveedorClicked
             lista2.Add(objpanel_Proveedor)
             i = i + 1
@@ -59,7 +59,7 @@ Partial Public Class frmAltaGastos
         txtBuscaNombre.Text = ""
     End Sub
 
-    Private Sub OnBuscarProveedorClicked(sender As Object, e As EventArgs) Handles cmdNuevoProveedor.Click
+    Private Sub OnBuscarProveedorClicked(sender As Object, e As EventArgs) Handles cmdNuevoProveedor.Click, cmdBuscarProveedor.Click
         Dim mifrm As Proveedores.frmPrincipal = Proveedores.frmPrincipal.Instance(_database, _utilities, _panelColors, (_utilities.DevuelveConfiguracion("ObligarProveedores") <> 0))
         ' The list is reloaded without a name prefix, and only when the maintenance dialog returns
         ' OK.
@@ -113,7 +113,7 @@ Partial Public Class frmAltaGastos
             objpanel_FPago = New PanelTactil.ObjetoPanel
             ' _panelColors must be non-empty, or the Mod throws. Colours repeat by row: with 4
             ' colours, row 5 gets colour 1.
-            objpanel_FPago = AppHelpers.CreatePanelObject(CStr(lrdDatos("Nombre")), CLng(lrdDatos("IdProveedor")), 0, _panelColors(i Mod _panelColors.Length))
+            objpanel_FPago = AppHelpers.CreatePanelObject(CStr(lrdDatos("Nombre")), CLng(lrdDatos("IdProveedor")), 10, _panelColors(i Mod _panelColors.Length))
             AddHandler objpanel_FPago.ClickBoton, AddressOf OnFormaPagoClicked
             lista2.Add(objpanel_FPago)
             i = i + 1

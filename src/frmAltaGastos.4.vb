@@ -130,7 +130,7 @@ Partial Public Class frmAltaGastos
                 tmrInfoGuardado.Enabled = CBool(EmbeddedDataReader.ReadInt32(9072))
                 frTipoGasto.Visible = CBool(EmbeddedDataReader.ReadInt32(9076))
 
-                cmdNuevoGasto_Click(cmdNuevoGasto, Nothing)
+                OnNewExpenseClick(cmdNuevoGasto, Nothing)
 
             End If
         Else

@@ -24,9 +24,11 @@ Partial Public Class frmAltaGastos
             ' A _minimumAmount of -1 or less is treated as no supplier selected.
             If _minimumAmount > -1 Then
                 If cbConceptos.Text.Length > 0 Then
-                    If txtImporte.Text.Length > 0 Then
-                        If txtTipoImpuesto.Text.Length > 0 Then
-                            If txtTipoRecargoEquiv.Text.Length > 0 Then
+                    ' Once the amounts are in the tax grid (adding a line clears these boxes), the grid
+                    ' stands for them.
+                    If txtImporte.Text.Length > 0 Or gridImpuesto.RowCount > 0 Then
+                        If txtTipoImpuesto.Text.Length > 0 Or gridImpuesto.RowCount > 0 Then
+                            If txtTipoRecargoEquiv.Text.Length > 0 Or gridImpuesto.RowCount > 0 Then
                                 If optPagado.Checked = True Or optPendiente.Checked = True Then
                                     ' Paid needs at least one installment, and pending needs
                                     ' nothing more. Paid with zero installments reaches the Else
@@ -72,7 +74,7 @@ Partial Public Class frmAltaGastos
     '-----------------------------------------------------
     'FOCUS ENTER campo
     '-----------------------------------------------------
-    Private Sub HighlightStatusPanel(sender As Object, e As EventArgs) Handles cbConceptos.GotFocus, txtImporte.GotFocus, txtNumDoc.GotFocus, txtTipoImpuesto.GotFocus, txtNeto.GotFocus
+    Private Sub HighlightStatusPanel(sender As Object, e As EventArgs) Handles cbConceptos.GotFocus, txtImporte.GotFocus, DocumentNumberBox.GotFocus, txtTipoImpuesto.GotFocus, txtNeto.GotFocus
         ' Panel4 takes the supplier panel's color, so it turns yellow too after a failed supplier
         ' check.
         Panel4.BackColor = frProveedores.BackColor
@@ -86,7 +88,7 @@ Partial Public Class frmAltaGastos
     '-----------------------------------------------------
     'FOCUS LEAVE campo
     '-----------------------------------------------------
-    Private Sub ResetControlColor(sender As Object, e As EventArgs) Handles cbConceptos.LostFocus, txtImporte.LostFocus, txtNumDoc.LostFocus, txtTipoImpuesto.LostFocus, txtNeto.LostFocus
+    Private Sub ResetControlColor(sender As Object, e As EventArgs) Handles cbConceptos.LostFocus, txtImporte.LostFocus, DocumentNumberBox.LostFocus, txtTipoImpuesto.LostFocus, txtNeto.LostFocus
         sender.BackColor = Color.White
     End Sub
 
@@ -241,6 +243,26 @@ Partial Public Class frmAltaGastos
         ' This only shows the history panels and never hides them.
         frHistorico.Visible = True
         Panel5.Visible = True
+    End Sub
+
+    ' Cierra el panel del histórico que abre Button1
+    Private Sub HideHistory(sender As Object, e As EventArgs) Handles Button2.Click
+        frHistorico.Visible = False
+    End Sub
+
+    ' La celda Archivo del histórico abre el adjunto del gasto, en la carpeta donde lo copia el guardado
+    Private Sub OpenHistoryAttachment(sender As Object, e As DataGridViewCellEventArgs) Handles gridGastos.CellClick
+        If e.RowIndex > -1 AndAlso e.ColumnIndex = gridGastos.Columns("Archivo").Index Then
+            Dim nombre As String = CStr(gridGastos.Rows(e.RowIndex).Cells("nomArchivo_aux").Value & "")
+            If nombre.Length > 0 AndAlso IO.File.Exists(Application.StartupPath + EmbeddedResources.StringTable.GetString(9210) + nombre) Then
+                Process.Start(Application.StartupPath + EmbeddedResources.StringTable.GetString(9210) + nombre)
+            End If
+        End If
+    End Sub
+
+    ' Solo un gasto pagado lleva forma de pago (IsFormValid la exige): el panel de formas de pago va con Pagado
+    Private Sub OnPaidChanged(sender As Object, e As EventArgs) Handles optPagado.CheckedChanged
+        frFPago.Visible = optPagado.Checked
     End Sub
 
 

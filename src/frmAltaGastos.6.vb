@@ -5,7 +5,7 @@ Partial Public Class frmAltaGastos
     '@ EVENTOS @
     '@@@@@@@@@@@
 
-    Private Sub RecalculateAmounts(sender As Object, e As EventArgs) Handles txtTipoImpuesto.TextChanged
+    Private Sub RecalculateAmounts(sender As Object, e As EventArgs) Handles txtTipoImpuesto.TextChanged, txtNeto.TextChanged
         ' _isDirty guards against re-entry: writing txtImporte, txtNeto or the surcharge box below
         ' raises their own TextChanged, and any handler that checks the flag skips while it is
         ' True.
@@ -116,8 +116,8 @@ Partial Public Class frmAltaGastos
     Private Sub UpdateButtonsForPanelOne(sender As Object, e As EventArgs) Handles FirstPanel.VisibleChanged
         If FirstPanel.Visible Then
             cmdAnterior.Visible = False
-            cmdGuardar.Visible = True
-            cmdSiguiente.Visible = False
+            cmdGuardar.Visible = False
+            cmdSiguiente.Visible = True
         End If
     End Sub
 
@@ -125,7 +125,7 @@ Partial Public Class frmAltaGastos
         If SecondPanel.Visible Then
 
             cmdSiguiente.Visible = True
-            If _isInvoice = True Then
+            If _isInvoice = False Then
                 cmdAnterior.Visible = True
             Else
                 cmdAnterior.Visible = False
@@ -196,10 +196,11 @@ Partial Public Class frmAltaGastos
         txtTipoRecargoEquiv.Text = ""
         lblValorImpuesto.Text = ""
         ' Clearing the rate reruns RecalculateAmounts, which writes 0.00 into the total and tax
-        ' label. Net and total are cleared after it so they end up empty.
+        ' label. Total and then net are cleared after it, so net's own recalculation finds no
+        ' total and both end up empty.
         txtTipoImpuesto.Text = ""
-        txtNeto.Text = ""
         txtImporte.Text = ""
+        txtNeto.Text = ""
 
 
     End Sub
@@ -217,12 +218,14 @@ Partial Public Class frmAltaGastos
 
     Private Sub ResetToFirstPanel(sender As Object, e As EventArgs) Handles cmdGastoFiscal.Click
         cmdSiguiente.Visible = True
+        cmdNuevoGasto.Visible = True
         frTipoGasto.Visible = True
-        FirstPanel.Visible = False
+        FirstPanel.Visible = True
     End Sub
 
     Private Sub ResetToSecondPanel(sender As Object, e As EventArgs) Handles cmdGastoLaboral.Click
         cmdSiguiente.Visible = True
+        cmdNuevoGasto.Visible = True
         frTipoGasto.Visible = True
         SecondPanel.Visible = False
         _isInvoice = False

@@ -13,7 +13,7 @@ Partial Public Class frmAltaGastos
     Private DateFormat As String
     Private _utilities As Utilidades1 ' Objeto para foco de los datos a teclado
     Private _attachmentName As String
-    Private _formResizer As Colorear
+    Private ColorPalette As Colorear
 
     ''' <summary>
     ''' Shared, so one value is held for the type and seen by every instance of the form. It stays
@@ -144,5 +144,31 @@ Partial Public Class frmAltaGastos
     Private _dataSource As String
     Private _isInvoice As Boolean
     Private _lastStatusText As String
+
+    Public Sub New(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1)
+        _database = _bd
+        _utilities = _ut
+        InitializeComponent()
+
+        Dim objetoRedimensionar As New Redimensionar.Redimensionar()
+        objetoRedimensionar.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
+
+        ColorPalette = New Colorear(_database.conexion, _utilities.disco_num, _utilities.proc)
+        ColorPalette.ColorearFormulario(Me)
+        'Lista de Colores para los paneles
+        _panelColors = EmbeddedResources.AppHelpers.PanelPalette
+    End Sub
+
+    Public Shared ReadOnly Property Instance(
+        ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1) As frmAltaGastos
+        Get
+            If _defaultInstance Is Nothing Then
+                _defaultInstance = New frmAltaGastos(_bd, _ut)
+            Else
+                _defaultInstance.Activate()
+            End If
+            Return _defaultInstance
+        End Get
+    End Property
 
 End Class

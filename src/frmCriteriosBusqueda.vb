@@ -131,9 +131,9 @@ Public Class frmCriteriosBusqueda
         Dim cont As Integer = 0
         While (DtR.Read())
             objpanel_Proveedor = New ObjetoPanel 'LIMPIO VARIABLE
-            ' Colours cycle through 13 palette entries. The 14th supplier (cont 13) reuses colour
-            ' 0.
-            objpanel_Proveedor = AppHelpers.CreatePanelObject(CStr(DtR("nombre_proveedor")), CType(DtR("cod_proveedor"), Long), 3, AppHelpers.PanelPalette(cont Mod 13))
+            ' Colours cycle through the palette entries: with 4 entries the 5th supplier (cont 4)
+            ' reuses colour 0.
+            objpanel_Proveedor = AppHelpers.CreatePanelObject(CStr(DtR("nombre_proveedor")), CType(DtR("cod_proveedor"), Long), 3, AppHelpers.PanelPalette(cont Mod AppHelpers.PanelPalette.Length))
             AddHandler objpanel_Proveedor.ClickBoton, AddressOf objButtonProveedor_ClickBoton
             objs.Add(objpanel_Proveedor)
             cont = cont + 1

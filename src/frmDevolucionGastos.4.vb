@@ -87,7 +87,7 @@ Partial Public Class frmDevolucionGastos
             ' dates leave both cells as they are.
             If Not IsDBNull(oRow.Cells("fechaVenc").Value) Then
                 If oRow.Cells("fechaVenc").Value > Now.Date Then
-                    oRow.Cells("colVencimiento").Value = LoadExpenseInfo(CLng(oRow.Cells("fechaVenc").Value), fecha)
+                    oRow.Cells("colVencimiento").Value = LoadExpenseInfo(CLng(oRow.Cells("idFPago").Value), fecha)
                     oRow.Cells("fechaOrden").Value = fecha
                 End If
             End If
@@ -139,6 +139,7 @@ Partial Public Class frmDevolucionGastos
         sSelect = "select sum(total) as total" &
                     ",sum(totalImpuesto) as totalImpuesto" &
                     ",sum(totalImpuesto+total) as neto" &
+                    ",sum(Precio_Coste) as totalRecargo" &
                     " from gastos " & sCriterios
         ' The totals repeat the client and shop filter without the name subquery.
         If _database.idCliente > 0 Then

@@ -59,7 +59,7 @@ Partial Public Class frmDevolucionGastos
 				Me.frAcciones.Visible = 1
 				Me.cmdDevolucion.Visible = 1
 			Else
-				Me.frAcciones.Visible = 0
+				Me.frAcciones.Visible = 1
 				Me.cmdDevolucion.Visible = 0
 			End If
 			' Se siguen mostrando los datos y movimientos
@@ -138,7 +138,7 @@ Partial Public Class frmDevolucionGastos
 			' comprobamos que está puesta la fecha de pago
 			ValidateStateChange()
 			'Comprobamos que, si se está pagando con anticipo, haya anticipo suficiente
-			If (Me.lblNomFPago.Tag > FORMAPAGO_POR_DEFECTO And CDbl(Me.txtPago.Text) > TOTALGASTO) Then
+			If (Me.lblNomFPago.Tag > FORMAPAGO_POR_DEFECTO AndAlso CDbl(Me.txtPago.Text) > TOTALGASTO) Then
 				SaveRefundRecord()
 			End If
 			errores = False

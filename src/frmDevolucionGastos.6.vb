@@ -53,7 +53,7 @@ Partial Public Class frmDevolucionGastos
                 campos &= "Impuesto1," & -imp2 & ","
                 campos &= "Prc_Impuesto1," & impGrid1 & ","
                 campos &= "Fecha_ped," & dtpFecha.Value.ToString(_dateFormat) & ","
-                campos &= "codEmpleado," & AppHelpers.CurrentSession.codigo & ","
+                campos &= "codEmpleado," & AppHelpers.CurrentPermissions.codigo & ","
                 campos &= "Impuesto2," & -imp1S & ","
                 campos &= "Prc_Impuesto2," & impGrid2 & ","
                 _database.Insert_BD_Local("gastosimp", campos, "")
@@ -70,7 +70,7 @@ Partial Public Class frmDevolucionGastos
                 campos &= "Nombre_foto," & _attachmentName & ","
                 campos &= "Pagado,1,"
                 campos &= "Img_foto," & True & ","
-                campos &= "Campo_Empleado," & AppHelpers.CurrentSession.codigo & ","
+                campos &= "Campo_Empleado," & AppHelpers.CurrentPermissions.codigo & ","
                 campos &= "Campo_Devolucion,1,"
                 campos &= "Precio_Coste," & -imp1S & ","
                 campos &= "Campo_Proveedor," & IIf(IsDBNull(doc_dr("Campo_Proveedor")) = True, 0, doc_dr("Campo_Proveedor")) & ","
@@ -82,7 +82,7 @@ Partial Public Class frmDevolucionGastos
                 campos &= "Fecha," & dtpFecha.Value.ToString(_dateFormat) & ","
                 campos &= "id_FPago," & lblNomFPago.Tag & ","
                 campos &= "Precio," & -CDbl(dblPrecioG) & ","
-                campos &= "Campo_Empleado," & AppHelpers.CurrentSession.codigo & ","
+                campos &= "Campo_Empleado," & AppHelpers.CurrentPermissions.codigo & ","
                 campos &= "Terminal," & AppHelpers.ResourceText & ","
                 campos &= "Tipo,1,"
                 _database.Insert_BD_Local("caja", campos, "")
@@ -103,7 +103,7 @@ Partial Public Class frmDevolucionGastos
                 campos &= "Nombre_foto," & IIf(IsDBNull(doc_dr("Nombre_foto")) = True, "", doc_dr("Nombre_foto")) & ","
                 campos &= "Pagado,1,"
                 campos &= "Img_foto," & True & ","
-                campos &= "Campo_Empleado," & AppHelpers.CurrentSession.codigo & ","
+                campos &= "Campo_Empleado," & AppHelpers.CurrentPermissions.codigo & ","
                 campos &= "Campo_Devolucion,1,"
                 campos &= "Fecha_Vto," & dtpFechaPago.Value.ToString(_dateFormat) & ","
                 _database.Insert_BD_Local("gastos", campos, "")
@@ -113,7 +113,7 @@ Partial Public Class frmDevolucionGastos
                 campos &= "Fecha," & dtpFecha.Value.ToString(_dateFormat) & ","
                 campos &= "id_FPago," & lblNomFPago.Tag & ","
                 campos &= "Precio," & -CDbl(dblPrecioG) & ","
-                campos &= "Campo_Empleado," & AppHelpers.CurrentSession.codigo & ","
+                campos &= "Campo_Empleado," & AppHelpers.CurrentPermissions.codigo & ","
                 campos &= "Terminal," & AppHelpers.ResourceText & ","
                 campos &= "Tipo,1,"
                 _database.Insert_BD_Local("caja", campos, "")

@@ -32,13 +32,14 @@ Partial Public Class frmDevolucionGastos
     Private Sub LoadPaymentPanels()
         Dim listaobjetos As New List(Of Object)
         Dim ordenFPagos As String
-        ordenFPagos = "SELECT  TOP 20 nombre,idFPago,count(*) as ventas FROM formasPago WHERE "
+        ordenFPagos = "SELECT  TOP 20 nombre,idFPago,count(*) as ventas FROM formasPago"
         If _database.idCliente > 0 Then
-            ordenFPagos = ordenFPagos & " idCliente = " & _database.idCliente
+            ordenFPagos = ordenFPagos & " WHERE idCliente = " & _database.idCliente
             If _database.tienda > 0 Then
                 ordenFPagos = ordenFPagos & " and (idTienda = " & _database.tienda & ")"
             End If
         End If
+        ordenFPagos = ordenFPagos & " group by nombre,idFPago"
 
 
         Dim reader As DataTableReader
@@ -90,7 +91,7 @@ Partial Public Class frmDevolucionGastos
         objPanel.Valor = codigo
         Return objPanel
     End Function
-    Private Sub HighlightControlYellow(sender As Object, e As EventArgs) Handles txtPago.GotFocus
+    Private Sub HighlightControlYellow(sender As Object, e As EventArgs) Handles txtPago.GotFocus, txtImporteMod.GotFocus, txtConceptoMod.GotFocus, cbProveedoresMod.GotFocus
 
         Dim caller = sender
         caller.BackColor = Color.Yellow
@@ -98,7 +99,7 @@ Partial Public Class frmDevolucionGastos
 
     End Sub
 
-    Private Sub OnAmountKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPago.KeyPress
+    Private Sub OnAmountKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPago.KeyPress, txtImporteMod.KeyPress
         Dim blanco As New Comprobaciones.Comprobaciones()
         ' The typed key is replaced by whatever textoNumerico returns for it.
         e.KeyChar = blanco.textoNumerico(e.KeyChar, sender, _colorIndex)

@@ -170,7 +170,7 @@ Partial Public Class frmDevolucionGastos
             If _flagThree Then
                 lblPendientePago.Text = gridImpuesto.Rows(0).Cells("ImportePagado").Value
             Else
-                lblPendientePago.Text = gridImpuesto.Rows(1).Cells("ImportePagado").Value
+                lblPendientePago.Text = gridImpuesto.Rows(0).Cells("ImportePagado").Value
             End If
         End If
 

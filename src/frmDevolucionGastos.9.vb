@@ -261,5 +261,85 @@ Partial Public Class frmDevolucionGastos
         txtImporteMod.Focus()
     End Sub
 
+    ' Porcentaje de impuesto como fracción (21 da 0,21); la fecha es la de la compra del gasto.
+    Private Function PorcentajeCuota(porcentaje As Object, fecha As Date) As Double
+        If IsDBNull(porcentaje) OrElse IsNothing(porcentaje) Then Return 0
+        Return CDbl(porcentaje) / 100
+    End Function
+
+    ' El proveedor tiene que tener nombre y, al pagar, la fecha de pago no puede ser anterior al gasto.
+    Private Sub ValidateStateChange()
+        If Trim(lblProveedor.Text) = "" Then
+            MsgBox("El gasto no tiene proveedor.", vbOKOnly, TITULO_ATENCION)
+        End If
+        If lblNomFPago.Tag > FORMAPAGO_POR_DEFECTO AndAlso dtpFechaPago.Value.Date < dtpFechaGasto.Value.Date Then
+            MsgBox("La fecha de pago es anterior a la fecha del gasto.", vbOKOnly, TITULO_ATENCION)
+        End If
+    End Sub
+
+    ' Pone la imagen en pequeño a la izquierda del texto del botón.
+    Private Sub SetMiniImagenBoton(boton As Button, imagen As Image)
+        boton.Image = New Bitmap(imagen, 16, 16)
+        boton.ImageAlign = ContentAlignment.MiddleLeft
+    End Sub
+
+    Private Sub FocusFechaGasto(sender As Object, e As EventArgs) Handles picCambiarFecha.Click
+        dtpFechaGasto.Focus()
+    End Sub
+
+    Private Sub FocusFechaPago(sender As Object, e As EventArgs) Handles PictureBox2.Click
+        dtpFechaPago.Focus()
+    End Sub
+
+    ' Elige el archivo que se adjunta a la devolución (crearGastoDevolucion lo copia a Archivos).
+    Private Sub BrowseForFile(sender As Object, e As EventArgs) Handles btnModImg.Click, cmdArchivo.Click
+        Dim opendialog As New OpenFileDialog()
+        opendialog.Title = "Archivo adjunto"
+        opendialog.RestoreDirectory = True
+        If opendialog.ShowDialog() = DialogResult.OK Then
+            _attachmentPath = opendialog.FileName
+            _attachmentName = System.IO.Path.GetFileName(_attachmentPath)
+            lblNomAdjunto.Text = _attachmentName
+            lblNomAdjunto.Visible = True
+        End If
+    End Sub
+
+    Private Sub ClearHighlightOnLeave(sender As Object, e As EventArgs) Handles txtImporteMod.LostFocus, txtConceptoMod.LostFocus, cbProveedoresMod.LostFocus
+        sender.BackColor = Color.White
+    End Sub
+
+    Private Sub OpenVideo(sender As Object, e As EventArgs) Handles cmdYoutube.Click
+        If _flagOne = True Then
+            System.Diagnostics.Process.Start("https://www.youtube.com/watch?v=f_W9G4zKCgo")
+        Else
+            System.Diagnostics.Process.Start("https://www.youtube.com/watch?v=IF0SWsxgoCI")
+        End If
+    End Sub
+
+    ' Mientras el panel de cambio de estado está abierto no se cambian los criterios de la lista.
+    Private Sub UpdateChangeStateVisibility(sender As Object, e As EventArgs) Handles frCambioEstado.VisibleChanged
+        cmdHistorial.Visible = Not frCambioEstado.Visible
+        PictureBox2.Visible = _flagThree
+    End Sub
+
+    ' La celda "Eliminar" del histórico borra ese pago del gasto, tras confirmarlo.
+    Private Sub DeletePaymentOnConfirm(sender As Object, e As DataGridViewCellEventArgs) Handles gridHistPagos.CellClick
+        If e.RowIndex > -1 AndAlso e.ColumnIndex = gridHistPagos.Columns("Eliminar").Index Then
+            Dim idPago As Long = gridHistPagos.Rows(e.RowIndex).Cells("numPago").Value
+            If MsgBox("¿ Está usted seguro de que desea eliminar el pago " & idPago & "?", vbYesNoCancel, "Borrar Pago") = MsgBoxResult.Yes Then
+                _database.Delete_BD_Local("dBGastos", "idPadre = " & _currentExpenseId & " AND numPago = " & idPago)
+                LoadPaymentHistory()
+            End If
+        End If
+    End Sub
+
+    ' La línea de impuesto pulsada da el importe a pagar.
+    Private Sub CopyImpuestoRowToFields(sender As Object, e As DataGridViewCellEventArgs) Handles gridImpuesto.CellClick
+        If e.RowIndex > -1 Then
+            lblPendientePago.Text = gridImpuesto.Rows(e.RowIndex).Cells("BaseIvaIncluido").Value
+            txtPago.Text = lblPendientePago.Text
+            txtImporteMod.Text = lblPendientePago.Text
+        End If
+    End Sub
 
 End Class

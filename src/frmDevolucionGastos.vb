@@ -21,7 +21,7 @@ Partial Public Class frmDevolucionGastos
     ''' control to such a field moves those handlers to the new control and detaches them from the
     ''' old one.
     ''' </summary>
-    Friend WithEvents ButtonThree As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
     Friend WithEvents LabelTwentyEight As System.Windows.Forms.Label
     Friend WithEvents ButtonOne As System.Windows.Forms.Button
@@ -43,11 +43,11 @@ Partial Public Class frmDevolucionGastos
     Friend WithEvents PaymentsGrid As System.Windows.Forms.DataGridView
     Friend WithEvents LabelThirtyOne As System.Windows.Forms.Label
     Friend WithEvents ActionsFrame As System.Windows.Forms.GroupBox
-    Friend WithEvents ModifyButton As System.Windows.Forms.Button
-    Friend WithEvents ViewInvoiceButton As System.Windows.Forms.Button
+    Friend WithEvents cmdModificar As System.Windows.Forms.Button
+    Friend WithEvents cmdVerFactura As System.Windows.Forms.Button
     Friend WithEvents ReturnExpenseButton As System.Windows.Forms.Button
-    Friend WithEvents DeleteExpenseButton As System.Windows.Forms.Button
-    Friend WithEvents ViewMovementsButton As System.Windows.Forms.Button
+    Friend WithEvents cmdEliminarGasto As System.Windows.Forms.Button
+    Friend WithEvents cmdVerMovimientos As System.Windows.Forms.Button
     Friend WithEvents LabelTwentyNine As System.Windows.Forms.Label
     Friend WithEvents ReturnButton As System.Windows.Forms.Button
     Friend WithEvents PanelSeven As System.Windows.Forms.Panel
@@ -61,7 +61,7 @@ Partial Public Class frmDevolucionGastos
     Friend WithEvents OrderCheckBox As CheckBox
     Friend WithEvents PendingCheckBox As CheckBox
     Friend WithEvents PaidCheckBox As CheckBox
-    Friend WithEvents UntilLabel As Label
+    Friend WithEvents lblHasta As Label
     Friend WithEvents LabelThirtyFour As Label
     Friend WithEvents LabelFifteen As Label
     Friend WithEvents PaymentMethodNameLabel As Label
@@ -76,13 +76,8 @@ Partial Public Class frmDevolucionGastos
     Friend WithEvents LabelSix As Label
     Friend WithEvents NumberTextBox As TextBox
     Friend WithEvents LabelFive As Label
-    ''' <summary>
-    ''' Shadows hides the form's own CancelButton property, so inside this class the name means this
-    ''' Button. Assigning it does not choose the button that Escape triggers; that property is
-    ''' reachable only through a Form-typed reference.
-    ''' </summary>
-    Friend Shadows WithEvents CancelButton As Button
-    Friend WithEvents DeleteButton As Button
+    Friend WithEvents cmdCancelar As Button
+    Friend WithEvents cmdEliminar As Button
     Friend WithEvents LabelFour As Label
     Friend WithEvents LabelThree As Label
     Friend WithEvents PanelOne As Panel

@@ -16,6 +16,7 @@ Partial Public Class frmHistoricoGastos
                 ' The current cell is moved to the first row before visibility changes, because
                 ' the grid will not hide the row that holds the current cell.
                 gridGastos.CurrentCell = gridGastos.Rows(0).Cells(0)
+                LiberarPosicion(fila)
                 fila.Visible = chkPedido.Checked
             End If
         Next
@@ -30,6 +31,7 @@ Partial Public Class frmHistoricoGastos
             ' Previsto rows are recognised only by their back colour matching Panel8.
             If fila.DefaultCellStyle.BackColor = Panel8.BackColor Then
                 gridGastos.CurrentCell = gridGastos.Rows(0).Cells(0)
+                LiberarPosicion(fila)
                 fila.Visible = chkPrevisto.Checked
             End If
         Next

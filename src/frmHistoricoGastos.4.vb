@@ -79,15 +79,16 @@ Partial Public Class frmHistoricoGastos
 
             End If
             If row.Cells("estado").Value = "PAGADO" Then
-                row.DefaultCellStyle.BackColor = Panel10.BackColor
+                row.DefaultCellStyle.BackColor = Panel9.BackColor
 
             Else
                 If _applyPaymentFilter = True Then
-                    row.DefaultCellStyle.BackColor = Panel9.BackColor
+                    row.DefaultCellStyle.BackColor = Panel10.BackColor
 
                 Else
                     ' When _applyPaymentFilter is off, rows that are not PAGADO stay in the
                     ' table but are hidden, so they still count in the totals below.
+                    LiberarPosicion(row)
                     row.Visible = False
 
                 End If
@@ -104,7 +105,7 @@ Partial Public Class frmHistoricoGastos
                 row.Cells("TipoGasto").Value = "OTROS GASTOS"
             End If
             If IsDBNull(row.Cells("Pagado").Value) = False Then
-                If row.Cells("Pagado").Value > Date.Now Then
+                If row.Cells("vencimiento").Value > Date.Now Then
                     row.Cells("estado").Value = "VENCIDO"
                     row.Cells("PagadoStr").Value = Utilidades.UsoGeneral.DiasDesdeFecha(row.Cells("vencimiento").Value)
 

@@ -27,7 +27,7 @@ Partial Public Class frmHistoricoGastos
         If gridGastos.RowCount > 0 AndAlso e.RowIndex > -1 Then
 
             _currentRow = gridGastos.CurrentRow.Index
-            _currentExpenseId = gridGastos.Rows(_currentRow).Cells(Gastos.Id).Value
+            _currentExpenseId = gridGastos.Rows(_currentRow).Cells(VistaGastos.Id).Value
 
             'si está cerrado el gasto no se permiten pagos.
             _autoRefresh = False
@@ -44,10 +44,10 @@ Partial Public Class frmHistoricoGastos
 
             End If
 
-            lblNumero.Text = gridGastos.Rows(_currentRow).Cells(NumGasto).Value
+            lblNumero.Text = gridGastos.Rows(_currentRow).Cells(NumGasto.Name).Value
             lblFecha.Text = gridGastos.Rows(_currentRow).Cells(FechaGasto).Value
-            lblNomProveedor.Text = IIf(IsDBNull(gridGastos.Rows(_currentRow).Cells(NomProveedor).Value),
-                                       My.Resources.Frases.nulo, gridGastos.Rows(_currentRow).Cells(NomProveedor).Value)
+            lblNomProveedor.Text = IIf(IsDBNull(gridGastos.Rows(_currentRow).Cells(NomProveedor.Name).Value),
+                                       My.Resources.Frases.nulo, gridGastos.Rows(_currentRow).Cells(NomProveedor.Name).Value)
 
             Dim idProveedorSeleccionado As Integer = -1
             If IsNothing(gridGastos.Rows(_currentRow).Cells(IdProveedor).Value) Then idProveedorSeleccionado = gridGastos.Rows(_currentRow).Cells(IdProveedor).Value
@@ -55,7 +55,7 @@ Partial Public Class frmHistoricoGastos
                 lblNomProveedor.Text = ""
             End If
 
-            lblImporteGasto.Text = gridGastos.Rows(_currentRow).Cells(Importe).Value
+            lblImporteGasto.Text = gridGastos.Rows(_currentRow).Cells(Importe.Name).Value
 
             If _applyPaymentFilter Then
 
@@ -123,7 +123,7 @@ Partial Public Class frmHistoricoGastos
 
         ' se inserta un registro de gastos pagados
         If _autoRefresh Then
-            InsertarGasto_en_GastosPagados(gridGastos.Rows(_currentRow).Cells(Numero_gasto).Value, lblconcepto.Text, txtPago.Text)
+            Insertar_en_SolicitudMOD(gridGastos.Rows(_currentRow).Cells(Numero_gasto).Value, lblconcepto.Text, txtPago.Text)
             cantidadPagar = txtPago.Text
         End If
 
@@ -231,7 +231,7 @@ Partial Public Class frmHistoricoGastos
             _searchCriteria = formBusqueda._criterios
 
             LoadHistorial(_searchCriteria)
-            LimpiarSeleccion()
+            LimpiarModificarGasto()
 
         End If
 
@@ -289,7 +289,7 @@ Partial Public Class frmHistoricoGastos
             frCambioEstado.Visible = False
             _hasPendingFilter = False
             LoadHistorial(_searchCriteria)
-            LimpiarSeleccion()
+            LimpiarModificarGasto()
 
         End If
 

@@ -91,10 +91,10 @@ Partial Public Class frmHistoricoGastos
     ''' "".
     ''' </summary>
     Private Sub LoadGastoSeleccionado(sender As Object, e As EventArgs) Handles cmdEliminarGasto.Click
-        txtNumero.Text = gridGastos.Rows(_currentRow).Cells(numGasto).Value
-        txtConcepto.Text = gridGastos.Rows(_currentRow).Cells(Concepto).Value
-        txtImporte.Text = gridGastos.Rows(_currentRow).Cells(importe).Value
-        txtProveedor.Text = IIf(IsDBNull(gridGastos.Rows(_currentRow).Cells(NomProveedor).Value), "", gridGastos.Rows(_currentRow).Cells(NomProveedor).Value)
+        txtNumero.Text = gridGastos.Rows(_currentRow).Cells(numGasto.Name).Value
+        txtConcepto.Text = gridGastos.Rows(_currentRow).Cells(Concepto.Name).Value
+        txtImporte.Text = gridGastos.Rows(_currentRow).Cells(importe.Name).Value
+        txtProveedor.Text = IIf(IsDBNull(gridGastos.Rows(_currentRow).Cells(NomProveedor.Name).Value), "", gridGastos.Rows(_currentRow).Cells(NomProveedor.Name).Value)
 
         frEliminarGasto.Visible = True
     End Sub
@@ -127,7 +127,7 @@ Partial Public Class frmHistoricoGastos
                 End If
             End If
         Else
-            Dim res As MsgBoxResult = MsgBox("No se ha adjuntado ninguna imagen al gasto: " & gridGastos.Rows(_currentRow).Cells(numGasto).Value & ".", vbExclamation, "Ver imagen")
+            Dim res As MsgBoxResult = MsgBox("No se ha adjuntado ninguna imagen al gasto: " & gridGastos.Rows(_currentRow).Cells(numGasto.Name).Value & ".", vbExclamation, "Ver imagen")
         End If
     End Sub
 
@@ -175,8 +175,8 @@ Partial Public Class frmHistoricoGastos
             Dim idprov1 As Long = 0
             ' The supplier name and id are read only when the name is not DBNull. Otherwise the
             ' combo gets SelectedValue 0.
-            If IsDBNull(gridGastos.Rows(_currentRow).Cells(NomProveedor).Value) = False Then
-                Proveedor = gridGastos.Rows(_currentRow).Cells(NomProveedor).Value
+            If IsDBNull(gridGastos.Rows(_currentRow).Cells(NomProveedor.Name).Value) = False Then
+                Proveedor = gridGastos.Rows(_currentRow).Cells(NomProveedor.Name).Value
                 idprov1 = gridGastos.Rows(_currentRow).Cells(idproveedorgasto).Value
             End If
 
@@ -185,12 +185,12 @@ Partial Public Class frmHistoricoGastos
             cbProveedoresMod.SelectedValue = idprov1
             cbProveedoresMod.Visible = True
 
-            lblconcepto.Text = gridGastos.Rows(_currentRow).Cells(Concepto).Value
+            lblconcepto.Text = gridGastos.Rows(_currentRow).Cells(Concepto.Name).Value
             lblconcepto.Visible = True
             txtConceptoMod.Text = lblconcepto.Text
             txtConceptoMod.Visible = True
 
-            lblImporte.Text = gridGastos.Rows(_currentRow).Cells(importe).Value
+            lblImporte.Text = gridGastos.Rows(_currentRow).Cells(importe.Name).Value
             lblImporte.Visible = True
 
             dtpFechaGasto.Value = gridGastos.Rows(_currentRow).Cells(ffechaGasto).Value
@@ -203,11 +203,11 @@ Partial Public Class frmHistoricoGastos
             Dim PendientePago As Double = 0
             ' Banker's rounding: with 2 digits, 2.125 becomes 2.12, not 2.13.
             PendientePago = Round(GetBalance(_database, gridGastos.Rows(_currentRow).Cells(ccidgasto).Value, ccbase.Value), _decimalDigits, MidpointRounding.ToEven)
-            If PendientePago = 0 Then PendientePago = gridGastos.Rows(_currentRow).Cells(importe).Value 'si el gasto no tiene pagos el pago pendiente sera el importe total
+            If PendientePago = 0 Then PendientePago = gridGastos.Rows(_currentRow).Cells(importe.Name).Value 'si el gasto no tiene pagos el pago pendiente sera el importe total
             ' In modification mode the full amount is shown instead of the balance. txtImporteMod
             ' copies this label, so edits start from that value.
             If _hasPendingFilter Then
-                lblPendientePago.Text = gridGastos.Rows(_currentRow).Cells(importe).Value
+                lblPendientePago.Text = gridGastos.Rows(_currentRow).Cells(importe.Name).Value
                 Me.CargarGridDetalles()
             Else
                 ' Negatives get no parentheses and there is no digit grouping. For example, 1234.5

@@ -149,7 +149,7 @@ Partial Public Class frmHistoricoGastos
             If result = MsgBoxResult.Yes Then
                 Dim idpago As Long
                 idpago = gridHistPagos.Rows(e.RowIndex).Cells("idpago").Value
-                Dim borra As Integer = _database.Delete_BD_Local("tblgastos", "idgasto = " & _currentExpenseId & " AND idpago = " & idpago)
+                Dim borra As Integer = _database.Delete_BD_Local("grgastoscargos", "idgasto = " & _currentExpenseId & " AND idpago = " & idpago)
 
                 ' Both grids are reloaded so the deleted payment disappears from the history and
                 ' the list.
@@ -180,6 +180,7 @@ Partial Public Class frmHistoricoGastos
                 ' DataGridView refuses to hide the row holding the current cell, so the current
                 ' cell is cleared first.
                 gridGastos.CurrentCell = Nothing
+                LiberarPosicion(row)
                 row.Visible = chkPagados.Checked
 
             End If
@@ -192,6 +193,7 @@ Partial Public Class frmHistoricoGastos
             ' Pending rows are recognised only by a background colour equal to Panel10's.
             If row.DefaultCellStyle.BackColor = Panel10.BackColor Then
                 gridGastos.CurrentCell = Nothing
+                LiberarPosicion(row)
                 row.Visible = chkPendiente.Checked
             End If
         Next

@@ -17,7 +17,28 @@ Namespace ConexionBD
         ' Base query of the expense history grid. Callers append WHERE and ORDER BY.
         Public ReadOnly Property ConsultaGasMasGastos As String
             Get
-                Return "SELECT t1.* FROM gastosVar t1"
+                ' Columns named as frmHistoricoGastos reads them; the changes saved from its panel
+                ' (tblgastos) and the payments (grgastoscargos) are joined to each expense.
+                Return "SELECT t1.id AS numGasto, t1.id AS Numero, COALESCE(g.fecha, t1.fecha) AS fecha, " &
+                    "p.nombre_proveedor AS nomProveedor, COALESCE(NULLIF(NULLIF(g.idproveedor, ''), 0), t1.codProveedor, 0) AS codProveedor, " &
+                    "COALESCE(g.concepto, t1.concepto, '') AS Concepto, " &
+                    "CASE WHEN t1.pagado OR (pg.pagado > 0 AND pg.pagado >= COALESCE(g.importe, t1.importe, 0)) THEN 'PAGADO' ELSE 'PENDIENTE' END AS estado, " &
+                    "(SELECT f.nombre FROM grgastoscargos c JOIN formasPago f ON f.idFPago = c.idFormaPago WHERE c.idgasto = t1.id ORDER BY c.idpago DESC LIMIT 1) AS nomFPago, COALESCE(g.fechapago, t1.fechaVto) AS FechaEstimadaPago, " &
+                    "CASE WHEN t1.esfijo THEN 'FIJO' ELSE 'VARIABLE' END AS Tipo, COALESCE(t1.Neto, 0.0) AS Neto, " &
+                    "COALESCE(t1.Impuesto1, 0.0) + COALESCE(t1.Impuesto2, 0.0) AS Impuesto, COALESCE(t1.Impuesto2, 0.0) AS RecargoEquiv, " &
+                    "COALESCE(g.importe, t1.importe, 0.0) AS importe, pg.pagado AS Pagado, COALESCE(g.factura, '') AS nomArchivo, " &
+                    "COALESCE(t1.codEmpleado, 0) AS Empleado, 0 AS esBanco, COALESCE(t1.cliente, '') AS Cliente, " &
+                    "COALESCE(t1.idLitGasto, 0) AS IdLitGasto, p.nombre_proveedor AS Proveedor, COALESCE(t1.tipoGasto, '') AS TipoGasto, " &
+                    "'' AS PagadoStr, COALESCE(t1.fechaVto, g.fechapago, g.fecha, t1.fecha) AS vencimiento, COALESCE(t1.fechaVto, '') AS Vencimientos, " &
+                    "COALESCE(t1.baseImponible, 0.0) AS baseNeto, COALESCE(t1.Impuesto1, 0.0) AS Base1, " &
+                    "COALESCE(g.importe, t1.importe, 0.0) AS ImporteGasto, COALESCE(t1.baseImponible, 0.0) AS gastoSinIva, " &
+                    "COALESCE(g.importe, t1.importe, 0.0) AS gastoImporteConIva, COALESCE(g.importe, t1.importe, 0.0) AS Total, " &
+                    "COALESCE(pg.pagado, 0.0) AS gastoPagado, COALESCE(g.concepto, t1.concepto, '') AS gastoConcepto, " &
+                    "p.nombre_proveedor AS lblProveedor, t1.cliente AS Pedido, t1.id AS LineaGasto, COALESCE(t1.codTipoImpuesto, 0) AS TipoImpuesto, " &
+                    "COALESCE((SELECT f.nombre FROM grgastoscargos c JOIN formasPago f ON f.idFPago = c.idFormaPago WHERE c.idgasto = t1.id ORDER BY c.idpago DESC LIMIT 1), '') AS gastoFormaPago, t1.codTipoImpuesto AS gastoTipoImpuesto, COALESCE(t1.origen, '') AS origen " &
+                    "FROM gastosVar t1 LEFT JOIN tblgastos g ON g.idgasto = t1.id " &
+                    "LEFT JOIN proveedores p ON p.cod_proveedor = COALESCE(NULLIF(NULLIF(g.idproveedor, ''), 0), t1.codProveedor) " &
+                    "LEFT JOIN (SELECT idgasto, SUM(importe) AS pagado FROM grgastoscargos GROUP BY idgasto) pg ON pg.idgasto = t1.id"
             End Get
         End Property
 

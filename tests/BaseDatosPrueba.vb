@@ -48,9 +48,12 @@ Friend Module BaseDatosPrueba
                                    End If
                                End Sub
         reloj.Start()
-        accion()
-        reloj.Stop()
-        reloj.Dispose()
+        Try
+            accion()
+        Finally
+            reloj.Stop()
+            reloj.Dispose()
+        End Try
         Return visto
     End Function
 End Module

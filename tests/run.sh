@@ -7,7 +7,7 @@ paquetes=$(dotnet nuget locals global-packages --list | sed 's/^global-packages:
 export MONO_IOMAP=all
 set +e
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$paquetes/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
-    bin/Debug/net48/Gastos.Tests.dll -noshadow -parallel none -noappdomain 2>&1 | tee resultado.txt
+    bin/Debug/net48/Gastos.Tests.dll -noshadow -parallel none 2>&1 | tee resultado.txt
 estado=${PIPESTATUS[0]}
 set -e
 # Línea de resumen "N passed, N failed" a partir del total de xunit
