@@ -1,5 +1,5 @@
 Imports System.IO
-Imports System.Threading
+Imports System.Reflection
 
 'Deja que las pruebas con ventanas corran de una en una: WinForms de Mono no admite varias a la vez
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -55,5 +55,43 @@ Friend Module BaseDatosPrueba
             reloj.Dispose()
         End Try
         Return visto
+    End Function
+
+    'Pulsa una celda como el ratón: la celda pasa a ser la actual y salta CellClick
+    Friend Sub PulsarCelda(rejilla As DataGridView, columna As Integer, fila As Integer)
+        rejilla.CurrentCell = rejilla.Rows(fila).Cells(columna)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla, {New DataGridViewCellEventArgs(columna, fila)})
+    End Sub
+
+    'Lanza el Click del control aunque no se vea
+    Friend Sub Pulsar(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    'Teclea un carácter en la caja; devuelve el que deja pasar su KeyPress
+    Friend Function Tecla(caja As TextBox, c As Char) As Char
+        Dim e As New KeyPressEventArgs(c)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(caja, {e})
+        Return e.KeyChar
+    End Function
+
+    'Ejecuta la acción y responde al MsgBox que muestre con el botón dado; devuelve su texto, o Nothing
+    Friend Function Mensaje(accion As Action, Optional respuesta As DialogResult = DialogResult.OK) As String
+        Dim texto As String = Nothing
+        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler reloj.Tick, Sub()
+                                   Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
+                                   If d Is Nothing Then Exit Sub
+                                   texto = CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
+                                   reloj.Stop()
+                                   d.GetType().GetMethod(respuesta.ToString() & "Click", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).Invoke(d, {Nothing, EventArgs.Empty})
+                               End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Dispose()
+        End Try
+        Return texto
     End Function
 End Module

@@ -45,31 +45,6 @@ Public Class FrmAltaGastoFijoTests
         Return f.gridGastos.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("CONCEPTO").Value)).ToArray()
     End Function
 
-    'Pulsa una celda de la lista como el ratón (el evento CellClick de la rejilla)
-    Private Sub PulsarCelda(f As frmAltaGastoFijo, columna As Integer, fila As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.gridGastos, {New DataGridViewCellEventArgs(columna, fila)})
-    End Sub
-
-    'Ejecuta la acción y cierra el MsgBox que muestre; devuelve su texto, o Nothing si no mostró ninguno
-    Private Function Mensaje(accion As Action) As String
-        Dim texto As String = Nothing
-        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
-                                   If d Is Nothing Then Exit Sub
-                                   texto = CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
-                                   reloj.Stop()
-                                   d.Close()
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
-        Return texto
-    End Function
-
     'Rellena un gasto que pasa las comprobaciones: proveedor del panel, concepto, neto 100 y frecuencia Mensual
     Private Sub Rellenar(f As frmAltaGastoFijo)
         PulsarProveedor(f, "Iberdrola")
@@ -137,11 +112,8 @@ Public Class FrmAltaGastoFijoTests
         Assert.Equal(50.0, CDbl(f.txtNeto.Text))
 
         For Each caja In {f.txtNeto, f.txtImporte, f.txtTipoImpuesto}
-            Dim letra As New KeyPressEventArgs("a"c), cifra As New KeyPressEventArgs("7"c)
-            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(caja, {letra})
-            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(caja, {cifra})
-            Assert.Equal(Chr(0), letra.KeyChar)
-            Assert.Equal("7"c, cifra.KeyChar)
+            Assert.Equal(Chr(0), Tecla(caja, "a"c))
+            Assert.Equal("7"c, Tecla(caja, "7"c))
         Next
     End Sub
 
@@ -206,14 +178,14 @@ Public Class FrmAltaGastoFijoTests
     <Fact>
     Public Sub LaCeldaEliminarMuestraElConceptoCancelarOcultaYEliminarLoBorra()
         Dim f = Abrir()
-        PulsarCelda(f, f.Eliminar.Index, 0)
+        PulsarCelda(f.gridGastos, f.Eliminar.Index, 0)
         Assert.True(f.frEliminarGasto.Visible)
         Assert.Equal("Alquiler local", f.lblConcepto.Text)
         f.cmdCancelar.PerformClick()
         Assert.False(f.frEliminarGasto.Visible)
         Assert.Equal(2, Filas("gastos_fijos"))
 
-        PulsarCelda(f, f.Eliminar.Index, 0)
+        PulsarCelda(f.gridGastos, f.Eliminar.Index, 0)
         f.cmdEliminar.PerformClick()
         Assert.False(f.frEliminarGasto.Visible)
         Assert.Equal({"Luz"}, Conceptos(f))
@@ -223,8 +195,8 @@ Public Class FrmAltaGastoFijoTests
     <Fact>
     Public Sub LasDemasColumnasDeUnaFilaNoAbrenElPanelDeEliminar()
         Dim f = Abrir()
-        PulsarCelda(f, 0, 1)
-        PulsarCelda(f, f.gridGastos.Columns("CONCEPTO").Index, 1)
+        PulsarCelda(f.gridGastos, 0, 1)
+        PulsarCelda(f.gridGastos, f.gridGastos.Columns("CONCEPTO").Index, 1)
         Assert.False(f.frEliminarGasto.Visible)
     End Sub
 

@@ -47,37 +47,6 @@ Public Class FrmAltaGastosTests
             Sum(Function(t) bd.ConsultaBD_DataTable("SELECT * FROM [" & CStr(t("name")) & "]").Rows.Count)
     End Function
 
-    'Ejecuta la acción y cierra el MsgBox que muestre; devuelve su texto, o Nothing si no mostró ninguno
-    Private Function Mensaje(accion As Action) As String
-        Dim texto As String = Nothing
-        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
-                                   If d Is Nothing Then Exit Sub
-                                   texto = CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
-                                   reloj.Stop()
-                                   d.Close()
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
-        Return texto
-    End Function
-
-    'Pulsa una celda como el ratón (el evento CellClick de la rejilla)
-    Private Sub PulsarCelda(rejilla As DataGridView, columna As Integer, fila As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla, {New DataGridViewCellEventArgs(columna, fila)})
-    End Sub
-
-    Private Function Tecla(caja As TextBox, c As Char) As Char
-        Dim e As New KeyPressEventArgs(c)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(caja, {e})
-        Return e.KeyChar
-    End Function
-
     'Escribe una línea en el paso 2: el recargo va después del tipo, que lo vacía
     Private Sub Linea(numDoc As String, neto As String, tipo As String, recargo As String)
         f.DocumentNumberBox.Text = numDoc

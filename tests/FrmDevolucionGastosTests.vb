@@ -53,42 +53,12 @@ Public Class FrmDevolucionGastosTests
         Return f.gridGastos.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("numGasto").Value) = id)
     End Function
 
-    'Pulsa una celda como el ratón: la celda pasa a ser la actual y salta CellClick
-    Private Sub PulsarCelda(rejilla As DataGridView, columna As Integer, fila As Integer)
-        rejilla.CurrentCell = rejilla.Rows(fila).Cells(columna)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla, {New DataGridViewCellEventArgs(columna, fila)})
-    End Sub
-
     Private Sub Elegir(f As frmDevolucionGastos, id As Long)
         PulsarCelda(f.gridGastos, f.gridGastos.Columns("numGasto").Index, Fila(f, id).Index)
     End Sub
 
-    Private Sub Pulsar(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Function Filas(tabla As String) As Integer
         Return bd.ConsultaBD_DataTable("SELECT 1 FROM " & tabla).Rows.Count
-    End Function
-
-    'Ejecuta la acción y responde al MsgBox que muestre con el botón dado; devuelve su texto, o Nothing
-    Private Function Mensaje(accion As Action, Optional respuesta As DialogResult = DialogResult.OK) As String
-        Dim texto As String = Nothing
-        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
-                                   If d Is Nothing Then Exit Sub
-                                   texto = CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
-                                   reloj.Stop()
-                                   d.GetType().GetMethod(respuesta.ToString() & "Click", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).Invoke(d, {Nothing, EventArgs.Empty})
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
-        Return texto
     End Function
 
     <Fact>

@@ -67,43 +67,12 @@ Public Class FrmHistoricoGastosTests
         Return {f.txtTotal.Text, f.txtTotalImpuesto.Text, f.txtTotalNeto.Text, f.txtTotalPendiente.Text}
     End Function
 
-    'Pulsa una celda como el ratón: la celda pasa a ser la actual y salta CellClick
-    Private Sub PulsarCelda(rejilla As DataGridView, columna As Integer, fila As Integer)
-        rejilla.CurrentCell = rejilla.Rows(fila).Cells(columna)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rejilla, {New DataGridViewCellEventArgs(columna, fila)})
-    End Sub
-
     Private Sub Elegir(f As frmHistoricoGastos, id As Long)
         PulsarCelda(f.gridGastos, 0, Fila(f, id).Index)
     End Sub
 
-    'Lanza el Click del control aunque no se vea (los botones de pago quedan en frAcciones, oculto desde el menú)
-    Private Sub Pulsar(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Function Consulta(sql As String) As DataRow()
         Return bd.ConsultaBD_DataTable(sql).Rows.Cast(Of DataRow)().ToArray()
-    End Function
-
-    'Ejecuta la acción y responde al MsgBox que muestre con el botón dado; devuelve su texto, o Nothing
-    Private Function Mensaje(accion As Action, Optional respuesta As DialogResult = DialogResult.OK) As String
-        Dim texto As String = Nothing
-        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
-                                   If d Is Nothing Then Exit Sub
-                                   texto = CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
-                                   reloj.Stop()
-                                   d.GetType().GetMethod(respuesta.ToString() & "Click", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).Invoke(d, {Nothing, EventArgs.Empty})
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
-        Return texto
     End Function
 
     'Elige el archivo en el diálogo de "modificar imagen" en cuanto aparece

@@ -64,15 +64,10 @@ Public Class FrmPrevisionTests
     <Fact>
     Public Sub ImporteYTipoSoloAdmitenCifrasYUnSeparador()
         Dim f As New frmModificarGastoFijo(10, 21)
-        Dim pulsar = Function(caja As TextBox, c As Char) As Char
-                         Dim e As New KeyPressEventArgs(c)
-                         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caja, {e})
-                         Return e.KeyChar
-                     End Function
-        Assert.Equal("5"c, pulsar(f.txtImporte, "5"c))
-        Assert.Equal(Chr(0), pulsar(f.txtImporte, "a"c))
+        Assert.Equal("5"c, Tecla(f.txtImporte, "5"c))
+        Assert.Equal(Chr(0), Tecla(f.txtImporte, "a"c))
         'txtImporte ya lleva separador decimal ("10.00"); el tipo ("21") aún no
-        Assert.Equal(Chr(0), pulsar(f.txtImporte, "."c))
-        Assert.Equal("."c, pulsar(f.txtTipoImpuesto, "."c))
+        Assert.Equal(Chr(0), Tecla(f.txtImporte, "."c))
+        Assert.Equal("."c, Tecla(f.txtTipoImpuesto, "."c))
     End Sub
 End Class

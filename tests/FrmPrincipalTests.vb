@@ -54,8 +54,9 @@ Public Class FrmPrincipalTests
         menu.cmdGastoVariable.PerformClick()
         Assert.Single(Abiertas(Of frmAltaGastos)())
         'Sin Cuadro.exe junto al programa no abre nada
+        Dim antes = Application.OpenForms.Count
         menu.cmdCuadroGastos.PerformClick()
-        Assert.Equal(5, Application.OpenForms.Count)
+        Assert.Equal(antes, Application.OpenForms.Count)
     End Sub
 
     'El diseñador de frmPrevision crea sus fuentes con un tamaño oculto (EmbeddedDataReader.ReadSingle(29936)), que el sustituto deja a 0
