@@ -164,12 +164,16 @@ Public Class frmPrincipal
                 Case "cmdCuadroGastos"
                     ' PerformClick runs the normal click handler, so the jump goes through the
                     ' same permission check as a manual click.
+                    ' Its button lies in frNuevo, which must show first for PerformClick to act.
+                    cmdAltaGastos.PerformClick()
                     cmdCuadroGastos.PerformClick()
                     Exit Select
                 Case "cmdGastoVariable"
+                    cmdAltaGastos.PerformClick()
                     cmdGastoVariable.PerformClick()
                     Exit Select
                 Case "cmdGastoFijo"
+                    cmdAltaGastos.PerformClick()
                     cmdGastoFijo.PerformClick()
                     Exit Select
                 Case "cmdDevolverGastos"

@@ -80,9 +80,9 @@ Public Class FrmPrincipalTests
     <Fact>
     Public Sub LaRutaGuardadaDelUsuarioAbreSuOpcionAlCargar()
         Dim bd = NuevaConexion()
-        bd.Insert_BD_Local("usuarios", "codUsuario=333,niveles=Gastos.cmdDevolverGastos,", "")
+        bd.Insert_BD_Local("usuarios", "codUsuario=333,niveles=Gastos.cmdGastoFijo,", "")
         Dim menu As New frmPrincipal()
         menu.Show()
-        Assert.Single(Abiertas(Of frmDevolucionGastos)())
+        Assert.Single(Abiertas(Of frmAltaGastoFijo)())
     End Sub
 End Class
