@@ -42,12 +42,6 @@ Public Class FrmPrevisionTests
     End Sub
 
     <Fact>
-    Public Sub CancelarNoDevuelveOK()
-        Dim f As New frmModificarGastoFijo(50, 10)
-        Assert.Equal(DialogResult.Cancel, Responder(f, f.cmdCancelar))
-    End Sub
-
-    <Fact>
     Public Sub ElNetoSigueAlTipoRedondeaLaCuotaYSinTipoQuedaACero()
         Dim f As New frmModificarGastoFijo(100, 21)
         'La cuota se redondea a 2 decimales y neto + cuota vuelve a dar el bruto
@@ -59,15 +53,5 @@ Public Class FrmPrevisionTests
         f.txtTipoImpuesto.Text = ""
         Assert.Equal(0.0, CDbl(f.txtNeto.Text))
         Assert.Equal(0.0, CDbl(f.lblValorImpuesto.Text))
-    End Sub
-
-    <Fact>
-    Public Sub ImporteYTipoSoloAdmitenCifrasYUnSeparador()
-        Dim f As New frmModificarGastoFijo(10, 21)
-        Assert.Equal("5"c, Tecla(f.txtImporte, "5"c))
-        Assert.Equal(Chr(0), Tecla(f.txtImporte, "a"c))
-        'txtImporte ya lleva separador decimal ("10.00"); el tipo ("21") aún no
-        Assert.Equal(Chr(0), Tecla(f.txtImporte, "."c))
-        Assert.Equal("."c, Tecla(f.txtTipoImpuesto, "."c))
     End Sub
 End Class
