@@ -1,5 +1,3 @@
-Imports Microsoft.Reporting.WinForms
-
 ''' <summary>
 ''' Muestra un listado (tabla) en el visor de informes.
 ''' </summary>
@@ -14,7 +12,7 @@ Public Class frmGrafico_Nube
 
     Private Sub frmGrafico_Nube_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ReportViewer1.LocalReport.DataSources.Clear()
-        ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("DataSet1", tabla))
+        ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("DataSet1", tabla))
         ReportViewer1.RefreshReport()
     End Sub
 
