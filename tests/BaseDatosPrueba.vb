@@ -15,6 +15,11 @@ Friend Module BaseDatosPrueba
         Return ConexionBD.ConexionBD.AbrirConexion()
     End Function
 
+    'Una fecha escrita como la escribe y filtra el programa mientras su formato oculto salga en blanco
+    Friend Function Fecha(d As Date) As String
+        Return Format(d, "")
+    End Function
+
     Friend Function NuevasUtilidades(bd As ConexionBD.ConexionBD) As Utilidades.Utilidades1
         Return New Utilidades.Utilidades1(bd.conexion, "333", "", "", AppDomain.CurrentDomain.BaseDirectory)
     End Function

@@ -18,10 +18,6 @@ Public Class FrmDevolucionGastosTests
         CerrarVentanas()
     End Sub
 
-    Private Shared Function Fecha(d As Date) As String
-        Return Format(d, "")
-    End Function
-
     'Gastos de hoy: 1 pagado, 2 devuelto al proveedor (estado 3) con vencimiento dentro de un año,
     '3 pendiente con recargo, 4 contabilizado, 6 una devolución; el 5 es de mañana y queda fuera
     Private Function Abrir(Optional preparar As Action = Nothing) As frmDevolucionGastos

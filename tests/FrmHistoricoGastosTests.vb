@@ -22,10 +22,6 @@ Public Class FrmHistoricoGastosTests
         CerrarVentanas()
     End Sub
 
-    Private Shared Function Fecha(d As Date) As String
-        Return Format(d, "")
-    End Function
-
     '1 pendiente; pagados: 2 (con un pago de 121), 3 liquidación de proveedor (con un pago), 4 con
     'literal y factura adjunta ausente, 5 sin proveedor; el 6 es del año que viene
     Private Function Abrir() As frmHistoricoGastos
