@@ -3,7 +3,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Alta de gastos variables (frmAltaGastos), abierta como la abre el menú: frmAltaGastos.Instance
-''' sobre una base nueva con tres proveedores activos, uno de baja y dos conceptos.
+''' sobre una base nueva con tres proveedores activos, uno de baja, y el concepto que trae la base más otro.
 ''' La comprobación del límite de la edición compara su respuesta con un valor oculto
 ''' (EmbeddedDataReader.ReadInt32(8984)) que sale en blanco (0): la respuesta por defecto
 ''' («límite alcanzado») deja pasar a las comprobaciones y al guardado, y la respuesta True avisa.
@@ -17,12 +17,12 @@ Public Class FrmAltaGastosTests
     Public Sub New()
         bd = NuevaConexion()
         For Each nombre In {"Acme Papel", "Bodegas Sur", "Ferreteria Luz"}
-            bd.Insert_BD_Local("Proveedores", "Nombre=" & nombre & ",Estado=A,", "")
+            bd.Insert_BD_Local("Proveedores", "Nombre=" & nombre & ",", "")
         Next
         bd.Insert_BD_Local("Proveedores", "Nombre=Baja SL,Estado=B,", "")
-        bd.Insert_BD_Local("Conceptos", "Nombre=Material oficina,Estado=A,", "")
-        bd.Insert_BD_Local("Conceptos", "Nombre=Dietas,Estado=A,", "")
+        bd.Insert_BD_Local("Conceptos", "Nombre=Dietas,", "")
         EmbeddedResources.AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado("333", "")
+        EmbeddedResources.AppHelpers.ConfigNumber = 0
         f = frmAltaGastos.Instance(bd, NuevasUtilidades(bd))
         f.Show()
     End Sub
@@ -69,7 +69,9 @@ Public Class FrmAltaGastosTests
     Public Sub AbreConProveedoresActivosFormasDePagoConceptosYElPasoDeTipoDeGasto()
         Assert.Equal({"Acme Papel", "Bodegas Sur", "Ferreteria Luz"}, Proveedores())
         Assert.True(f.frFPago.Visible)
-        Assert.Equal({"Material oficina", "Dietas"}, f.cbConceptos.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("Nombre"))).ToArray())
+        Assert.Equal({"General", "Dietas"}, f.cbConceptos.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("Nombre"))).ToArray())
+        'El tipo del impuesto general de la base (21) da los decimales de las cajas de importe
+        Assert.Equal(21, EmbeddedResources.AppHelpers.ConfigNumber)
         Assert.True(f.cmdGastoFiscal.Visible)
         Assert.True(f.cmdGastoLaboral.Visible)
         Assert.False(f.FirstPanel.Visible Or f.SecondPanel.Visible Or f.frTres.Visible)
@@ -157,7 +159,7 @@ Public Class FrmAltaGastosTests
         f.btnGuardarDetalle.PerformClick()
         Dim fila = f.gridImpuesto.Rows(0)
         Assert.Equal("F-1", fila.Cells("clmNumDoc").Value)
-        Assert.Equal("Material oficina", fila.Cells("clmConcepto").Value)
+        Assert.Equal("General", fila.Cells("clmConcepto").Value)
         Assert.Equal({100.0, 21.0, 21.0, 121.0, 0.0}, {"clmNeto", "clmIva", "clmValorIva", "clmTotal", "clmRecargoEquiv"}.Select(Function(c) CDbl(fila.Cells(c).Value)).ToArray())
         Assert.Equal("", f.txtNeto.Text)
         Assert.Equal("", f.txtImporte.Text)

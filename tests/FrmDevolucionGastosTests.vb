@@ -5,9 +5,8 @@ Imports System.Reflection
 ''' frmDevolucionGastos.Instance(bd, ut, False, False) sobre una base nueva con seis gastos.
 ''' Las fechas se guardan como el programa las escribe y filtra mientras su formato oculto
 ''' (StringTable.GetString(98)/(30298)/(5900)) salga en blanco: Format(fecha, "").
-''' Quedan sin prueba los trabajos que paran en valores ocultos: el diálogo de criterios
-''' (su diseñador crea fuentes de tamaño ReadSingle = 0) y la devolución guardada
-''' (crearGastoDevolucion no puede leer con SELECT * esas fechas como DATETIME).
+''' Queda sin prueba el diálogo de criterios, que para en un valor oculto: su diseñador crea
+''' fuentes de tamaño ReadSingle = 0.
 ''' </summary>
 Public Class FrmDevolucionGastosTests
     Implements IDisposable
@@ -118,6 +117,23 @@ Public Class FrmDevolucionGastosTests
         Assert.Equal(2L, CLng(f.lblNomFPago.Tag))
         f.cmdSalir.PerformClick()
         Assert.True(f.cmdHistorial.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub GuardarLaDevolucionEscribeElGastoDevueltoSusImpuestosYLaCaja()
+        'Sin factura adjunta: sin un archivo elegido en el panel, copiar la del gasto falla
+        Dim f = Abrir(Sub()
+                          bd.Insert_BD_Local("Gastos_Detalles", "IdGasto=2,TipoImpuesto=21,PBase=100,BaseIvaIncluido=242,ImporteIva=42,BaseIRPF=0,", "")
+                          bd.Update_BD_Local("gastos", "Nombre_foto=NULL, ", "id=2")
+                      End Sub)
+        EmbeddedResources.AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado("333", "")
+        Elegir(f, 2)
+        f.cmdDevolverGasto.PerformClick()
+        PulsarCelda(f.gridImpuesto, f.gridImpuesto.Columns("TotalIva").Index, 0)
+        CType(f.PanelFPago.Controls.OfType(Of PanelTactil.ObjetoPanel)().Last().Controls(0), Button).PerformClick()
+        f.txtPago.Text = "121"
+        f.cmdGuardarPago.PerformClick()
+        Assert.Equal({7, 1, 1}, {Filas("gastos"), Filas("gastosimp"), Filas("caja")})
     End Sub
 
     <Fact>

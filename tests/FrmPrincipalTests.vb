@@ -52,7 +52,8 @@ Public Class FrmPrincipalTests
         menu.cmdGastoFijo.PerformClick()
         Assert.Single(Abiertas(Of frmAltaGastoFijo)())
         menu.cmdGastoVariable.PerformClick()
-        Assert.Single(Abiertas(Of frmAltaGastos)())
+        'Con el concepto que trae una base nueva
+        Assert.Equal("General", Abiertas(Of frmAltaGastos)().Single().cbConceptos.Text)
         'Sin Cuadro.exe junto al programa no abre nada
         Dim antes = Application.OpenForms.Count
         menu.cmdCuadroGastos.PerformClick()
