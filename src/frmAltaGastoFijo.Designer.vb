@@ -129,6 +129,8 @@ Partial Class frmAltaGastoFijo
         Me.ClientSize = New Size(1024, 760)
         Me.Controls.AddRange(New Control() {Me.Panel1, Me.Panel3, Me.Panel2, Me.Panel4})
         Me.Text = "Alta Gasto Fijo"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Location = New System.Drawing.Point(0, 0)
         Me.ResumeLayout(False)
     End Sub
 

@@ -594,6 +594,8 @@ Partial Class frmAltaGastos
         Me.Controls.Add(Me.Panel2)
         Me.Name = "frmAltaGastos"
         Me.Text = "Gasto variable"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Location = New System.Drawing.Point(0, 0)
     End Sub
 
     Friend WithEvents lblTituloHistorico As Label

@@ -445,6 +445,7 @@ Partial Class frmDevolucionGastos
         Me.frAcciones.Location = New System.Drawing.Point(5, 430)
         Me.frAcciones.Size = New System.Drawing.Size(390, 265)
         Me.frAcciones.Text = "Acciones"
+        Me.frAcciones.Visible = False
         Me.cmdModificar.Location = New System.Drawing.Point(10, 30)
         Me.cmdModificar.Size = New System.Drawing.Size(180, 55)
         Me.cmdModificar.Text = "Modificar"

@@ -79,11 +79,19 @@ Partial Public Class frmHistoricoGastos
 
     ''' <summary>
     ''' Mono no deja ocultar la fila de la posición del origen de datos (aunque no sea la celda
-    ''' actual): la posición pasa a la fila siguiente, que puede estar oculta.
+    ''' actual): la posición pasa a otra fila visible. Si no queda ninguna, Mono devolvería la
+    ''' posición a la primera fila visible, esta, salvo que la celda actual ya esté en ella.
     ''' </summary>
     Private Sub LiberarPosicion(fila As DataGridViewRow)
         Dim posicion As BindingManagerBase = gridGastos.BindingContext(gridGastos.DataSource)
-        If posicion.Position = fila.Index AndAlso gridGastos.Rows.Count > 1 Then posicion.Position = (fila.Index + 1) Mod gridGastos.Rows.Count
+        If posicion.Position <> fila.Index OrElse gridGastos.Rows.Count < 2 Then Exit Sub
+        Dim otra As DataGridViewRow = gridGastos.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) r.Visible AndAlso r.Index <> fila.Index)
+        If otra Is Nothing Then
+            gridGastos.CurrentCell = fila.Cells(0)
+            posicion.Position = (fila.Index + 1) Mod gridGastos.Rows.Count
+        Else
+            posicion.Position = otra.Index
+        End If
     End Sub
 
     ''' <summary>

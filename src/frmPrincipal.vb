@@ -194,8 +194,10 @@ Public Class frmPrincipal
                 Case Else
                     Exit Select
             End Select
-            ' Borramos el contenido de la variable tras usarla
-            bd.Delete_BD_Local("1", "")
+            ' Borramos el contenido de la variable tras usarla: la ruta de la fila que lee ObtenerRutaMenu
+            Dim condicion As String = "codUsuario=" & AppHelpers.CurrentPermissions.codigo
+            If bd.idCliente > 0 Then condicion &= " and codCliente=" & bd.idCliente & If(bd.tienda > 0, " and CodTienda=" & bd.tienda, "")
+            bd.Update_BD_Local("usuarios", "niveles=NULL, ", condicion)
         End If
 
     End Sub

@@ -1,5 +1,6 @@
 ' Stand-in for the outside library Proveedores: the suite's supplier search and supplier
-' upkeep dialogs, over the table ProveedorGasto that the fixed-expense form reads.
+' upkeep dialogs, over the tables ProveedorGasto (fixed-expense form) and Proveedores
+' (variable-expense form).
 Imports System.Drawing
 Imports System.Windows.Forms
 
@@ -60,25 +61,35 @@ Namespace Proveedores
 
     End Class
 
-    ' Adds a supplier: Guardar writes the name typed (active) and closes with OK; Salir closes
-    ' with Cancel.
+    ' Adds a supplier: Guardar writes the name typed (active) to both supplier lists and closes
+    ' with the result its caller waits for: Yes when opened with the employee's permissions (the
+    ' fixed-expense form), OK when opened with a colour palette (the variable-expense form).
+    ' Salir closes with Cancel.
     Public Class frmPrincipal
         Inherits Form
 
         Private bd As ConexionBD.ConexionBD
+        Private resultadoGuardado As DialogResult
         Private txtNombre As New TextBox()
         Private WithEvents cmdGuardar As New Button()
         Private cmdSalir As New Button()
 
-        ' x is a PermisosEmpleado for one caller and a Color() for another; neither is used.
-        Public Shared ReadOnly Property Instance(conexion As ConexionBD.ConexionBD, ut As Utilidades.Utilidades1, x As Object, b As Boolean) As frmPrincipal
+        ' Neither the permissions, the colours nor the Boolean are used.
+        Public Shared ReadOnly Property Instance(conexion As ConexionBD.ConexionBD, ut As Utilidades.Utilidades1, permisos As PermisosEmpleado.PermisosEmpleado, b As Boolean) As frmPrincipal
             Get
-                Return New frmPrincipal(conexion)
+                Return New frmPrincipal(conexion, DialogResult.Yes)
             End Get
         End Property
 
-        Private Sub New(conexion As ConexionBD.ConexionBD)
+        Public Shared ReadOnly Property Instance(conexion As ConexionBD.ConexionBD, ut As Utilidades.Utilidades1, colores As Color(), b As Boolean) As frmPrincipal
+            Get
+                Return New frmPrincipal(conexion, DialogResult.OK)
+            End Get
+        End Property
+
+        Private Sub New(conexion As ConexionBD.ConexionBD, resultado As DialogResult)
             bd = conexion
+            resultadoGuardado = resultado
             Text = "Proveedores"
             StartPosition = FormStartPosition.CenterParent
             ClientSize = New Size(400, 110)
@@ -99,8 +110,10 @@ Namespace Proveedores
 
         Private Sub cmdGuardar_Click(sender As Object, e As EventArgs) Handles cmdGuardar.Click
             If txtNombre.Text.Trim() = "" Then Exit Sub
-            bd.Insert_BD_Local("ProveedorGasto", "ProveedorGasto='" & txtNombre.Text.Trim().Replace("'", "''") & "',activoProveedorGasto=1,", "")
-            DialogResult = DialogResult.OK
+            Dim nombre As String = "'" & txtNombre.Text.Trim().Replace("'", "''") & "'"
+            bd.Insert_BD_Local("ProveedorGasto", "ProveedorGasto=" & nombre & ",activoProveedorGasto=1,", "")
+            bd.Insert_BD_Local("Proveedores", "Nombre=" & nombre & ",", "")
+            DialogResult = resultadoGuardado
         End Sub
 
     End Class

@@ -38,10 +38,10 @@ Friend Module BaseDatosPrueba
     End Sub
 
     ''' <summary>
-    ''' Ejecuta una acción que abre un diálogo modal de tipo T y lo cierra en cuanto aparece.
-    ''' Devuelve el diálogo que se mostró, o Nothing si no se mostró ninguno.
+    ''' Ejecuta una acción que abre un diálogo modal de tipo T y lo cierra en cuanto aparece, o le
+    ''' pasa el diálogo a responder, que lo cierra. Devuelve el diálogo que se mostró, o Nothing.
     ''' </summary>
-    Friend Function CerrarDialogo(Of T As Form)(accion As Action) As T
+    Friend Function CerrarDialogo(Of T As Form)(accion As Action, Optional responder As Action(Of T) = Nothing) As T
         Dim visto As T = Nothing
         Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler reloj.Tick, Sub()
@@ -49,7 +49,7 @@ Friend Module BaseDatosPrueba
                                    If d IsNot Nothing Then
                                        visto = d
                                        reloj.Stop()
-                                       d.Close()
+                                       If responder Is Nothing Then d.Close() Else responder(d)
                                    End If
                                End Sub
         reloj.Start()
@@ -61,6 +61,14 @@ Friend Module BaseDatosPrueba
         End Try
         Return visto
     End Function
+
+    'Da de alta un proveedor en el mantenimiento de proveedores que abre la acción
+    Friend Sub AltaProveedor(accion As Action, nombre As String)
+        CerrarDialogo(Of Proveedores.frmPrincipal)(accion, Sub(d)
+                                                               d.Controls.OfType(Of TextBox)().Single().Text = nombre
+                                                               CType(d.AcceptButton, Button).PerformClick()
+                                                           End Sub)
+    End Sub
 
     'Pulsa una celda como el ratón: la celda pasa a ser la actual y salta CellClick
     Friend Sub PulsarCelda(rejilla As DataGridView, columna As Integer, fila As Integer)

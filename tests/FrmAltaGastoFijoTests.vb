@@ -95,7 +95,8 @@ Public Class FrmAltaGastoFijoTests
         reloj.Dispose()
         Assert.Equal("Gestoria Lopez", f.lblNomProveedor.Text)
 
-        Assert.NotNull(CerrarDialogo(Of Proveedores.frmPrincipal)(Sub() f.cmdNuevoProveedor.PerformClick()))
+        AltaProveedor(Sub() f.cmdNuevoProveedor.PerformClick(), "Nuevo Taller")
+        Assert.Contains("Nuevo Taller", Proveedores(f))
     End Sub
 
     <Fact>

@@ -192,7 +192,8 @@ Public Class FrmAltaGastosTests
         Assert.Equal({"Ferreteria Luz"}, Proveedores())
         f.txtBuscaNombre.Text = ""
         Assert.NotNull(CerrarDialogo(Of Global.Proveedores.frmPrincipal)(Sub() f.cmdBuscarProveedor.PerformClick()))
-        Assert.NotNull(CerrarDialogo(Of Global.Proveedores.frmPrincipal)(Sub() f.cmdNuevoProveedor.PerformClick()))
+        AltaProveedor(Sub() f.cmdNuevoProveedor.PerformClick(), "Nuevo Taller")
+        Assert.Contains("Nuevo Taller", Proveedores())
 
         HastaElPaso3()
         f.optPagado.Checked = True

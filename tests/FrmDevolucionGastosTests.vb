@@ -83,6 +83,8 @@ Public Class FrmDevolucionGastosTests
     <Fact>
     Public Sub PulsarUnGastoLoMuestraConSusAccionesYDevolverSoloSiEstaDevueltoOEsUnaDevolucion()
         Dim f = Abrir()
+        'Sin un gasto elegido no hay acciones (Eliminar gasto no tendría fila)
+        Assert.False(f.frAcciones.Visible)
         Elegir(f, 2)
         Assert.Equal({"2", Fecha(Today), "Ferretería Luna", "242"}, {f.lblNumero.Text, f.lblFecha.Text, f.lblNomProveedor.Text, f.lblImporteGasto.Text})
         Assert.True(f.frAcciones.Visible)

@@ -120,6 +120,29 @@ Public Class FrmHistoricoGastosTests
         Assert.Equal({"260.00", "314.60", "260.00", "(54.60)"}, Totales(f))
     End Sub
 
+    'Con la posición en la última fila, que es de la casilla, y sin otra fila que quede visible
+    <Fact>
+    Public Sub CadaCasillaOcultaYMuestraSusFilasAunqueNoQuedeNingunaVisible()
+        Dim casos As New Dictionary(Of String, Func(Of frmHistoricoGastos, CheckBox)) From {
+            {"", Function(x) x.chkPagados}, {",cliente=Liquidación Proveedor", Function(x) x.chkPedido}, {",idLitGasto=1", Function(x) x.chkPrevisto}}
+        For Each caso In casos
+            bd = NuevaConexion()
+            'El 1, pendiente, queda oculto al abrir
+            For id = 1 To 3
+                bd.Insert_BD_Local("gastosVar", "id=" & id & If(id = 1, ",pagado=0", ",pagado=1" & caso.Key) & ",importe=10,fecha=" & Fecha(Today) & ",", "")
+            Next
+            EmbeddedResources.AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado("333", "")
+            Dim f = frmHistoricoGastos.Instance(bd, NuevasUtilidades(bd), False, False)
+            f.Show()
+            PulsarCelda(f.gridGastos, 0, 2)
+            caso.Value(f).Checked = False
+            Assert.Empty(Visibles(f))
+            caso.Value(f).Checked = True
+            Assert.Equal({2L, 3L}, Visibles(f))
+            CerrarVentanas()
+        Next
+    End Sub
+
     <Fact>
     Public Sub LasCasillasOcultanYMuestranSusFilasYLosTotalesSiguenALasVisibles()
         Dim f = Abrir()

@@ -60,6 +60,20 @@ Public Class FrmPrincipalTests
         Assert.Equal(antes, Application.OpenForms.Count)
     End Sub
 
+    <Fact>
+    Public Sub LasVentanasDeAltaCabenEnLaPantallaCadaVezQueSeAbren()
+        Dim menu = MenuConRestriccion("ninguno")
+        menu.cmdAltaGastos.PerformClick()
+        For vez = 1 To 2
+            For Each boton In {menu.cmdGastoFijo, menu.cmdGastoVariable}
+                boton.PerformClick()
+                Dim ventana = Application.OpenForms.Cast(Of Form)().Last()
+                Assert.True(Screen.PrimaryScreen.WorkingArea.Contains(ventana.Bounds), ventana.Text & " " & ventana.Bounds.ToString())
+                ventana.Close()
+            Next
+        Next
+    End Sub
+
     'El diseñador de frmPrevision crea sus fuentes con un tamaño oculto (EmbeddedDataReader.ReadSingle(29936)), que el sustituto deja a 0
     <Fact(Skip:="valor oculto en blanco: tamaño de fuente de frmPrevision")>
     Public Sub PrevisionAbreSuVentana()
@@ -82,8 +96,15 @@ Public Class FrmPrincipalTests
     Public Sub LaRutaGuardadaDelUsuarioAbreSuOpcionAlCargar()
         Dim bd = NuevaConexion()
         bd.Insert_BD_Local("usuarios", "codUsuario=333,niveles=Gastos.cmdGastoFijo,", "")
+        bd.Insert_BD_Local("usuarios", "codUsuario=444,niveles=Gastos.cmdGastoFijo,", "")
         Dim menu As New frmPrincipal()
         menu.Show()
         Assert.Single(Abiertas(Of frmAltaGastoFijo)())
+        'La ruta usada se borra: el siguiente arranque no salta, y la de otro usuario queda
+        CerrarVentanas()
+        Dim otro As New frmPrincipal()
+        otro.Show()
+        Assert.Empty(Abiertas(Of frmAltaGastoFijo)())
+        Assert.Equal(1, bd.ConsultaBD_DataTable("SELECT 1 FROM usuarios WHERE niveles IS NOT NULL").Rows.Count)
     End Sub
 End Class
