@@ -14,7 +14,8 @@ Partial Public Class frmDevolucionGastos
         If doc_dr.Read Then
             Dim dblPrecioG As String = txtPago.Text
 
-            If _attachmentName.Length > 0 Then
+            ' Se copia solo un archivo elegido en el panel: la factura del gasto ya está en Archivos
+            If _attachmentPath.Length > 0 Then
                 If File.Exists(Application.StartupPath & "\Archivos\" & _attachmentName) Then
                     File.Delete(Application.StartupPath & "\Archivos\" & _attachmentName)
                 End If

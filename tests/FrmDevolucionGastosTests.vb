@@ -123,11 +123,8 @@ Public Class FrmDevolucionGastosTests
 
     <Fact>
     Public Sub GuardarLaDevolucionEscribeElGastoDevueltoSusImpuestosYLaCaja()
-        'Sin factura adjunta: sin un archivo elegido en el panel, copiar la del gasto falla
-        Dim f = Abrir(Sub()
-                          bd.Insert_BD_Local("Gastos_Detalles", "IdGasto=2,TipoImpuesto=21,PBase=100,BaseIvaIncluido=242,ImporteIva=42,BaseIRPF=0,", "")
-                          bd.Update_BD_Local("gastos", "Nombre_foto=NULL, ", "id=2")
-                      End Sub)
+        'El gasto tiene factura (factura2.png) y no se elige archivo en el panel: la devolución la nombra sin copiarla
+        Dim f = Abrir(Sub() bd.Insert_BD_Local("Gastos_Detalles", "IdGasto=2,TipoImpuesto=21,PBase=100,BaseIvaIncluido=242,ImporteIva=42,BaseIRPF=0,", ""))
         EmbeddedResources.AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado("333", "")
         Elegir(f, 2)
         f.cmdDevolverGasto.PerformClick()
@@ -136,6 +133,7 @@ Public Class FrmDevolucionGastosTests
         f.txtPago.Text = "121"
         f.cmdGuardarPago.PerformClick()
         Assert.Equal({7, 1, 1}, {Filas("gastos"), Filas("gastosimp"), Filas("caja")})
+        Assert.Equal(1, bd.ConsultaBD_DataTable("SELECT 1 FROM gastos WHERE Campo_Devolucion=1 AND Nombre_foto='factura2.png'").Rows.Count)
     End Sub
 
     <Fact>
