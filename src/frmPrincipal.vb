@@ -195,9 +195,7 @@ Public Class frmPrincipal
                     Exit Select
             End Select
             ' Borramos el contenido de la variable tras usarla: la ruta de la fila que lee ObtenerRutaMenu
-            Dim condicion As String = "codUsuario=" & AppHelpers.CurrentPermissions.codigo
-            If bd.idCliente > 0 Then condicion &= " and codCliente=" & bd.idCliente & If(bd.tienda > 0, " and CodTienda=" & bd.tienda, "")
-            bd.Update_BD_Local("usuarios", "niveles=NULL, ", condicion)
+            bd.Update_BD_Local("usuarios", "niveles=NULL, ", CondicionUsuario())
         End If
 
     End Sub
@@ -218,14 +216,20 @@ Public Class frmPrincipal
             Return ""
         End If
     End Function
+    ' La fila de usuarios del empleado, y de su cliente y tienda cuando los hay
+    Private Function CondicionUsuario() As String
+        Dim condicion As String = "codUsuario=" & AppHelpers.CurrentPermissions.codigo
+        If bd.idCliente > 0 Then
+            condicion = condicion & " and codCliente=" & bd.idCliente
+            If bd.tienda > 0 Then condicion = condicion & " and CodTienda=" & bd.tienda
+        End If
+        Return condicion
+    End Function
+
     Public Function ObtenerRutaMenu() As String
         Dim nivel1 = ""
         Dim cadBuscar As String
-        cadBuscar = "SELECT niveles From usuarios where codUsuario=" & AppHelpers.CurrentPermissions.codigo
-        If bd.idCliente > 0 Then
-            cadBuscar = cadBuscar & " and codCliente=" & bd.idCliente
-            If bd.tienda > 0 Then cadBuscar = cadBuscar & " and CodTienda=" & bd.tienda
-        End If
+        cadBuscar = "SELECT niveles From usuarios where " & CondicionUsuario()
         Dim datosReader As DataTableReader
         datosReader = bd.ConsultaBD_DataTableReader(cadBuscar)
         ' With no row or a null niveles the path stays empty, and Load then jumps nowhere.

@@ -82,17 +82,10 @@ Public Class FrmAltaGastoFijoTests
         f.txtBuscaNombre.Text = "o'n"
         Assert.Equal({"Seguros O'Neill"}, Proveedores(f))
 
-        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Abiertas(Of Proveedores.frmBuscar)().FirstOrDefault()
-                                   If d Is Nothing Then Exit Sub
-                                   reloj.Stop()
-                                   d.Controls.OfType(Of ListBox)().First().SelectedIndex = 2
-                                   CType(d.AcceptButton, Button).PerformClick()
-                               End Sub
-        reloj.Start()
-        f.cmdBuscarProveedor.PerformClick()
-        reloj.Dispose()
+        CerrarDialogo(Of Proveedores.frmBuscar)(Sub() f.cmdBuscarProveedor.PerformClick(), Sub(d)
+                                                                                           d.Controls.OfType(Of ListBox)().First().SelectedIndex = 2
+                                                                                           CType(d.AcceptButton, Button).PerformClick()
+                                                                                       End Sub)
         Assert.Equal("Gestoria Lopez", f.lblNomProveedor.Text)
 
         AltaProveedor(Sub() f.cmdNuevoProveedor.PerformClick(), "Nuevo Taller")
