@@ -19,7 +19,7 @@ Partial Public Class frmAltaGastoFijo
     Sub CogerDefectoIVA()
         Dim CSQL As String = "Select Top 1 IVA from GastoFijo "
         If conn.idCliente > 0 Then
-            CSQL = CSQL & " AND of.idcliente=" & conn.idCliente
+            CSQL = CSQL & " WHERE idcliente=" & conn.idCliente
             If conn.tienda > 0 Then CSQL = CSQL & " AND Tienda=" & conn.tienda
         End If
 
@@ -102,7 +102,7 @@ Partial Public Class frmAltaGastoFijo
         objpanel = e
         ' Buttons carrying ObjectSlot.Value leave the current supplier unchanged.
         If objpanel.Valor Is ObjectSlot.Value Then Exit Sub
-        idProveedor = objpanel.Valor
+        _firstLimit = objpanel.Valor
         lblNomProveedor.Text = objpanel.TextoBoton
         ' Replaces the yellow set on activation, showing that a supplier has been chosen.
         frProveedores.BackColor = panelProveedor.BackColor

@@ -52,7 +52,7 @@ Partial Public Class frmAltaGastoFijo
                     lineaCaja += "estado=0,"
                     lineaCaja += "total=" & txtImporte.Text & ","
                     lineaCaja += "pendiente=0,"
-                    lineaCaja += "usuario=" & AppHelpers.ResourceText & ","
+                    lineaCaja += "usuario=" & AppHelpers.CurrentPermissions.codigo & ","
                     lineaCaja += "borrado=0,"
                     Dim resultado As Integer = _connection.Insert_BD_Local("TblMovimientos", lineaCaja, "")
                 Next
@@ -85,8 +85,8 @@ Partial Public Class frmAltaGastoFijo
 
     Private Function ValidateForm() As Boolean
         Dim _valor As Boolean = False
-        ' _firstLimit holds the supplier chosen in SelectProvider and must be above -1. The checks
-        ' run in order, and the first failure shows its message and returns False.
+        ' _firstLimit holds the supplier chosen on the panel or in SelectProvider and must be above
+        ' -1. The checks run in order, and the first failure shows its message and returns False.
         If _firstLimit > -1 Then
             ' Length > 3 means the concept needs four or more characters.
             If txtConcepto.Text.Length > 3 Then

@@ -203,12 +203,12 @@ Partial Public Class frmAltaGastos
 
     '-----------------------------------------------------
     'PRIVADO
-    'Mostramos el label de informacion
+    'Ocultamos el label de informacion
     '-----------------------------------------------------
     Private Sub ShowSavedInfo(sender As Object, e As EventArgs) Handles tmrInfoGuardado.Tick
-        lblInfoGuardado.Visible = True
-        ' Each tick shows the label again and leaves the timer running.
-        tmrInfoGuardado.Enabled = True
+        ' The first tick after a save hides the notice and stops the timer.
+        lblInfoGuardado.Visible = False
+        tmrInfoGuardado.Enabled = False
     End Sub
 
     Private Sub OnHistoryPanelPaint(sender As Object, e As PaintEventArgs) Handles Panel5.Paint

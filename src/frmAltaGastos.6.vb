@@ -18,27 +18,27 @@ Partial Public Class frmAltaGastos
             Dim valImpuesto As Double = 0
 
             ' When both net and total hold text, net wins and the total is recomputed from it.
-            If txtNeto.Text.Length > 0 Then
-                If txtTipoImpuesto.Text.Length > 0 Then
-                    ' Implicit conversion uses the current culture, and text that is not numeric
-                    ' throws here.
-                    neto = txtNeto.Text
+            If IsNumeric(txtNeto.Text) Then
+                ' Implicit conversion uses the current culture; text that is not a number counts
+                ' as empty.
+                neto = txtNeto.Text
+                If IsNumeric(txtTipoImpuesto.Text) Then
                     iva = txtTipoImpuesto.Text
                     ' Example: net 100, rate 21 gives tax 21.00 and total 121.00.
                     valImpuesto = Math.Round(neto * (iva / 100), 2, MidpointRounding.AwayFromZero)
-                    importe = neto + valImpuesto
                 End If
-                ' With the rate empty, importe stays 0, so the total is overwritten with 0.00.
+                ' With the rate empty the tax is 0, so the total is the net.
+                importe = neto + valImpuesto
                 txtImporte.Text = FormatNumber(importe, 2, TriState.False, TriState.False, TriState.False)
-            ElseIf txtImporte.Text.Length > 0 Then
-                If txtTipoImpuesto.Text.Length > 0 Then
-                    importe = txtImporte.Text
+            ElseIf IsNumeric(txtImporte.Text) Then
+                importe = txtImporte.Text
+                If IsNumeric(txtTipoImpuesto.Text) Then
                     iva = txtTipoImpuesto.Text
                     ' Tax is backed out of a gross total. Example: total 121, rate 21 gives 121 /
                     ' 1.21 * 0.21 = 21.00 and net 100.00.
                     valImpuesto = Math.Round((importe / (1 + (iva / 100))) * (iva / 100), 2, MidpointRounding.AwayFromZero)
-                    neto = importe - valImpuesto
                 End If
+                neto = importe - valImpuesto
                 txtNeto.Text = FormatNumber(neto, 2, TriState.False, TriState.False, TriState.False)
             End If
 
@@ -195,9 +195,9 @@ Partial Public Class frmAltaGastos
         lblRecargoEquivalencia.Text = ""
         txtTipoRecargoEquiv.Text = ""
         lblValorImpuesto.Text = ""
-        ' Clearing the rate reruns RecalculateAmounts, which writes 0.00 into the total and tax
-        ' label. Total and then net are cleared after it, so net's own recalculation finds no
-        ' total and both end up empty.
+        ' Clearing the rate reruns RecalculateAmounts, which writes the net into the total and 0.00
+        ' into the tax label. Total and then net are cleared after it, so net's own recalculation
+        ' finds no total and both end up empty.
         txtTipoImpuesto.Text = ""
         txtImporte.Text = ""
         txtNeto.Text = ""

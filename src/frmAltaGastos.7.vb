@@ -8,9 +8,9 @@ Partial Public Class frmAltaGastos
             _isDirty = True
             'inicializo Base e Importe. Los Impuestos estan puestos a 0 y se asignaran según los casos
             Dim Base As Double = 0 ' base seria el precio neto antes de añadirle los impuestos y RE
-            ' The zero defaults are written back as they stand. With the net filled in but no tax
-            ' rate, txtImporte becomes 0.00. The net always wins over the gross when both have
-            ' text.
+            ' Without a tax rate the tax is 0, so the net and the gross are the same amount. The net
+            ' always wins over the gross when both have text; text that is not a number counts as
+            ' empty.
             Dim Importe As Double = 0 'importe seria el precio con impuestos
             Dim PorcImpuestoValor As Double = 0 ' Porcentaje de Impuesto
             Dim ImporteImpuesto As Double = 0 ' cantidad en € que supone el impuesto de la base o del importe con impuesto
@@ -18,39 +18,38 @@ Partial Public Class frmAltaGastos
             Dim ImporteRecargo As Double = 0 ' cantidad en € que supone el Recargo de Equivalencia
             Dim ImporteTotal As Double = 0 ' importe con impuesto y Recargo de Equivalencia
             'cuando se modifica la Base, Impuesto, Importe
-            If txtNeto.Text.Length > 0 Then
+            If IsNumeric(txtNeto.Text) Then
                 'si la base ha cambiado se recalcula el IMPORTE
-                If txtTipoImpuesto.Text.Length > 0 Then
-                    'asigno los valores de texto a cada valor numerico que debe llevar
-                    Base = txtNeto.Text
-                    ' Text converts to Double using the current culture. Text that is not a number
-                    ' throws here.
+                'asigno los valores de texto a cada valor numerico que debe llevar
+                Base = txtNeto.Text
+                If IsNumeric(txtTipoImpuesto.Text) Then
+                    ' Text converts to Double using the current culture.
                     PorcImpuestoValor = txtTipoImpuesto.Text
                     'Importe del Impuesto
                     ImporteImpuesto = Math.Round(Base * (PorcImpuestoValor / 100), 2, MidpointRounding.AwayFromZero)
-                    ' For example, a net of 100 at 21% gives a tax of 21.00 and a gross of 121.
-                    Importe = Base + ImporteImpuesto
                 End If
+                ' For example, a net of 100 at 21% gives a tax of 21.00 and a gross of 121.
+                Importe = Base + ImporteImpuesto
                 ' marca el valor calculado en el TextBox
                 txtImporte.Text = FormatNumber(Importe, 2, TriState.True, TriState.UseDefault, TriState.True)
-            ElseIf txtImporte.Text.Length > 0 Then
+            ElseIf IsNumeric(txtImporte.Text) Then
                 'si el Importe ha cambiado se recalcula la BASE
-                If txtTipoImpuesto.Text.Length > 0 Then
-                    'asigno los valores de texto a cada valor numerico que debe llevar
-                    Importe = txtImporte.Text
+                'asigno los valores de texto a cada valor numerico que debe llevar
+                Importe = txtImporte.Text
+                If IsNumeric(txtTipoImpuesto.Text) Then
                     PorcImpuestoValor = txtTipoImpuesto.Text
                     ' This takes the tax back out of a gross that already includes it. For
                     ' example, 121 at 21% gives 121 / 1.21 * 0.21 = 21.00, so the net is 100.
                     ImporteImpuesto = Math.Round((Importe / (1 + (PorcImpuestoValor / 100))) * (PorcImpuestoValor / 100), 2, MidpointRounding.AwayFromZero)
-                    'Base
-                    Base = Importe - ImporteImpuesto
                 End If
+                'Base
+                Base = Importe - ImporteImpuesto
                 ' marca el valor calculado en el TextBox
                 txtNeto.Text = FormatNumber(Base, 2, TriState.True, TriState.UseDefault, TriState.True)
             End If
 
             ' recalculo el valor del Recargo Equivalencia: solo queda por llenar el valor del RE
-            If txtTipoRecargoEquiv.Text.Length > 0 Then
+            If IsNumeric(txtTipoRecargoEquiv.Text) Then
                 PorcRecargo = txtTipoRecargoEquiv.Text
                 'Recargo
                 ImporteRecargo = Math.Round(Base * (PorcRecargo / 100), 2, MidpointRounding.AwayFromZero)

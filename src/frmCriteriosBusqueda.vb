@@ -55,7 +55,7 @@ Public Class frmCriteriosBusqueda
     Private Sub tmrDesplazamiento_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDesplazamiento.Tick
         'En el evento tick del TIMER
         'miramos si ya hemos llegado al limite...
-        If Not Me.Left < _PosicionIzquierda Then
+        If Not Me.Left > _PosicionIzquierda Then
             'hemos llegado al limite... paramos el timer
             'para que no se siga ejecutando
             tmrDesplazamiento.Enabled = False
@@ -121,7 +121,7 @@ Public Class frmCriteriosBusqueda
         If textoBuscado.Length > 0 Then
             ' Single quotes are doubled so that a name such as O'Brien stays inside the LIKE
             ' literal.
-            query = query & " AND (nombre_proveedor LIKE '%" & textoBuscado.Replace("'", "''") & "%' )"
+            query = query & If(bd.idCliente > 0, " AND", " WHERE") & " (nombre_proveedor LIKE '%" & textoBuscado.Replace("'", "''") & "%' )"
         End If
 
         query = query & " ORDER BY nombre_proveedor"

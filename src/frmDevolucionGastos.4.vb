@@ -40,10 +40,11 @@ Partial Public Class frmDevolucionGastos
         Dim sClienteDevoluciones = ""
         ' The shop filter is added only inside the client filter, never by itself.
         If _database.idCliente > 0 Then
-            sClienteDevoluciones = String.Concat(New String() {sClienteDevoluciones, "cliente=", CStr(_database.idCliente), " and nombreCliente=(select (case when presSoloNombre='0' then rtrim(nombre)+' '+rtrim(ape1)+' '+rtrim(ape2) else rtrim(nombre) end) from clientes where codigo=", CStr(_database.idCliente)})
+            sClienteDevoluciones = String.Concat(New String() {sClienteDevoluciones, " and cliente=", CStr(_database.idCliente), " and nombreCliente=(select (case when presSoloNombre='0' then rtrim(nombre)+' '+rtrim(ape1)+' '+rtrim(ape2) else rtrim(nombre) end) from clientes where codigo=", CStr(_database.idCliente)})
             If _database.tienda > 0 Then
-                sClienteDevoluciones = String.Concat(New String() {sClienteDevoluciones, " and tienda=", CStr(_database.tienda), ")", CStr(_database.tienda)})
+                sClienteDevoluciones = String.Concat(New String() {sClienteDevoluciones, " and tienda=", CStr(_database.tienda)})
             End If
+            sClienteDevoluciones &= ")"
         End If
         'Cargamos el grid de gastos
         Dim sSelect = My.Resources.Resources.msgDevolucionGastos_ConsultaGastos
@@ -94,11 +95,11 @@ Partial Public Class frmDevolucionGastos
 
 
             ' Deferred rows treat total as tax-inclusive. If total is 121 and PorcentajeCuota
-            ' gives 0.21, colImporte = 121 - 25.41 = 95.59 and colBaseImp = 121 - 95.59 = 25.41.
+            ' gives 0.21, colImporte = 121 - 121 / 1.21 = 21 and colBaseImp = 121 - 21 = 100.
             If oRow.Cells("tipoGasto").Value = "Diferido" Then
                 'Suponemos que el gasto se compró hoy
                 oRow.Cells("colImporte").Value = oRow.Cells("total").Value - oRow.Cells("total").Value _
-                            * PorcentajeCuota(oRow.Cells("colPorcImpuesto").Value, Now.Date)
+                            / (1 + PorcentajeCuota(oRow.Cells("colPorcImpuesto").Value, Now.Date))
                 oRow.Cells("colBaseImp").Value = oRow.Cells("total").Value - oRow.Cells("colImporte").Value
                 ' A surcharge already above zero is kept. Otherwise it is worked out from total at
                 ' today's rate.
@@ -143,7 +144,7 @@ Partial Public Class frmDevolucionGastos
                     " from gastos " & sCriterios
         ' The totals repeat the client and shop filter without the name subquery.
         If _database.idCliente > 0 Then
-            sSelect = sSelect & "cliente=" & CStr(_database.idCliente)
+            sSelect = sSelect & " and cliente=" & CStr(_database.idCliente)
             If _database.tienda > 0 Then
                 sSelect = sSelect & " and tienda=" & CStr(_database.tienda)
             End If
@@ -165,7 +166,7 @@ Partial Public Class frmDevolucionGastos
                   ",sum(total) as total" &
                   " from gastos " & sCriterios
         If _database.idCliente > 0 Then
-            sSelect = sSelect & "cliente=" & CStr(_database.idCliente)
+            sSelect = sSelect & " and cliente=" & CStr(_database.idCliente)
             If _database.tienda > 0 Then
                 sSelect = sSelect & " and tienda=" & CStr(_database.tienda)
             End If

@@ -34,7 +34,7 @@ Partial Public Class frmDevolucionGastos
                 Dim codigo As Long = AppHelpers.UpsertLocalRecord(_database)
                 Dim baseImp, impGrid1, impGrid2, prc_Imp1, prc_Imp2, imp1, imp2, imp1S As Double
                 baseImp = txtPago.Text
-                impGrid1 = CDbl(gridImpuesto.CurrentRow.Cells("Campo_Imp1").Value)
+                impGrid1 = CDbl(gridImpuesto.CurrentRow.Cells("TipoImpuesto").Value)
                 impGrid2 = CDbl(gridImpuesto.CurrentRow.Cells("Campo_Imp2").Value)
 
                 prc_Imp1 = impGrid1 / 100
@@ -50,7 +50,7 @@ Partial Public Class frmDevolucionGastos
                 campos &= "id_Concepto," & IIf(IsDBNull(doc_dr("id_Concepto")) = True, "", doc_dr("id_Concepto")) & ","
                 campos &= "Concepto," & IIf(IsDBNull(doc_dr("Concepto")) = True, "", doc_dr("Concepto")) & ","
                 campos &= "Impuestos," & 1 & ","
-                campos &= "Base_Imponible," & -baseImp & ","
+                campos &= "Base_Imponible," & -imp1 & ","
                 campos &= "Impuesto1," & -imp2 & ","
                 campos &= "Prc_Impuesto1," & impGrid1 & ","
                 campos &= "Fecha_ped," & dtpFecha.Value.ToString(_dateFormat) & ","
@@ -120,6 +120,7 @@ Partial Public Class frmDevolucionGastos
                 _database.Insert_BD_Local("caja", campos, "")
             End If
         End If
+        doc_dr.Close()
     End Sub
 
 End Class

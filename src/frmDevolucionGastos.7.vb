@@ -163,7 +163,7 @@ Partial Public Class frmDevolucionGastos
 
         ' The image path is relative to the application's startup folder. An empty path shows a
         ' message instead of opening a file.
-        Dim path As String = gridGastos.Rows(_selectedRowIndex).Cells("imagen").Value
+        Dim path As String = Convert.ToString(gridGastos.Rows(_selectedRowIndex).Cells("imagen").Value)
         If path.Length > 0 Then
             If System.IO.File.Exists(Application.StartupPath & "\" & path) Then
                 ' Opens the file with the program the system associates with its type.

@@ -142,7 +142,7 @@ Partial Public Class frmDevolucionGastos
 
             fila.Cells("PBase").Value = IIf(IsDBNull(dtr.Item("PBase")), "", dtr.Item("PBase"))
 
-            fila.Cells("Base").Value = IIf(IsDBNull(dtr.Item("TipoImpuesto")), "", dtr.Item("TipoImpuesto"))
+            fila.Cells("Base").Value = IIf(IsDBNull(dtr.Item("BaseIvaIncluido")), 0, dtr.Item("BaseIvaIncluido")) - IIf(IsDBNull(dtr.Item("ImporteIva")), 0, dtr.Item("ImporteIva"))
             ' Nulls count as 0, so BaseIvaIncluido 121, ImporteIva 21 and BaseIRPF 0 give a base
             ' of 100.
             fila.Cells("BaseIva").Value = IIf(IsDBNull(dtr.Item("BaseIvaIncluido")), 0, dtr.Item("BaseIvaIncluido")) - IIf(IsDBNull(dtr.Item("ImporteIva")), 0, dtr.Item("ImporteIva")) - IIf(IsDBNull(dtr.Item("BaseIRPF")), 0, dtr.Item("BaseIRPF"))

@@ -78,12 +78,12 @@ Partial Public Class frmDevolucionGastos
             'Insert en la tabla de Facturas de Compra
             SqlCosteGastos &= StringTable.msg(28426)
 
-            SqlCosteGastos &= StringTable.msg(4357) & tblRegistro.Item(StringTable.msg(6390)) & StringTable.msg(4068)
-            SqlCosteGastos &= StringTable.msg(4488) & tblRegistro.Item(StringTable.msg(1054)) & StringTable.msg(4068)
+            SqlCosteGastos &= StringTable.msg(4357) & tblRegistro.Item(StringTable.msg(6390)).ToString.Replace("'", "''") & StringTable.msg(4068)
+            SqlCosteGastos &= StringTable.msg(4488) & tblRegistro.Item(StringTable.msg(1054)).ToString.Replace("'", "''") & StringTable.msg(4068)
             SqlCosteGastos &= StringTable.msg(28449)
             SqlCosteGastos &= StringTable.msg(4515)
-            ' A null value is written as 0.
-            SqlCosteGastos &= StringTable.msg(28470) & IIf(IsDBNull(tblRegistro.Item(StringTable.msg(28489))), 0, tblRegistro.Item(StringTable.msg(28489))) & StringTable.msg(4068)
+            ' A null value is written as 0, and a number always with a decimal point.
+            SqlCosteGastos &= StringTable.msg(28470) & Convert.ToString(IIf(IsDBNull(tblRegistro.Item(StringTable.msg(28489))), 0, tblRegistro.Item(StringTable.msg(28489))), Globalization.CultureInfo.InvariantCulture) & StringTable.msg(4068)
             SqlCosteGastos &= StringTable.msg(28506)
             SqlCosteGastos &= StringTable.msg(28533) & AppHelpers.ResourceText & StringTable.msg(4068)
             SqlCosteGastos &= StringTable.msg(4571)
@@ -159,8 +159,8 @@ Partial Public Class frmDevolucionGastos
         SQL &= StringTable.msg(4047) & IDMovimiento & StringTable.msg(4068)
         ' Single quotes are doubled so the concept stays inside its SQL literal.
         SQL &= StringTable.msg(4071) & Replace(Concepto, "'", "''") & StringTable.msg(4068)
-        ' Importe is turned into text with the current culture's number format.
-        SQL &= StringTable.msg(4090) & Importe & StringTable.msg(4068)
+        ' Importe is written with a decimal point whatever the culture.
+        SQL &= StringTable.msg(4090) & Importe.ToString(Globalization.CultureInfo.InvariantCulture) & StringTable.msg(4068)
 
         'Insert en la tabla de registros entradaSalida
         SQL &= StringTable.msg(29158)

@@ -766,7 +766,7 @@ Partial Class frmDevolucionGastos
         Me.gridGastos.Columns("fechaOrden").Visible = False
         Me.gridGastos.Columns("pendiente").HeaderText = "Pendiente"
         Me.numgasto_det.Name = "Base"
-        Me.numgasto_det.HeaderText = "Tipo"
+        Me.numgasto_det.HeaderText = "Base imp."
         Me.numgasto_det.Visible = False
         Me.NumDoc.Name = "PBase"
         Me.NumDoc.HeaderText = "% Base"
@@ -789,9 +789,7 @@ Partial Class frmDevolucionGastos
         Me.indice_det.Name = "ImportePagado"
         Me.indice_det.HeaderText = "Pagado"
         Me.gridImpuesto.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.numgasto_det, Me.NumDoc, Me.Concepto_det, Me.Fecha_det, Me.baseImp, Me.tipoImp, Me.cuotaImp, Me.RecEquivImp, Me.TipoRecEquivImp, Me.TotalImpuesto, Me.indice_det})
-        Me.gridImpuesto.Columns.Add("Campo_Imp1", "% Imp. 1")
         Me.gridImpuesto.Columns.Add("Campo_Imp2", "% Imp. 2")
-        Me.gridImpuesto.Columns("Campo_Imp1").Visible = False
         Me.gridImpuesto.Columns("Campo_Imp2").Visible = False
         Me.Eliminar.Name = "Eliminar"
         Me.Eliminar.HeaderText = "Eliminar"

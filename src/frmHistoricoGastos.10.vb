@@ -13,9 +13,9 @@ Partial Public Class frmHistoricoGastos
         Dim fila As DataGridViewRow
         For Each fila In gridGastos.Rows
             If fila.DefaultCellStyle.BackColor = Panel11.BackColor Then
-                ' The current cell is moved to the first row before visibility changes, because
-                ' the grid will not hide the row that holds the current cell.
-                gridGastos.CurrentCell = gridGastos.Rows(0).Cells(0)
+                ' The current cell is cleared before visibility changes, because the grid will not
+                ' hide the row that holds the current cell, nor put the current cell on a hidden row.
+                gridGastos.CurrentCell = Nothing
                 LiberarPosicion(fila)
                 fila.Visible = chkPedido.Checked
             End If
@@ -30,7 +30,7 @@ Partial Public Class frmHistoricoGastos
         For Each fila In gridGastos.Rows
             ' Previsto rows are recognised only by their back colour matching Panel8.
             If fila.DefaultCellStyle.BackColor = Panel8.BackColor Then
-                gridGastos.CurrentCell = gridGastos.Rows(0).Cells(0)
+                gridGastos.CurrentCell = Nothing
                 LiberarPosicion(fila)
                 fila.Visible = chkPrevisto.Checked
             End If
@@ -55,7 +55,7 @@ Partial Public Class frmHistoricoGastos
                 builmp2 = CDbl(builmp2 + fila.Cells("gastoSinIva").Value)
                 builmp = CDbl(builmp + fila.Cells("gastoImporteConIva").Value)
                 bTotal = CDbl(bTotal + fila.Cells("Total").Value)
-                builmp3 = CDbl(builmp3 + fila.Cells("gastoPagado").Value)
+                builmp3 = CDbl(builmp3 + IIf(IsDBNull(fila.Cells("Pagado").Value), ZERO, fila.Cells("Pagado").Value))
 
             End If
         Next
@@ -65,7 +65,7 @@ Partial Public Class frmHistoricoGastos
         txtTotalNeto.Text = FormatNumber(builmp2, _decimalDigits, TriState.True, TriState.True, TriState.True)
         txtTotalImpuesto.Text = FormatNumber(builmp, _decimalDigits, TriState.True, TriState.True, TriState.True)
         txtTotal.Text = FormatNumber(bTotal, _decimalDigits, TriState.True, TriState.True, TriState.True)
-        ' Pending is the visible total minus the summed gastoPagado column, e.g. a total of 121.00
+        ' Pending is the visible total minus the summed Pagado amounts, e.g. a total of 121.00
         ' with 100.00 paid shows 21.00.
         txtTotalPendiente.Text = FormatNumber(bTotal - builmp3, _decimalDigits, TriState.True, TriState.True, TriState.True)
     End Sub

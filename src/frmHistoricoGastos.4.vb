@@ -67,7 +67,7 @@ Partial Public Class frmHistoricoGastos
         For Each row As DataGridViewRow In gridGastos.Rows
             Dim empleado As Integer = 0
 
-            If IsNothing(row.Cells("Empleado").Value) = False Then
+            If IsNothing(row.Cells("Empleado").Value) = False AndAlso IsDBNull(row.Cells("Empleado").Value) = False Then
                 empleado = CInt(row.Cells("Empleado").Value)
 
             End If
@@ -105,7 +105,7 @@ Partial Public Class frmHistoricoGastos
                 row.Cells("TipoGasto").Value = "OTROS GASTOS"
             End If
             If IsDBNull(row.Cells("Pagado").Value) = False Then
-                If row.Cells("vencimiento").Value > Date.Now Then
+                If row.Cells("vencimiento").Value < Date.Now Then
                     row.Cells("estado").Value = "VENCIDO"
                     row.Cells("PagadoStr").Value = Utilidades.UsoGeneral.DiasDesdeFecha(row.Cells("vencimiento").Value)
 
@@ -166,6 +166,7 @@ Partial Public Class frmHistoricoGastos
 
         End If
 
+        reader.Close()
         query1 = "SELECT sum(t1.importe) FROM gastosVar as t1" & where
 
         If (_database.idCliente > 0) Then

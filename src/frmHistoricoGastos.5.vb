@@ -50,7 +50,7 @@ Partial Public Class frmHistoricoGastos
                                        My.Resources.Frases.nulo, gridGastos.Rows(_currentRow).Cells(NomProveedor.Name).Value)
 
             Dim idProveedorSeleccionado As Integer = -1
-            If IsNothing(gridGastos.Rows(_currentRow).Cells(IdProveedor).Value) Then idProveedorSeleccionado = gridGastos.Rows(_currentRow).Cells(IdProveedor).Value
+            If Not IsNothing(gridGastos.Rows(_currentRow).Cells(IdProveedor).Value) Then idProveedorSeleccionado = gridGastos.Rows(_currentRow).Cells(IdProveedor).Value
             If idProveedorSeleccionado = 0 Then
                 lblNomProveedor.Text = ""
             End If
@@ -101,6 +101,7 @@ Partial Public Class frmHistoricoGastos
         If (dtr.Read()) Then
             pagado = IIf(IsDBNull(dtr.Item("Pagado")), 0, dtr.Item("Pagado"))
         End If
+        dtr.Close()
 
         Return pagado
     End Function
@@ -123,8 +124,7 @@ Partial Public Class frmHistoricoGastos
 
         ' se inserta un registro de gastos pagados
         If _autoRefresh Then
-            Insertar_en_SolicitudMOD(gridGastos.Rows(_currentRow).Cells(Numero_gasto).Value, lblconcepto.Text, txtPago.Text)
-            cantidadPagar = txtPago.Text
+            Insertar_en_SolicitudMOD(gridGastos.Rows(_currentRow).Cells(Numero_gasto).Value, lblconcepto.Text, cantidadPagar)
         End If
 
         Dim cadenaInsert As String = Cons_gastosPagados_BD_Local_Insert & _currentExpenseId & separadorBD_Local
@@ -260,7 +260,7 @@ Partial Public Class frmHistoricoGastos
 
             SaveExpenseTaxes()
 
-            If lblNomFPago.Tag > cero And txtPago.Text > 0 Then
+            If lblNomFPago.Tag > cero And (IsNumeric(txtPago.Text) AndAlso txtPago.Text > 0) Then
 
                 RegisterPayment()
 

@@ -104,7 +104,7 @@ Partial Public Class frmHistoricoGastos
     ''' warns if the file is in neither, or if no file name is stored.
     ''' </summary>
     Private Sub OpenDocumentoAdjunto(sender As Object, e As EventArgs) Handles cmdVerFactura.Click, btnVerFotoGasto.Click
-        Dim Str1 As String = gridGastos.Rows(_currentRow).Cells(cnguia).Value
+        Dim Str1 As String = Convert.ToString(gridGastos.Rows(_currentRow).Cells(cnguia).Value)
         If Str1.Length > 0 Then
             Dim AbrirAplicacionDefecto As Boolean = True
 

@@ -87,13 +87,13 @@ Partial Public Class frmHistoricoGastos
         Next
         gr.DataSource = tablaCaptura
 
+        ' The payments are reloaded only when SaveLocalRecord wrote a row, or the same state would repeat
         If If(gr.Rows.Count = 0, EmbeddedDataReader.ReadInt32(26832), If(gr.Rows(EmbeddedDataReader.ReadInt32(26812)).Cells(StringTable.GetString(13065)).Value.ToString.Length = EmbeddedDataReader.ReadInt32(26816) And gr.Rows(EmbeddedDataReader.ReadInt32(26820)).Cells(StringTable.GetString(13142)).Value.ToString <> StringTable.GetString(6584), 1, 0)) <> 0 Then
-            SaveLocalRecord(tsCon, idGasto)
-            LoadPayments(tsCon, idGasto, gr)
+            If SaveLocalRecord(tsCon, idGasto) Then LoadPayments(tsCon, idGasto, gr)
         End If
     End Sub
 
-    Private Sub SaveLocalRecord(ByVal tsCon As ConexionBD.ConexionBD, ByVal idGasto As Long)
+    Private Function SaveLocalRecord(ByVal tsCon As ConexionBD.ConexionBD, ByVal idGasto As Long) As Boolean
 
         Dim SQLNuevo As String = StringTable.GetString(28296) & idGasto
 
@@ -101,17 +101,19 @@ Partial Public Class frmHistoricoGastos
         If tr.Read Then
             Dim takeSQL As String = StringTable.GetString(4370) & idGasto & StringTable.GetString(4068)
             takeSQL &= StringTable.GetString(28426)
-            takeSQL = takeSQL & StringTable.GetString(4357) & tr.Item(StringTable.GetString(6390)) & StringTable.GetString(4068)
-            takeSQL = takeSQL & StringTable.GetString(4488) & tr.Item(StringTable.GetString(1054)) & StringTable.GetString(4068)
+            takeSQL = takeSQL & StringTable.GetString(4357) & tr.Item(StringTable.GetString(6390)).ToString.Replace("'", "''") & StringTable.GetString(4068)
+            takeSQL = takeSQL & StringTable.GetString(4488) & tr.Item(StringTable.GetString(1054)).ToString.Replace("'", "''") & StringTable.GetString(4068)
             takeSQL &= StringTable.GetString(28449)
             takeSQL &= StringTable.GetString(4515)
-            takeSQL = takeSQL & StringTable.GetString(28470) & IIf(IsDBNull(tr.Item(StringTable.GetString(28489))), EmbeddedDataReader.ReadInt32(26836), tr.Item(StringTable.GetString(28489))) & StringTable.GetString(4068)
+            takeSQL = takeSQL & StringTable.GetString(28470) & Convert.ToString(IIf(IsDBNull(tr.Item(StringTable.GetString(28489))), EmbeddedDataReader.ReadInt32(26836), tr.Item(StringTable.GetString(28489))), Globalization.CultureInfo.InvariantCulture) & StringTable.GetString(4068)
             takeSQL &= StringTable.GetString(28506)
             takeSQL = takeSQL & StringTable.GetString(28533) & AppHelpers.ResourceText & StringTable.GetString(4068)
             takeSQL &= StringTable.GetString(4571)
             Dim newID As Integer = tsCon.Insert_BD_Local(StringTable.GetString(28552), takeSQL, "")
+            Return newID > 0
         End If
-    End Sub
+        Return False
+    End Function
 
     Friend Function GetBalance(ByVal tsCon As ConexionBD.ConexionBD, ByVal idGasto As Long, ByVal idVenta As Long) As Double
 

@@ -43,8 +43,8 @@ Partial Public Class frmHistoricoGastos
                 base = txtImporteMod.Text / (1 + (porcentaje / 100))
                 impuesto = txtImporteMod.Text - base
             End If
-            gridImpuesto.CurrentRow.Cells("base2").Value = impuesto
-            gridImpuesto.CurrentRow.Cells("impuesto").Value = base
+            gridImpuesto.CurrentRow.Cells("base2").Value = base
+            gridImpuesto.CurrentRow.Cells("impuesto").Value = impuesto
             ' Only the selected tax row takes the new amount. The other rows keep their values,
             ' and all rows count toward the totals below.
             gridImpuesto.CurrentRow.Cells("importetipo2").Value = CDbl(txtImporteMod.Text)
@@ -95,7 +95,7 @@ Partial Public Class frmHistoricoGastos
             sql &= "importe = '" & txtImporteMod.Text.Replace("'", "''") & "', "
             sql &= "fecha = '" & dtpFechaGasto.Value & "', "
             sql &= "fechapago = '" & dtpFechaPago.Value & "', "
-            sql &= "ibase = '" & impuesto & "', "
+            sql &= "ibase = '" & base & "', "
             If _attachmentFileName.Length > 0 Then
                 sql &= "factura = '" & _attachmentFileName.Replace("'", "''") & "', "
             End If
@@ -141,9 +141,9 @@ Partial Public Class frmHistoricoGastos
     End Sub
 
     Private Sub DeletePaymentOnConfirm(sender As Object, e As DataGridViewCellEventArgs) Handles gridHistPagos.CellClick
-        ' Only clicks in the "borrar" column act. "No" and "Cancel" both leave the payment in
+        ' Only clicks on a row of the "borrar" column act. "No" and "Cancel" both leave the payment in
         ' place.
-        If e.ColumnIndex = gridHistPagos.Columns("borrar").Index Then
+        If e.ColumnIndex = gridHistPagos.Columns("borrar").Index AndAlso e.RowIndex > -1 Then
             Dim result As MsgBoxResult = MsgBox("¿ Está usted seguro de que desea eliminar el pago " & gridHistPagos.Rows(e.RowIndex).Cells("identificador_oculto").Value & "?", vbYesNoCancel, "Borrar Pago")
 
             If result = MsgBoxResult.Yes Then

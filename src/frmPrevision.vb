@@ -187,8 +187,8 @@ Public Class frmPrevision
             fechaInicio = CDate(dr(TextoModulo(6390)))
             bucle = ReadInt32(31820)
             fechaBucle = CDate(dr(TextoModulo(6390)))
-            If fechaInicio > dtpDesde.Value Then
-                bucle = DateDiff(CType(ReadInt32(31832), DateInterval), dtpDesde.Value, CDate(dr(TextoModulo(6390))), CType(ReadInt32(31836), FirstDayOfWeek), CType(ReadInt32(31840), FirstWeekOfYear)) / intervalos
+            If fechaInicio < dtpDesde.Value Then
+                bucle = DateDiff(CType(ReadInt32(31832), DateInterval), CDate(dr(TextoModulo(6390))), dtpDesde.Value, CType(ReadInt32(31836), FirstDayOfWeek), CType(ReadInt32(31840), FirstWeekOfYear)) / intervalos
                 fechaBucle = fechaInicio.AddDays(bucle * intervalos)
             End If
             fechahasta1 = dtpHasta.Value
@@ -257,7 +257,7 @@ Public Class frmPrevision
 
         ' Sorting happens after all rows are added, since occurrences of different expenses are
         ' added out of date order.
-        gridGastos.Sort(gridGastos.Columns(TextoModulo(6390)), CType(ReadInt32(31892), System.ComponentModel.ListSortDirection))
+        gridGastos.Sort(gridGastos.Columns(TextoModulo(871)), CType(ReadInt32(31892), System.ComponentModel.ListSortDirection))
         txtTotal.Text = FormatNumber(total, DecimalesCantidad, CType(ReadInt32(31896), TriState), CType(ReadInt32(31900), TriState), CType(ReadInt32(31904), TriState))
     End Sub
 
@@ -321,9 +321,10 @@ Public Class frmPrevision
                 ' The tax amount is gross minus net. For example, 121 and 100 give 21.
                 gastoImpuesto = gastoNeto - CDbl(f.txtNeto.Text)
                 porcentajeImpuesto = CDbl(f.txtTipoImpuesto.Text)
-                Dim camposActualizar As String = TextoModulo(4090) & gastoNeto & TextoModulo(4068)
-                camposActualizar &= TextoModulo(36257) & porcentajeImpuesto & TextoModulo(4068)
-                camposActualizar &= TextoModulo(36286) & gastoImpuesto & TextoModulo(4068)
+                ' The amounts are written with a decimal point whatever the culture.
+                Dim camposActualizar As String = TextoModulo(4090) & gastoNeto.ToString(Globalization.CultureInfo.InvariantCulture) & TextoModulo(4068)
+                camposActualizar &= TextoModulo(36257) & porcentajeImpuesto.ToString(Globalization.CultureInfo.InvariantCulture) & TextoModulo(4068)
+                camposActualizar &= TextoModulo(36286) & gastoImpuesto.ToString(Globalization.CultureInfo.InvariantCulture) & TextoModulo(4068)
                 bd.Update_BD_Local(TextoModulo(4389), camposActualizar, TextoModulo(29791) & idDocumento)
                 ' The list is reloaded so the grid and total show the new amount.
                 cmdAceptar_Click(cmdAceptar, Nothing)

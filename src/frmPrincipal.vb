@@ -37,7 +37,7 @@ Public Class frmPrincipal
 
         bd = ConexionBD.ConexionBD.AbrirConexion() 'Abrimos conexión BBDD
         AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado(CStr(333), "")
-        ut = New Utilidades1(bd.conexion, "333", "PsW0Rdus3r", "", Application.StartupPath)
+        ut = New Utilidades1(bd.conexion, "333", Configuration.ConfigurationManager.AppSettings("ClaveUsuario"), "", Application.StartupPath)
         AppHelpers.ResourceText = ut.terminal
 
         InitializeComponent()
@@ -145,9 +145,9 @@ Public Class frmPrincipal
             PictureBox4.Visible = True
         ElseIf nombreBD = "EVSAREN" = True Then
             Label10.Text = "GESTION ALIMENTOS"
-        ElseIf nombreBD = "ElleDor" = True Then
+        ElseIf nombreBD = "ELLEDOR" = True Then
             Label9.Text = "FOTOCOPIAS"
-        ElseIf nombreBD = "ElviTra" = True Then
+        ElseIf nombreBD = "ELVITRA" = True Then
             Label10.Text = "PINCHO DEL TORTILLA"
         End If
 

@@ -18,7 +18,8 @@ Namespace ConexionBD
         Public ReadOnly Property ConsultaGasMasGastos As String
             Get
                 ' Columns named as frmHistoricoGastos reads them; the changes saved from its panel
-                ' (tblgastos) and the payments (grgastoscargos) are joined to each expense.
+                ' (tblgastos) and the payments (grgastoscargos) are joined to each expense. Pagado is
+                ' the amount paid, gastoPagado the expense's paid flag.
                 Return "SELECT t1.id AS numGasto, t1.id AS Numero, COALESCE(g.fecha, t1.fecha) AS fecha, " &
                     "p.nombre_proveedor AS nomProveedor, COALESCE(NULLIF(NULLIF(g.idproveedor, ''), 0), t1.codProveedor, 0) AS codProveedor, " &
                     "COALESCE(g.concepto, t1.concepto, '') AS Concepto, " &
@@ -26,14 +27,14 @@ Namespace ConexionBD
                     "(SELECT f.nombre FROM grgastoscargos c JOIN formasPago f ON f.idFPago = c.idFormaPago WHERE c.idgasto = t1.id ORDER BY c.idpago DESC LIMIT 1) AS nomFPago, COALESCE(g.fechapago, t1.fechaVto) AS FechaEstimadaPago, " &
                     "CASE WHEN t1.esfijo THEN 'FIJO' ELSE 'VARIABLE' END AS Tipo, COALESCE(t1.Neto, 0.0) AS Neto, " &
                     "COALESCE(t1.Impuesto1, 0.0) + COALESCE(t1.Impuesto2, 0.0) AS Impuesto, COALESCE(t1.Impuesto2, 0.0) AS RecargoEquiv, " &
-                    "COALESCE(g.importe, t1.importe, 0.0) AS importe, pg.pagado AS Pagado, COALESCE(g.factura, '') AS nomArchivo, " &
-                    "COALESCE(t1.codEmpleado, 0) AS Empleado, 0 AS esBanco, COALESCE(t1.cliente, '') AS Cliente, " &
+                    "COALESCE(g.importe, t1.importe, 0.0) AS importe, pg.pagado AS Pagado, g.factura AS nomArchivo, " &
+                    "t1.codEmpleado AS Empleado, 0 AS esBanco, COALESCE(t1.cliente, '') AS Cliente, " &
                     "COALESCE(t1.idLitGasto, 0) AS IdLitGasto, p.nombre_proveedor AS Proveedor, COALESCE(t1.tipoGasto, '') AS TipoGasto, " &
                     "'' AS PagadoStr, COALESCE(t1.fechaVto, g.fechapago, g.fecha, t1.fecha) AS vencimiento, COALESCE(t1.fechaVto, '') AS Vencimientos, " &
                     "COALESCE(t1.baseImponible, 0.0) AS baseNeto, COALESCE(t1.Impuesto1, 0.0) AS Base1, " &
                     "COALESCE(g.importe, t1.importe, 0.0) AS ImporteGasto, COALESCE(t1.baseImponible, 0.0) AS gastoSinIva, " &
                     "COALESCE(g.importe, t1.importe, 0.0) AS gastoImporteConIva, COALESCE(g.importe, t1.importe, 0.0) AS Total, " &
-                    "COALESCE(pg.pagado, 0.0) AS gastoPagado, COALESCE(g.concepto, t1.concepto, '') AS gastoConcepto, " &
+                    "COALESCE(t1.pagado, 0) AS gastoPagado, COALESCE(g.concepto, t1.concepto, '') AS gastoConcepto, " &
                     "p.nombre_proveedor AS lblProveedor, t1.cliente AS Pedido, t1.id AS LineaGasto, COALESCE(t1.codTipoImpuesto, 0) AS TipoImpuesto, " &
                     "COALESCE((SELECT f.nombre FROM grgastoscargos c JOIN formasPago f ON f.idFPago = c.idFormaPago WHERE c.idgasto = t1.id ORDER BY c.idpago DESC LIMIT 1), '') AS gastoFormaPago, t1.codTipoImpuesto AS gastoTipoImpuesto, COALESCE(t1.origen, '') AS origen " &
                     "FROM gastosVar t1 LEFT JOIN tblgastos g ON g.idgasto = t1.id " &

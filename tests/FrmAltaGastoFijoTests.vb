@@ -70,6 +70,16 @@ Public Class FrmAltaGastoFijoTests
         Assert.Equal("22", f.txtTipoImpuesto.Text)
     End Sub
 
+    'Con cliente, el tipo es el de los gastos fijos de su cliente
+    <Fact>
+    Public Sub ConClienteElTipoEsElDeSuCliente()
+        Dim f = Abrir(Sub()
+                          bd.idCliente = 1
+                          bd.Insert_BD_Local("GastoFijo", "IVA=4,idcliente=1,", "")
+                      End Sub)
+        Assert.Equal("4", f.txtTipoImpuesto.Text)
+    End Sub
+
     <Fact>
     Public Sub ElProveedorSeEligeEnElPanelEnBuscarOSeDaDeAltaYLaBusquedaFiltraElPanel()
         Dim f = Abrir()

@@ -131,6 +131,25 @@ Public Class FrmAltaGastosTests
         Next
     End Sub
 
+    'Sin tipo el recargo va sobre el importe escrito, que queda como neto y bruto; un tipo sin cifra
+    '(solo el separador) cuenta como vacío y no para los cálculos siguientes
+    <Fact>
+    Public Sub SinTipoElRecargoVaSobreElImporteYUnTipoSinCifraNoParaLosCalculos()
+        f.txtTipoImpuesto.Text = ""
+        f.txtNeto.Text = "100"
+        f.txtTipoRecargoEquiv.Text = "5"
+        Assert.Equal({"100", "105.00", "5.00"}, {f.txtNeto.Text, f.txtImporte.Text, f.lblRecargoEquivalencia.Text})
+        f.txtImporte.Text = ""
+        f.txtNeto.Text = ""
+        f.txtImporte.Text = "200"
+        f.txtTipoRecargoEquiv.Text = "."
+        f.txtTipoRecargoEquiv.Text = "5"
+        Assert.Equal({"200.00", "210.00"}, {f.txtNeto.Text, f.txtImporte.Text})
+        f.txtTipoImpuesto.Text = "."
+        f.txtTipoImpuesto.Text = "10"
+        Assert.Equal(20.0, CDbl(f.lblValorImpuesto.Text))
+    End Sub
+
     'Reglas del cálculo: la cuota se redondea alejándose de cero, con neto y bruto escritos manda el
     'neto, y un tipo nuevo deja sin recargo
     <Fact>

@@ -70,14 +70,28 @@ Public Class FrmDevolucionGastosTests
         'Vencimiento futuro: el movimiento de caja de su forma de pago
         Assert.Equal(Fecha(Today.AddYears(1)), Fila(f, 2).Cells("FechaPago").Value)
         Assert.Equal("Recibo en efectivo", Fila(f, 2).Cells("colVencimiento").Value)
-        'Sin diferir: base 50 + cuota al 21 % (10,5) + recargo
+        'Sin diferir: base 50 + cuota al 21 % (10,5) + recargo; diferido: el total lleva el 21 %
         Assert.Equal(60.5, CDbl(Fila(f, 3).Cells("colImporte").Value))
+        Assert.Equal(200 / 1.21, CDbl(Fila(f, 2).Cells("colBaseImp").Value), 6)
         Assert.Equal(-121.0, CDbl(Fila(f, 6).Cells("importe").Value))
         'Totales: el impuesto suma el recargo; el pendiente es el total menos la deuda (lo pagado)
         Assert.Equal(360.0, CDbl(f.txtTotal.Text))
         Assert.Equal(80.0, CDbl(f.txtTotalImpuesto.Text))
         Assert.Equal(435.0, CDbl(f.txtTotalNeto.Text))
         Assert.Equal(100.0, CDbl(f.txtTotalPendiente.Text))
+    End Sub
+
+    'Con cliente y tienda solo salen y suman los gastos de ese cliente
+    <Fact>
+    Public Sub ConClienteYTiendaListaSoloLosGastosDeSuCliente()
+        Dim f = Abrir(Sub()
+                          bd.idCliente = 7
+                          bd.tienda = 2
+                          bd.Insert_BD_Local("clientes", "codigo=7,presSoloNombre=1,nombre=Ana,tienda=2,", "")
+                          bd.Update_BD_Local("gastos", "cliente = 7, nombreCliente = 'Ana', tienda = 2, ", "id IN (1, 3)")
+                      End Sub)
+        Assert.Equal({1L, 3L}, f.gridGastos.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CLng(r.Cells("numGasto").Value)).ToArray())
+        Assert.Equal(150.0, CDbl(f.txtTotal.Text))
     End Sub
 
     <Fact>
@@ -110,7 +124,7 @@ Public Class FrmDevolucionGastosTests
         Assert.Equal({"Efectivo", "Tarjeta"}, f.PanelFPago.Controls.OfType(Of PanelTactil.ObjetoPanel)().Select(Function(b) b.TextoBoton).ToArray())
         Assert.Equal({100.0, 50.0}, f.gridHistPagos.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells("ImportePago").Value)).ToArray())
         Assert.Equal(1, f.gridImpuesto.Rows.Count)
-        Assert.Equal(200.0, CDbl(f.gridImpuesto.Rows(0).Cells("BaseIva").Value))
+        Assert.Equal({200.0, 200.0}, {CDbl(f.gridImpuesto.Rows(0).Cells("BaseIva").Value), CDbl(f.gridImpuesto.Rows(0).Cells("Base").Value)})
         'La línea pulsada da el importe a pagar; el botón de la forma de pago la elige
         PulsarCelda(f.gridImpuesto, f.gridImpuesto.Columns("TotalIva").Index, 0)
         Assert.Equal({"242", "242"}, {f.lblPendientePago.Text, f.txtPago.Text})
@@ -133,6 +147,9 @@ Public Class FrmDevolucionGastosTests
         f.txtPago.Text = "121"
         f.cmdGuardarPago.PerformClick()
         Assert.Equal({7, 1, 1}, {Filas("gastos"), Filas("gastosimp"), Filas("caja")})
+        'Los 121 devueltos al 21 % de la línea: base 100 y cuota 21
+        Dim impuestos = bd.ConsultaBD_DataTable("SELECT Base_Imponible, Impuesto1, Prc_Impuesto1 FROM gastosimp").Rows(0)
+        Assert.Equal({-100.0, -21.0, 21.0}, {CDbl(impuestos(0)), CDbl(impuestos(1)), CDbl(impuestos(2))})
         Assert.Equal(1, bd.ConsultaBD_DataTable("SELECT 1 FROM gastos WHERE Campo_Devolucion=1 AND Nombre_foto='factura2.png'").Rows.Count)
     End Sub
 

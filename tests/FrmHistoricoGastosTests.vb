@@ -23,7 +23,8 @@ Public Class FrmHistoricoGastosTests
     End Sub
 
     '1 pendiente; pagados: 2 (con un pago de 121), 3 liquidación de proveedor (con un pago), 4 con
-    'literal y factura adjunta ausente, 5 sin proveedor; el 6 es del año que viene
+    'literal y factura adjunta ausente, 5 sin proveedor; el 6 es del año que viene. Sin empleado y,
+    'salvo el 4, sin factura (nulos)
     Private Function Abrir() As frmHistoricoGastos
         bd = NuevaConexion()
         bd.Insert_BD_Local("proveedores", "cod_proveedor=1,nombre_proveedor=Papelería Sol,", "")
@@ -39,9 +40,9 @@ Public Class FrmHistoricoGastosTests
             If Not g.Contains("fecha=") Then g &= ",fecha=" & hoy
             bd.Insert_BD_Local("gastosVar", g & ",codTipoImpuesto=21,Impuesto2=0,origen=MANUAL,", "")
         Next
-        bd.Update_BD_Local("gastosVar", "Neto = baseImponible, ", "")
+        bd.Update_BD_Local("gastosVar", "Neto = baseImponible, codEmpleado = NULL, ", "")
         For Each r As DataRow In bd.ConsultaBD_DataTable("SELECT id, codProveedor, concepto, importe FROM gastosVar").Rows
-            bd.Insert_BD_Local("tblgastos", "idgasto=" & r(0).ToString() & ",idpago=0,idproveedor=" & r(1).ToString() & ",concepto=" & r(2).ToString() & ",importe=" & r(3).ToString() & ",fecha=" & hoy & ",factura=" & If(r(0).ToString() = "4", "ticket4.png", "") & ",", "")
+            bd.Insert_BD_Local("tblgastos", "idgasto=" & r(0).ToString() & ",idpago=0,idproveedor=" & r(1).ToString() & ",concepto=" & r(2).ToString() & ",importe=" & r(3).ToString() & ",fecha=" & hoy & If(r(0).ToString() = "4", ",factura=ticket4.png", "") & ",", "")
         Next
         bd.Insert_BD_Local("grgastoscargos", "idgasto=2,fecha=" & hoy & ",importe=121,idFormaPago=1,identificador_oculto=P-2,", "")
         bd.Insert_BD_Local("grgastoscargos", "idgasto=3,fecha=" & hoy & ",importe=60.5,idFormaPago=1,", "")
@@ -112,9 +113,11 @@ Public Class FrmHistoricoGastosTests
         Assert.Equal(f.Panel9.BackColor, Fila(f, 5).DefaultCellStyle.BackColor)
         Assert.Equal(f.Panel11.BackColor, Fila(f, 3).DefaultCellStyle.BackColor)
         Assert.Equal(f.Panel8.BackColor, Fila(f, 4).DefaultCellStyle.BackColor)
-        'Un gasto con pagos (Pagado es un importe) sigue listado como pagado
+        'Un gasto con pagos (Pagado es un importe) cuyo vencimiento, hoy a las 0:00, ya pasó sale vencido;
+        'uno sin pagos sigue pagado
         Assert.Equal(121.0, CDbl(Fila(f, 2).Cells("Pagado").Value))
-        Assert.Equal("PAGADO", Fila(f, 2).Cells("estado").Value)
+        Assert.Equal({"VENCIDO", "0"}, {Fila(f, 2).Cells("estado").Value, Fila(f, 2).Cells("PagadoStr").Value})
+        Assert.Equal("PAGADO", Fila(f, 5).Cells("estado").Value)
         'Total de bases, bases + impuestos, netos y pendiente (bases menos importes), con los
         'decimales de Heroe.ID_Tienda; los totales cuentan también el pendiente oculto
         Assert.Equal({"260.00", "314.60", "260.00", "(54.60)"}, Totales(f))
@@ -213,13 +216,20 @@ Public Class FrmHistoricoGastosTests
         Assert.False(f.frCambioEstado.Visible)
         Dim pago = Consulta("SELECT importe, idFormaPago, codEmpleado FROM grgastoscargos WHERE idgasto=5").Single()
         Assert.Equal({10.0, 1.0, 333.0}, {CDbl(pago(0)), CDbl(pago(1)), CDbl(pago(2))})
-        Dim gasto = Consulta("SELECT concepto, importe, factura FROM tblgastos WHERE idgasto=5").Single()
+        'Sin líneas de impuesto la base es el importe sin el tipo guardado (7 % sin fila): 30 / 1,07
+        Dim gasto = Consulta("SELECT concepto, importe, factura, ibase FROM tblgastos WHERE idgasto=5").Single()
         Assert.Equal({"Sellos de correo", "30", Path.GetFileName(factura)}, {CStr(gasto(0)), CDbl(gasto(1)).ToString(), CStr(gasto(2))})
+        Assert.Equal(30 / 1.07, CDbl(gasto(3)), 4)
         'La lista se recarga con el gasto cambiado y su pago
-        Assert.Equal({"Sellos de correo", "30", "10"}, {CStr(Fila(f, 5).Cells("Concepto").Value), CDbl(Fila(f, 5).Cells("importe").Value).ToString(), CDbl(Fila(f, 5).Cells("gastoPagado").Value).ToString()})
+        Assert.Equal({"Sellos de correo", "30", "10"}, {CStr(Fila(f, 5).Cells("Concepto").Value), CDbl(Fila(f, 5).Cells("importe").Value).ToString(), CDbl(Fila(f, 5).Cells("Pagado").Value).ToString()})
         Elegir(f, 5)
         Pulsar(f.cmdPagarGasto)
         Assert.Equal(1, f.gridHistPagos.Rows.Count)
+        'Sin importe a pagar guarda el gasto sin pago
+        f.txtPago.Text = ""
+        f.cmdGuardarPago.PerformClick()
+        Assert.False(f.frCambioEstado.Visible)
+        Assert.Single(Consulta("SELECT 1 FROM grgastoscargos WHERE idgasto=5"))
     End Sub
 
     <Fact>
@@ -264,6 +274,9 @@ Public Class FrmHistoricoGastosTests
         Elegir(f, 2)
         Pulsar(f.cmdPagarGasto)
         Dim borrar = f.gridHistPagos.Columns("borrar").Index
+        'El clic en la cabecera de la columna (CellClick con la fila -1) no borra nada
+        Dim alPulsar = GetType(frmHistoricoGastos).GetMethod("DeletePaymentOnConfirm", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Null(Mensaje(Sub() alPulsar.Invoke(f, {f.gridHistPagos, New DataGridViewCellEventArgs(borrar, -1)})))
         Assert.Equal("¿ Está usted seguro de que desea eliminar el pago P-2?", Mensaje(Sub() PulsarCelda(f.gridHistPagos, borrar, 0), DialogResult.No))
         Assert.Equal(1, f.gridHistPagos.Rows.Count)
         Mensaje(Sub() PulsarCelda(f.gridHistPagos, borrar, 0), DialogResult.Yes)

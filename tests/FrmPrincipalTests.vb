@@ -26,6 +26,16 @@ Public Class FrmPrincipalTests
         Assert.False(menu.frNuevo.Visible)
     End Sub
 
+    'La base de un cliente con nombre propio cambia el rótulo de su opción
+    <Fact>
+    Public Sub LaBaseElleDorLlamaFotocopiasASuOpcion()
+        Dim carpeta = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Environment.SetEnvironmentVariable("GASTOS_BD", IO.Path.Combine(carpeta, "ElleDor.db"))
+        Dim menu As New frmPrincipal()
+        menu.Show()
+        Assert.Equal("FOTOCOPIAS", menu.Label9.Text)
+    End Sub
+
     <Fact>
     Public Sub AltaGastosMuestraSuPanelYVolverRegresaAlMenuYLuegoCierra()
         NuevaConexion()
