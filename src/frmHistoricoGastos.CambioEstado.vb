@@ -100,7 +100,7 @@ Partial Public Class frmHistoricoGastos
     End Sub
 
     ''' <summary>
-    ''' Looks for the attached file in the folder of _lastSort first, then in the program folder. It
+    ''' Looks for the attached file in the folder of _databasePath first, then in the program folder. It
     ''' warns if the file is in neither, or if no file name is stored.
     ''' </summary>
     Private Sub OpenDocumentoAdjunto(sender As Object, e As EventArgs) Handles cmdVerFactura.Click, btnVerFotoGasto.Click
@@ -108,10 +108,10 @@ Partial Public Class frmHistoricoGastos
         If Str1.Length > 0 Then
             Dim AbrirAplicacionDefecto As Boolean = True
 
-            If _lastSort.Length > 0 Then
+            If _databasePath.Length > 0 Then
                 Dim RutaCarpeta As String
 
-                RutaCarpeta = IO.Path.GetDirectoryName(_lastSort)
+                RutaCarpeta = IO.Path.GetDirectoryName(_databasePath)
                 If System.IO.File.Exists(RutaCarpeta & "\" & Str1) Then
                     AbrirAplicacionDefecto = False
                     System.Diagnostics.Process.Start(RutaCarpeta & "\" & Str1)
@@ -133,11 +133,11 @@ Partial Public Class frmHistoricoGastos
 
     Sub PagarModificarGasto()
         If _currentRow > -1 And gridGastos.Rows.Count > 0 Then
-            picCambiaConcepto.Visible = _hasPendingFilter
-            picCambiaImporte.Visible = _hasPendingFilter
-            picCambiaProveedor.Visible = _hasPendingFilter
-            picCambiarFecha.Visible = _hasPendingFilter
-            If _hasPendingFilter Then
+            picCambiaConcepto.Visible = _editMode
+            picCambiaImporte.Visible = _editMode
+            picCambiaProveedor.Visible = _editMode
+            picCambiarFecha.Visible = _editMode
+            If _editMode Then
                 Label17.Text = "DATOS DE MODIFICACIÓN DEL GASTO"
                 Label20.Text = "ESTADO DEL GASTO"
                 Label16.Visible = True
@@ -206,7 +206,7 @@ Partial Public Class frmHistoricoGastos
             If PendientePago = 0 Then PendientePago = gridGastos.Rows(_currentRow).Cells(importe.Name).Value 'si el gasto no tiene pagos el pago pendiente sera el importe total
             ' In modification mode the full amount is shown instead of the balance. txtImporteMod
             ' copies this label, so edits start from that value.
-            If _hasPendingFilter Then
+            If _editMode Then
                 lblPendientePago.Text = gridGastos.Rows(_currentRow).Cells(importe.Name).Value
                 Me.CargarGridDetalles()
             Else
@@ -235,7 +235,7 @@ Partial Public Class frmHistoricoGastos
     ''' Both buttons force modification mode before the panel is built.
     ''' </summary>
     Private Sub OnModoModificarChanged(sender As Object, e As EventArgs) Handles cmdPagarGasto.Click, cmdPagoGasto.Click
-        _hasPendingFilter = True
+        _editMode = True
         PagarModificarGasto()
     End Sub
 

@@ -56,12 +56,12 @@ Partial Public Class frmHistoricoGastos
         cmdYoutube.Location = cmdAyuda.Location
 
         ' The help buttons are hidden if the mode matches either constant.
-        If _currentMode = DevInstruccionesAyuda.REC_V5 Then
+        If _versionName = DevInstruccionesAyuda.REC_V5 Then
             cmdAyuda.Visible = False
             cmdYoutube.Visible = False
         End If
 
-        If _currentMode = DevInstruccionesManual.REC_V5 Then
+        If _versionName = DevInstruccionesManual.REC_V5 Then
             cmdAyuda.Visible = False
             cmdYoutube.Visible = False
         End If
@@ -105,8 +105,8 @@ Partial Public Class frmHistoricoGastos
             If _database.conexion.ConnectionString.Contains("Data Source") Then
                 Dim parts() As String
                 parts = _database.conexion.ConnectionString.Split(New Char() {"="})
-                _lastSort = parts(1)
-                _lastSort = _lastSort.Replace("Data Source", "")
+                _databasePath = parts(1)
+                _databasePath = _databasePath.Replace("Data Source", "")
             End If
         End If
     End Sub

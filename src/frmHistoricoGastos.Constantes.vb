@@ -43,7 +43,7 @@ Partial Public Class frmHistoricoGastos
     Private Const ValorFormasPago_FPago As String = "nombre"
     Private Const idFormaPago_FPago As String = "idFPago"
     Private Const tamanioImgPrincipal As Integer = 10
-    'Número de colores de _rowColors
+    'Número de colores de _buttonColors
     Private Const longitudArrayFixed As Integer = 4
 
     Private Const cero As Integer = 0

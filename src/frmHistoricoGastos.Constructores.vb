@@ -12,12 +12,12 @@ Imports EmbeddedResources
 Partial Public Class frmHistoricoGastos
     Inherits System.Windows.Forms.Form
 
-    Dim _backendName As String = StringTable.GetString(5900)
-    Dim _backendLabel As String = StringTable.GetString(30298)
+    Dim _dateFormat As String = StringTable.GetString(5900)
+    Dim _searchDateFormat As String = StringTable.GetString(30298)
     Dim _applyPaymentFilter As Boolean = (EmbeddedDataReader.ReadInt32(27232) <> 0)
     Dim _forecastMode As Boolean = (EmbeddedDataReader.ReadInt32(27236) <> 0)
 
-    Dim _currentMode As String = StringTable.GetString(5921)
+    Dim _versionName As String = StringTable.GetString(5921)
 
     ''' <summary>
     ''' Only one window exists at a time. The arguments are used only when it is first created.
@@ -39,18 +39,18 @@ Partial Public Class frmHistoricoGastos
         End Get
     End Property
 
-    Dim _hasPendingFilter As Boolean = (EmbeddedDataReader.ReadInt32(27240) <> 0)
+    Dim _editMode As Boolean = (EmbeddedDataReader.ReadInt32(27240) <> 0)
 
     Dim _decimalDigits As Integer = EmbeddedDataReader.ReadInt32(27244)
 
-    Dim _rowColors() As System.Drawing.Color = {System.Drawing.Color.Honeydew, System.Drawing.Color.LightGreen, System.Drawing.Color.MediumSpringGreen, System.Drawing.Color.DarkSeaGreen}
+    Dim _buttonColors() As System.Drawing.Color = {System.Drawing.Color.Honeydew, System.Drawing.Color.LightGreen, System.Drawing.Color.MediumSpringGreen, System.Drawing.Color.DarkSeaGreen}
 
     Dim _currentExpenseId As Long = EmbeddedDataReader.ReadInt32(27268)
-    Dim _autoRefresh As Boolean = (EmbeddedDataReader.ReadInt32(27272) <> 0)
+    Dim _allowPartialPayment As Boolean = (EmbeddedDataReader.ReadInt32(27272) <> 0)
 
     Dim _attachmentFileName As String = ""
     Dim _attachmentSourcePath As String = ""
-    Dim _lastSort As String = ""
+    Dim _databasePath As String = ""
 
 
 
@@ -79,15 +79,15 @@ Partial Public Class frmHistoricoGastos
         ' only matches when it is written in that same case.
         If LCase(_database.conexion.ConnectionString).Contains(StringTable.GetString(34)) Or
            LCase(_database.conexion.ConnectionString).Contains(StringTable.GetString(43)) Then
-            _backendName = StringTable.GetString(98)
-            ' Only this constructor copies the name into _backendLabel.
-            _backendLabel = _backendName
+            _dateFormat = StringTable.GetString(98)
+            ' Only this constructor copies the date format into _searchDateFormat.
+            _searchDateFormat = _dateFormat
         End If
         ' With ElseIf, the first match wins when both texts appear.
         If UCase(_database.conexion.ConnectionString).Contains(StringTable.GetString(115)) Then
-            _currentMode = StringTable.GetString(156)
+            _versionName = StringTable.GetString(156)
         ElseIf UCase(_database.conexion.ConnectionString).Contains(StringTable.GetString(185)) Then
-            _currentMode = StringTable.GetString(232)
+            _versionName = StringTable.GetString(232)
         End If
 
         ' These arguments replace the field defaults, which only the parameterless constructor
@@ -133,10 +133,10 @@ Partial Public Class frmHistoricoGastos
 
         If LCase(_database.conexion.ConnectionString).Contains(StringTable.GetString(34)) Or
            LCase(_database.conexion.ConnectionString).Contains(StringTable.GetString(43)) Then
-            _backendName = StringTable.GetString(98)
+            _dateFormat = StringTable.GetString(98)
         End If
         If UCase(_database.conexion.ConnectionString).Contains(StringTable.GetString(115)) Then
-            _currentMode = StringTable.GetString(156)
+            _versionName = StringTable.GetString(156)
         End If
 
     End Sub

@@ -18,8 +18,8 @@ Partial Public Class frmHistoricoGastos
 
         Dim reader As DataTableReader
         Dim Consulta As String = _database.ConsultaGasMasGastos
-        Dim gastodesde As String = Format(cc.desde, _backendLabel)
-        Dim gastohasta As String = Format(cc.hasta, _backendLabel)
+        Dim gastodesde As String = Format(cc.desde, _searchDateFormat)
+        Dim gastohasta As String = Format(cc.hasta, _searchDateFormat)
         Dim where As String = " WHERE t1.fecha>='" & gastodesde & "' AND t1.fecha<='" & gastohasta & "'"
 
         If (cc.codProveedor > 0) Then

@@ -19,8 +19,8 @@ Partial Public Class frmHistoricoGastos
         senSql = senSql & StringTable.GetString(4090) & CStr(importe_pasado) & StringTable.GetString(4068)
         senSql = senSql & StringTable.GetString(29158)
         senSql = senSql & StringTable.GetString(29181)
-        ' _backendName is the date format string, and the line row uses the same format.
-        senSql = senSql & StringTable.GetString(4357) & dtpFecha.Value.ToString(_backendName) & StringTable.GetString(4068)
+        ' The line row uses the same _dateFormat.
+        senSql = senSql & StringTable.GetString(4357) & dtpFecha.Value.ToString(_dateFormat) & StringTable.GetString(4068)
         senSql = senSql & StringTable.GetString(4440)
         senSql = senSql & StringTable.GetString(4182)
         senSql = senSql & StringTable.GetString(4201)
@@ -33,7 +33,7 @@ Partial Public Class frmHistoricoGastos
         senSql = StringTable.GetString(4402) & CStr(_currentExpenseId) & StringTable.GetString(4068)
         ' The client amount is looked up by the id just taken, not by the id passed in.
         senSql = senSql & StringTable.GetString(4421) & CStr(AppHelpers.GetClientAmount(_database, _currentExpenseId)) & StringTable.GetString(4068)
-        senSql = senSql & StringTable.GetString(4357) & dtpFecha.Value.ToString(_backendName) & StringTable.GetString(4068)
+        senSql = senSql & StringTable.GetString(4357) & dtpFecha.Value.ToString(_dateFormat) & StringTable.GetString(4068)
         senSql = senSql & StringTable.GetString(4440)
         senSql = senSql & StringTable.GetString(4467)
         senSql = senSql & StringTable.GetString(4488) & CStr(importe_pasado) & StringTable.GetString(4068)
@@ -56,7 +56,7 @@ Partial Public Class frmHistoricoGastos
 
         ' These reset the edit state, so a later request does not reuse the previous expense id.
         _currentExpenseId = EmbeddedDataReader.ReadInt32(26892)
-        _autoRefresh = EmbeddedDataReader.ReadInt32(26896) <> 0
+        _allowPartialPayment = EmbeddedDataReader.ReadInt32(26896) <> 0
 
         lblNumero.Text = ""
         lblFecha.Text = ""
@@ -73,7 +73,7 @@ Partial Public Class frmHistoricoGastos
     Private Sub cmdModificar_Click(sender As Object, e As EventArgs) Handles cmdModificar.Click
 
         ' This flag must be set before PagarModificarGasto runs.
-        _hasPendingFilter = EmbeddedDataReader.ReadInt32(26904) <> 0
+        _editMode = EmbeddedDataReader.ReadInt32(26904) <> 0
 
         PagarModificarGasto()
 

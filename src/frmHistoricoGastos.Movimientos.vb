@@ -35,7 +35,7 @@ Partial Public Class frmHistoricoGastos
 
             If pendiente = EmbeddedDataReader.ReadDouble(26652) Then pendiente = CDbl(gridImpuesto.Rows(EmbeddedDataReader.ReadInt32(26660)).Cells(StringTable.GetString(26256)).Value)
 
-            If _hasPendingFilter Then
+            If _editMode Then
                 lblPendientePago.Text = CStr(gridImpuesto.Rows(EmbeddedDataReader.ReadInt32(26664)).Cells(StringTable.GetString(26256)).Value)
             Else
                 lblPendientePago.Text = FormatNumber(pendiente, _decimalDigits, CType(EmbeddedDataReader.ReadInt32(26668), TriState), CType(EmbeddedDataReader.ReadInt32(26672), TriState), CType(EmbeddedDataReader.ReadInt32(26676), TriState))

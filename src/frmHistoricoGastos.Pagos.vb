@@ -30,7 +30,7 @@ Partial Public Class frmHistoricoGastos
             _currentExpenseId = gridGastos.Rows(_currentRow).Cells(VistaGastos.Id).Value
 
             'si está cerrado el gasto no se permiten pagos.
-            _autoRefresh = False
+            _allowPartialPayment = False
 
             cmdPagoGasto.Visible = False
             cmdPagarGasto.Visible = False
@@ -38,8 +38,8 @@ Partial Public Class frmHistoricoGastos
             ' If estado of gasto is pendiente permit pago parcial or pay, at example descubiertos
             If gridGastos.Rows(_currentRow).Cells(EstadoGasto).Value = EstadoPendiente Then
 
-                _autoRefresh = True    ' sólo estado pendientes podrán tener pagos parciales
-                cmdPagoGasto.Visible = _autoRefresh
+                _allowPartialPayment = True    ' sólo estado pendientes podrán tener pagos parciales
+                cmdPagoGasto.Visible = _allowPartialPayment
                 cmdPagarGasto.Visible = True
 
             End If
@@ -113,7 +113,7 @@ Partial Public Class frmHistoricoGastos
         ' Created: 01/02/2019
         ' Modified: 01/02/2019
 
-        Dim fecha As String = dtpFecha.Value.ToString(_backendName)
+        Dim fecha As String = dtpFecha.Value.ToString(_dateFormat)
         Dim cantidadPagar As String = txtPago.Text
 
         If CDbl(txtPago.Text) > CDbl(lblPendientePago.Text) Then
@@ -123,7 +123,7 @@ Partial Public Class frmHistoricoGastos
         End If
 
         ' se inserta un registro de gastos pagados
-        If _autoRefresh Then
+        If _allowPartialPayment Then
             Insertar_en_SolicitudMOD(gridGastos.Rows(_currentRow).Cells(Numero_gasto).Value, lblconcepto.Text, cantidadPagar)
         End If
 
@@ -242,7 +242,7 @@ Partial Public Class frmHistoricoGastos
     Private Sub ShowStateChangePanel(sender As Object, e As EventArgs) Handles cmdCancelarPago.Click
 
         frCambioEstado.Visible = True   'mandamos al frame frCambioEstado
-        _hasPendingFilter = True
+        _editMode = True
 
     End Sub
 
@@ -256,7 +256,7 @@ Partial Public Class frmHistoricoGastos
 
         Dim continuar_en_DatosGastos As Boolean = False
 
-        If _hasPendingFilter Then
+        If _editMode Then
 
             SaveExpenseTaxes()
 
@@ -287,7 +287,7 @@ Partial Public Class frmHistoricoGastos
         If continuar_en_DatosGastos Then
 
             frCambioEstado.Visible = False
-            _hasPendingFilter = False
+            _editMode = False
             LoadHistorial(_searchCriteria)
             LimpiarModificarGasto()
 
@@ -323,7 +323,7 @@ Partial Public Class frmHistoricoGastos
             objpanel_FPago = CrearObjetoPanel(dtrFPago(ValorFormasPago_FPago),
                                               dtrFPago(idFormaPago_FPago),
                                               tamanioImgPrincipal,
-                                              _rowColors(i Mod longitudArrayFixed))
+                                              _buttonColors(i Mod longitudArrayFixed))
             AddHandler objpanel_FPago.ClickBoton, AddressOf OnPaymentOptionClicked
             lista.Add(objpanel_FPago)
             i = i + 5
