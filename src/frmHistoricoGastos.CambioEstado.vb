@@ -72,7 +72,7 @@ Partial Public Class frmHistoricoGastos
     ''' the caller gets "" and 1 Jan 1971. The left join still returns an expense that has no
     ''' supplier.
     ''' </summary>
-    Private Function GetUltimoPagoInfo(idGasto As Long, ByRef Ffacturacion As Date) As String
+    Private Function GetSupplierAndStartDate(idGasto As Long, ByRef Ffacturacion As Date) As String
         Ffacturacion = New Date(1971, 1, 1)
         Dim Proveedor As String = ""
 
@@ -104,7 +104,7 @@ Partial Public Class frmHistoricoGastos
     ''' warns if the file is in neither, or if no file name is stored.
     ''' </summary>
     Private Sub OpenDocumentoAdjunto(sender As Object, e As EventArgs) Handles cmdVerFactura.Click, btnVerFotoGasto.Click
-        Dim Str1 As String = Convert.ToString(gridGastos.Rows(_currentRow).Cells(cnguia).Value)
+        Dim Str1 As String = Convert.ToString(gridGastos.Rows(_currentRow).Cells(cnNomArchivo).Value)
         If Str1.Length > 0 Then
             Dim AbrirAplicacionDefecto As Boolean = True
 

@@ -8,7 +8,7 @@ Partial Public Class frmHistoricoGastos
     Private Const Origen As String = "origen"
     Private Const CrmAppOriginManual As String = "MANUAL"
     Private Const Numero_gasto As String = "numGasto"
-    Private Const cnguia As String = "nomArchivo"
+    Private Const cnNomArchivo As String = "nomArchivo"
     Private Const cnidproveedor As String = "codProveedor"
     Private Const idproveedorgasto As String = "codProveedor"
     Private Const ffechaGasto As String = "fecha"
@@ -21,7 +21,7 @@ Partial Public Class frmHistoricoGastos
     Private Const Cons_gastosPagados_BD_Local_Tabla As String = "grgastoscargos"
     Private Const Cons_gastosPagados_BD_Local_Insert As String = "idgasto="
     Private Const Cons_gastosPagados_BD_Local_Insert_paso1 As String = "saldo="
-    Private Const fechaFormatoSQL As String = "fecha="
+    Private Const Cons_gastosPagados_BD_Local_Insert_fecha As String = "fecha="
     Private Const Cons_gastosPagados_BD_Local_Insert_paso3_sin_cambiar As String = "idFormaPago="
     Private Const Cons_gastosPagados_BD_Local_Insert_paso3 As String = "importe="
     Private Const Cons_gastosPagados_BD_Local_Insert_paso4 As String = "codEmpleado="
@@ -42,7 +42,7 @@ Partial Public Class frmHistoricoGastos
     Private Const F_Tienda As String = " AND idTienda="
     Private Const ValorFormasPago_FPago As String = "nombre"
     Private Const idFormaPago_FPago As String = "idFPago"
-    Private Const tamanioImgPrincipal As Integer = 10
+    Private Const tamanioLetraBoton As Integer = 10
     'Número de colores de _buttonColors
     Private Const longitudArrayFixed As Integer = 4
 
@@ -59,12 +59,12 @@ Partial Public Class frmHistoricoGastos
 
     'Fila sin línea de gasto
     Private Const DEFAULT_ENTERO_NEGATIVO As Integer = -1
-    Private Const DEFAULT_PUNTEROS As Boolean = True
+    Private Const MOSTRAR_CONTROL As Boolean = True
     'Las cabeceras dan RowIndex -1
-    Private Const LINEA_GASTO_MUEVE_ESTADO As Integer = -1
+    Private Const FILA_CABECERA As Integer = -1
     'Texto3 del listado: los primeros caracteres de la línea de gasto
-    Private Const PRIMER_PUNTO As Integer = 1
-    Private Const ULTIMO_PUNTERO As Integer = 50
+    Private Const INICIO_LINEA_GASTO As Integer = 1
+    Private Const LONGITUD_LINEA_GASTO As Integer = 50
 
     'Valor de la columna esBanco
     Private Const GASTO_IMPORTE_NORMAL As Integer = 0

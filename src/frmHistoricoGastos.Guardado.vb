@@ -143,7 +143,7 @@ Partial Public Class frmHistoricoGastos
     Private Sub DeletePaymentOnConfirm(sender As Object, e As DataGridViewCellEventArgs) Handles gridHistPagos.CellClick
         ' Only clicks on a row of the "borrar" column act. "No" and "Cancel" both leave the payment in
         ' place.
-        If e.ColumnIndex = gridHistPagos.Columns("borrar").Index AndAlso e.RowIndex > -1 Then
+        If e.ColumnIndex = gridHistPagos.Columns("borrar").Index AndAlso e.RowIndex > FILA_CABECERA Then
             Dim result As MsgBoxResult = MsgBox("¿ Está usted seguro de que desea eliminar el pago " & gridHistPagos.Rows(e.RowIndex).Cells("identificador_oculto").Value & "?", vbYesNoCancel, "Borrar Pago")
 
             If result = MsgBoxResult.Yes Then
@@ -163,7 +163,7 @@ Partial Public Class frmHistoricoGastos
         End If
     End Sub
 
-    Private Sub OpenManual(sender As Object, e As EventArgs) Handles cmdYoutube.Click
+    Private Sub OpenVideo(sender As Object, e As EventArgs) Handles cmdYoutube.Click
         If _applyPaymentFilter = True Then
             System.Diagnostics.Process.Start("https://www.youtube.com/watch?v=f_W9G4zKCgo")
         Else

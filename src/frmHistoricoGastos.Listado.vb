@@ -42,32 +42,32 @@ Partial Public Class frmHistoricoGastos
     ''' Funcion que hace la suma final y la presenta en los cuadros de totales
     '''</summary>
     Private Sub UpdateTotals()
-        Dim builmp2 As Double = 0.0
-        Dim builmp As Double = 0.0
+        Dim sumaSinIva As Double = 0.0
+        Dim sumaConIva As Double = 0.0
         Dim bTotal As Double = 0.0
-        Dim builmp3 As Double = 0.0
+        Dim sumaPagado As Double = 0.0
         Dim fila As DataGridViewRow
         ' Hidden rows are skipped, so the totals always follow the Pedido and Previsto filters.
         For Each fila In gridGastos.Rows
 
             If (fila.Visible = True) Then
 
-                builmp2 = CDbl(builmp2 + fila.Cells("gastoSinIva").Value)
-                builmp = CDbl(builmp + fila.Cells("gastoImporteConIva").Value)
+                sumaSinIva = CDbl(sumaSinIva + fila.Cells("gastoSinIva").Value)
+                sumaConIva = CDbl(sumaConIva + fila.Cells("gastoImporteConIva").Value)
                 bTotal = CDbl(bTotal + fila.Cells("Total").Value)
-                builmp3 = CDbl(builmp3 + IIf(IsDBNull(fila.Cells("Pagado").Value), ZERO, fila.Cells("Pagado").Value))
+                sumaPagado = CDbl(sumaPagado + IIf(IsDBNull(fila.Cells("Pagado").Value), ZERO, fila.Cells("Pagado").Value))
 
             End If
         Next
 
         ' The TriState.True arguments keep the leading zero, show negatives in parentheses and
         ' group the digits.
-        txtTotalNeto.Text = FormatNumber(builmp2, _decimalDigits, TriState.True, TriState.True, TriState.True)
-        txtTotalImpuesto.Text = FormatNumber(builmp, _decimalDigits, TriState.True, TriState.True, TriState.True)
+        txtTotalNeto.Text = FormatNumber(sumaSinIva, _decimalDigits, TriState.True, TriState.True, TriState.True)
+        txtTotalImpuesto.Text = FormatNumber(sumaConIva, _decimalDigits, TriState.True, TriState.True, TriState.True)
         txtTotal.Text = FormatNumber(bTotal, _decimalDigits, TriState.True, TriState.True, TriState.True)
         ' Pending is the visible total minus the summed Pagado amounts, e.g. a total of 121.00
         ' with 100.00 paid shows 21.00.
-        txtTotalPendiente.Text = FormatNumber(bTotal - builmp3, _decimalDigits, TriState.True, TriState.True, TriState.True)
+        txtTotalPendiente.Text = FormatNumber(bTotal - sumaPagado, _decimalDigits, TriState.True, TriState.True, TriState.True)
     End Sub
 
     Private Sub FocusFechaGasto(sender As Object, e As EventArgs) Handles picCambiarFecha.Click
@@ -160,8 +160,8 @@ Partial Public Class frmHistoricoGastos
                 Label21.Visible = color
                 lblProveedor.Visible = color
                 'proveedores del gasto
-                Call celdaOcultarMostrar(picCambiaImporte, DEFAULT_PUNTEROS)
-                Call celdaOcultarMostrar(picCambiaConcepto, DEFAULT_PUNTEROS)
+                Call celdaOcultarMostrar(picCambiaImporte, MOSTRAR_CONTROL)
+                Call celdaOcultarMostrar(picCambiaConcepto, MOSTRAR_CONTROL)
             End If
             picCambiaProveedor.Visible = color
             Label21.Visible = color
@@ -181,7 +181,7 @@ Partial Public Class frmHistoricoGastos
 
     Private Sub CopyImpuestoRowToFields(sender As Object, e As DataGridViewCellEventArgs) Handles gridImpuesto.CellClick
         ' Clicking a header gives a negative RowIndex, which this check keeps out.
-        If e.RowIndex > LINEA_GASTO_MUEVE_ESTADO Then
+        If e.RowIndex > FILA_CABECERA Then
 
             ' Column 1 holds the tax line's amount, and the same value goes to all three fields.
             lblPendientePago.Text = gridImpuesto.Rows(e.RowIndex).Cells(1).Value
@@ -209,7 +209,7 @@ Partial Public Class frmHistoricoGastos
             ' fail.
             registro.Texto2 = CStr(IIf(IsDBNull(fila.Cells("lblProveedor").Value), "", fila.Cells("lblProveedor").Value))
             registro.Texto4 = CStr(IIf(IsDBNull(fila.Cells("Pedido").Value), "", fila.Cells("Pedido").Value))
-            registro.Texto3 = Mid(CStr(fila.Cells("LineaGasto").Value), PRIMER_PUNTO, ULTIMO_PUNTERO)
+            registro.Texto3 = Mid(CStr(fila.Cells("LineaGasto").Value), INICIO_LINEA_GASTO, LONGITUD_LINEA_GASTO)
             registro.Numerico10 = ObtenertipoimpuestoGasto(CLng(fila.Cells("TipoImpuesto").Value))
 
             registro.Numerico2 = CDbl(fila.Cells("gastoSinIva").Value)

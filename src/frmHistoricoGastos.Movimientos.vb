@@ -44,7 +44,7 @@ Partial Public Class frmHistoricoGastos
         End If
     End Sub
 
-    Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles cmdVerMovimientos.Click
+    Private Sub ShowMovementsClick(sender As Object, e As EventArgs) Handles cmdVerMovimientos.Click
         frDatos.Visible = EmbeddedDataReader.ReadInt32(26680) <> 0
         frMovimientos.Visible = EmbeddedDataReader.ReadInt32(26684) <> 0
         RefreshPaymentsPanel()

@@ -24,7 +24,7 @@ Partial Public Class frmHistoricoGastos
     ' Modified: 08/02/2019
     Private Sub GridGastosCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridGastos.CellClick
 
-        If gridGastos.RowCount > 0 AndAlso e.RowIndex > -1 Then
+        If gridGastos.RowCount > 0 AndAlso e.RowIndex > FILA_CABECERA Then
 
             _currentRow = gridGastos.CurrentRow.Index
             _currentExpenseId = gridGastos.Rows(_currentRow).Cells(VistaGastos.Id).Value
@@ -129,7 +129,7 @@ Partial Public Class frmHistoricoGastos
 
         Dim cadenaInsert As String = Cons_gastosPagados_BD_Local_Insert & _currentExpenseId & separadorBD_Local
         cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso1 & AppHelpers.GetClientAmount(_database, _currentExpenseId) & separadorBD_Local
-        cadenaInsert = cadenaInsert & fechaFormatoSQL & fecha & separadorBD_Local
+        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_fecha & fecha & separadorBD_Local
         cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso3_sin_cambiar & lblNomFPago.Tag & separadorBD_Local
         cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso3 & cantidadPagar & separadorBD_Local
         cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso4 & AppHelpers.CurrentPermissions.codigo & separadorBD_Local
@@ -322,7 +322,7 @@ Partial Public Class frmHistoricoGastos
             objpanel_FPago = New ObjetoPanel()
             objpanel_FPago = CrearObjetoPanel(dtrFPago(ValorFormasPago_FPago),
                                               dtrFPago(idFormaPago_FPago),
-                                              tamanioImgPrincipal,
+                                              tamanioLetraBoton,
                                               _buttonColors(i Mod longitudArrayFixed))
             AddHandler objpanel_FPago.ClickBoton, AddressOf OnPaymentOptionClicked
             lista.Add(objpanel_FPago)
