@@ -15,7 +15,6 @@ Partial Public Class frmHistoricoGastos
     Public Function CrearObjetoPanel(Nombre As String, Codigo As Int64, tamLetra As Integer, Optional colorboton As Color = Nothing) As ObjetoPanel
         Dim NewObj As New ObjetoPanel
 
-        NewObj = New ObjetoPanel
         NewObj.MostrarImagen = False
         NewObj.VisibleLabel = True
         NewObj.AlineacionTextoLabel = ContentAlignment.MiddleCenter
@@ -127,7 +126,7 @@ Partial Public Class frmHistoricoGastos
                 End If
             End If
         Else
-            Dim res As MsgBoxResult = MsgBox("No se ha adjuntado ninguna imagen al gasto: " & gridGastos.Rows(_currentRow).Cells(numGasto.Name).Value & ".", vbExclamation, "Ver imagen")
+            MsgBox("No se ha adjuntado ninguna imagen al gasto: " & gridGastos.Rows(_currentRow).Cells(numGasto.Name).Value & ".", vbExclamation, "Ver imagen")
         End If
     End Sub
 

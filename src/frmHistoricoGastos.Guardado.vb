@@ -149,7 +149,7 @@ Partial Public Class frmHistoricoGastos
             If result = MsgBoxResult.Yes Then
                 Dim idpago As Long
                 idpago = gridHistPagos.Rows(e.RowIndex).Cells("idpago").Value
-                Dim borra As Integer = _database.Delete_BD_Local("grgastoscargos", "idgasto = " & _currentExpenseId & " AND idpago = " & idpago)
+                _database.Delete_BD_Local("grgastoscargos", "idgasto = " & _currentExpenseId & " AND idpago = " & idpago)
 
                 ' Both grids are reloaded so the deleted payment disappears from the history and
                 ' the list.

@@ -109,7 +109,7 @@ Partial Public Class frmHistoricoGastos
     Private Sub ExecuteCommand(cn As OleDbConnection)
         Dim query As String = "SELECT @@1 AS TEST"
         Dim orden As New OleDbCommand(query, cn)
-        Dim ret As Integer = orden.ExecuteNonQuery
+        orden.ExecuteNonQuery()
         orden.Dispose()
     End Sub
 

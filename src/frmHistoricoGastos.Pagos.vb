@@ -137,7 +137,7 @@ Partial Public Class frmHistoricoGastos
 
         cadenaInsert &= CRM_APP_ORIGIN_PAGOS_Avanzados_Insert & CrmAppOriginManual & "')"
 
-        Dim res As Integer = _database.Insert_BD_Local(Cons_gastosPagados_BD_Local_Tabla, cadenaInsert, "")
+        _database.Insert_BD_Local(Cons_gastosPagados_BD_Local_Tabla, cadenaInsert, "")
 
         UpdateExpenseStatus()
 
@@ -160,7 +160,7 @@ Partial Public Class frmHistoricoGastos
 
             cadenaUpdate = cadenaUpdate & Cons_gastosPagados_BD_Local_Insert_paso3_sin_cambiar & lblNomFPago.Tag & separadorBD_Local
 
-            Dim res As Integer = _database.Update_BD_Local(Cons_gastosPagados_BD_Local_del_paso_5, cadenaUpdate, Cons_gastosPagados_BD_Local_Where & _currentExpenseId)
+            _database.Update_BD_Local(Cons_gastosPagados_BD_Local_del_paso_5, cadenaUpdate, Cons_gastosPagados_BD_Local_Where & _currentExpenseId)
 
         End If
     End Sub
@@ -173,7 +173,7 @@ Partial Public Class frmHistoricoGastos
 
         If File.Exists(Application.StartupPath & CARPETA_MANUAL & LCase(Replace(lblTitulo.Text, " ", "")) & EXTENSION_PDF) Then
 
-            Dim p As Process = System.Diagnostics.Process.Start(Application.StartupPath & CARPETA_MANUAL & LCase(Replace(lblTitulo.Text, " ", "")) & EXTENSION_PDF)
+            System.Diagnostics.Process.Start(Application.StartupPath & CARPETA_MANUAL & LCase(Replace(lblTitulo.Text, " ", "")) & EXTENSION_PDF)
 
         Else
 
@@ -184,7 +184,7 @@ Partial Public Class frmHistoricoGastos
             s(3) = Application.StartupPath
             s(4) = My.Resources.Resources.informar_administrador
 
-            Dim m As MsgBoxResult = MsgBox(String.Concat(s), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "frmHistoricosGastos " & My.Resources.Resources.carpeta_no_localizada)
+            MsgBox(String.Concat(s), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "frmHistoricosGastos " & My.Resources.Resources.carpeta_no_localizada)
 
         End If
 
@@ -319,7 +319,6 @@ Partial Public Class frmHistoricoGastos
         Dim i As Integer = cero
 
         While dtrFPago.Read()
-            objpanel_FPago = New ObjetoPanel()
             objpanel_FPago = CrearObjetoPanel(dtrFPago(ValorFormasPago_FPago),
                                               dtrFPago(idFormaPago_FPago),
                                               tamanioLetraBoton,
@@ -338,7 +337,7 @@ Partial Public Class frmHistoricoGastos
     ' Modified: 03/04/2019
     Private Sub OnPaymentOptionClicked(sender As Object, e As Object)
 
-        Dim objTactil As New ObjetoPanel
+        Dim objTactil As ObjetoPanel
 
         objTactil = e
 
