@@ -65,10 +65,10 @@ Partial Public Class frmHistoricoGastos
         ' Llamada necesaria para el Diseñador.
         InitializeComponent()
 
-        Dim dgvCabeFacturas As New Redimensionar.Redimensionar
+        Dim redimension As New Redimensionar.Redimensionar
         ' This runs after InitializeComponent, so it scales from the designer's width and height
         ' to the primary screen's working area.
-        dgvCabeFacturas.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
+        redimension.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
 
 
         _colorScheme = New Colorear(_database.conexion, _utilities.disco_num, _utilities.proc)
@@ -123,8 +123,8 @@ Partial Public Class frmHistoricoGastos
         ' Llamada necesaria para el Diseñador.
         InitializeComponent()
 
-        Dim dgvCabeFacturas As New Redimensionar.Redimensionar
-        dgvCabeFacturas.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
+        Dim redimension As New Redimensionar.Redimensionar
+        redimension.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
 
 
         _colorScheme = New Colorear(_database.conexion, "", "")
