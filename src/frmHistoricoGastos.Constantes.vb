@@ -29,11 +29,10 @@ Partial Public Class frmHistoricoGastos
     Private Const CRM_APP_ORIGIN_PAGOS_Avanzados_Insert As String = "origen="
     Private Const separadorBD_Local As String = ","
     Private Const Cons_gastosPagados_BD_Local_Update_estado_pago As String = "estado='PENDIENTE', "
-    Private Const Cons_gastosPagados_BD_Local_del_paso_5 As String = "grgastoscargos"
     Private Const Cons_gastosPagados_BD_Local_Where As String = "idgasto="
 
     'Gasto del listado: gastosVar
-    Private Const Cons_gastos_BD_Local_Delete_paso1 As String = "gastosVar"
+    Private Const Cons_gastos_BD_Local_Tabla As String = "gastosVar"
     Private Const Cons_gastos_BD_Local_Where As String = "id="
 
     'Formas de pago del panel táctil

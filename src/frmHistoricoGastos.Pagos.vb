@@ -160,7 +160,7 @@ Partial Public Class frmHistoricoGastos
 
             cadenaUpdate = cadenaUpdate & Cons_gastosPagados_BD_Local_Insert_paso3_sin_cambiar & lblNomFPago.Tag & separadorBD_Local
 
-            _database.Update_BD_Local(Cons_gastosPagados_BD_Local_del_paso_5, cadenaUpdate, Cons_gastosPagados_BD_Local_Where & _currentExpenseId)
+            _database.Update_BD_Local(Cons_gastosPagados_BD_Local_Tabla, cadenaUpdate, Cons_gastosPagados_BD_Local_Where & _currentExpenseId)
 
         End If
     End Sub
@@ -200,8 +200,8 @@ Partial Public Class frmHistoricoGastos
     ' Modified: 01/02/2019
     Private Sub DeleteExpenseClick(sender As Object, e As EventArgs) Handles cmdEliminar.Click
 
-        _database.Delete_BD_Local(Cons_gastosPagados_BD_Local_del_paso_5, Cons_gastosPagados_BD_Local_Where & _currentExpenseId)
-        _database.Delete_BD_Local(Cons_gastos_BD_Local_Delete_paso1, Cons_gastos_BD_Local_Where & _currentExpenseId)
+        _database.Delete_BD_Local(Cons_gastosPagados_BD_Local_Tabla, Cons_gastosPagados_BD_Local_Where & _currentExpenseId)
+        _database.Delete_BD_Local(Cons_gastos_BD_Local_Tabla, Cons_gastos_BD_Local_Where & _currentExpenseId)
 
         frEliminarGasto.Visible = False
         LoadHistorial(_searchCriteria)
