@@ -5,8 +5,8 @@ Partial Public Class frmDevolucionGastos
 
     Dim _dateFormat$ = StringTable.GetString(5900)
     Dim _providerName$ = StringTable.GetString(30298)
-    Dim _flagOne As Boolean = EmbeddedDataReader.ReadInt32(18856) <> 0
-    Dim _flagTwo As Boolean = EmbeddedDataReader.ReadInt32(18860) <> 0
+    Dim _applyPaymentFilter As Boolean = EmbeddedDataReader.ReadInt32(18856) <> 0
+    Dim _forecastMode As Boolean = EmbeddedDataReader.ReadInt32(18860) <> 0
     Dim _currentState$ = StringTable.GetString(5921)
     Dim _flagThree As Boolean = EmbeddedDataReader.ReadInt32(18864) <> 0
     Dim _colorIndex As Integer = EmbeddedDataReader.ReadInt32(18868)
@@ -75,10 +75,10 @@ Partial Public Class frmDevolucionGastos
         End If
 
         ' The caller's mode arguments replace the defaults read when the fields were initialised.
-        _flagOne = _Pagar
-        _flagTwo = _Prevision
+        _applyPaymentFilter = _Pagar
+        _forecastMode = _Prevision
 
-        If _flagOne Then
+        If _applyPaymentFilter Then
             Me.frAcciones.Visible = EmbeddedDataReader.ReadInt32(18900) <> 0
             ' The button lands where cmdDevolverGasto sits on the form: the group's Top plus that
             ' button's Top inside the group, at the group's Left edge.

@@ -53,9 +53,9 @@ Partial Public Class frmDevolucionGastos
 			Me.lblNomProveedor.Text = IIf(IsDBNull(Me.gridGastos.Rows(Me._selectedRowIndex).Cells(GastosTPV.NombreProveedor).Value),
         FunAuxiliares.NOMBRE_DB_EMPRESAS, Me.gridGastos.Rows(Me._selectedRowIndex).Cells(GastosTPV.NombreProveedor).Value)
 			Me.lblImporteGasto.Text = Me.gridGastos.Rows(Me._selectedRowIndex).Cells(GastosTPV.ImporteDevolucion).Value
-			' This runs after the state check, so when _flagOne is False the refund button is
+			' This runs after the state check, so when _applyPaymentFilter is False the refund button is
 			' hidden even for a refunded expense.
-			If Me._flagOne Then
+			If Me._applyPaymentFilter Then
 				Me.frAcciones.Visible = 1
 				Me.cmdDevolucion.Visible = 1
 			Else
@@ -113,7 +113,7 @@ Partial Public Class frmDevolucionGastos
 
 
 	Private Sub OnSearchClick(sender As Object, e As EventArgs) Handles cmdHistorial.Click
-		Dim buscar As New frmCriteriosBusqueda(Me._database, Me._flagOne = True)
+		Dim buscar As New frmCriteriosBusqueda(Me._database, Me._applyPaymentFilter)
 		' The criteria are replaced only on OK, so Cancel keeps the current list.
 		If buscar.ShowDialog = DialogResult.OK Then
 			Me._searchCriteria = buscar._criterios

@@ -72,7 +72,7 @@ Partial Public Class frmDevolucionGastos
             ' beats the payment colour.
             If oRow.Cells("pagada").Value = My.Resources.Resources.msgDevolucion_pago_ordinario Then
                 oRow.DefaultCellStyle.BackColor = Me.Panel10.BackColor
-            ElseIf _flagOne Then
+            ElseIf _applyPaymentFilter Then
                 oRow.DefaultCellStyle.BackColor = Me.Panel9.BackColor
             End If
             If oRow.Cells("tipoGasto").Value = My.Resources.Resources.msgDevolucionGastos_Diferido Then

@@ -309,7 +309,7 @@ Partial Public Class frmDevolucionGastos
     End Sub
 
     Private Sub OpenVideo(sender As Object, e As EventArgs) Handles cmdYoutube.Click
-        If _flagOne = True Then
+        If _applyPaymentFilter Then
             System.Diagnostics.Process.Start("https://www.youtube.com/watch?v=f_W9G4zKCgo")
         Else
             System.Diagnostics.Process.Start("https://www.youtube.com/watch?v=IF0SWsxgoCI")
