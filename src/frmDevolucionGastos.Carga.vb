@@ -60,11 +60,11 @@ Partial Public Class frmDevolucionGastos
         cmdYoutube.Location = cmdAyuda.Location
         ' Both checks are exact string matches, so accents and case must match: "Autónomo" here,
         ' "Autonomo" below.
-        If _currentState = "Autónomo Titular" Then
+        If _versionName = "Autónomo Titular" Then
             cmdAyuda.Visible = 0
             cmdYoutube.Visible = 0
         End If
-        If _currentState = "Autonomo Administrativo" Then
+        If _versionName = "Autonomo Administrativo" Then
             cmdAyuda.Visible = 0
             cmdYoutube.Visible = 0
         End If

@@ -4,10 +4,10 @@ Partial Public Class frmDevolucionGastos
     Inherits System.Windows.Forms.Form
 
     Dim _dateFormat$ = StringTable.GetString(5900)
-    Dim _providerName$ = StringTable.GetString(30298)
+    Dim _searchDateFormat$ = StringTable.GetString(30298)
     Dim _applyPaymentFilter As Boolean = EmbeddedDataReader.ReadInt32(18856) <> 0
     Dim _forecastMode As Boolean = EmbeddedDataReader.ReadInt32(18860) <> 0
-    Dim _currentState$ = StringTable.GetString(5921)
+    Dim _versionName$ = StringTable.GetString(5921)
     Dim _flagThree As Boolean = EmbeddedDataReader.ReadInt32(18864) <> 0
     Dim _colorIndex As Integer = EmbeddedDataReader.ReadInt32(18868)
     Dim _buttonColors() As Color = {Color.Honeydew, Color.LightGreen, Color.MediumSpringGreen, Color.DarkSeaGreen}
@@ -56,22 +56,22 @@ Partial Public Class frmDevolucionGastos
         _colorizer.ColorearFormulario(Me)
 
         ' Or evaluates both Contains calls. Either match switches the date format, and the
-        ' provider name takes the same value.
+        ' search date format takes the same value.
         If LCase(_database.conexion.ConnectionString) _
             .Contains(StringTable.GetString(34)) Or LCase(_database.conexion.ConnectionString) _
             .Contains(StringTable.GetString(43)) Then
             _dateFormat = StringTable.GetString(98)
-            _providerName = _dateFormat
+            _searchDateFormat = _dateFormat
         End If
 
         ' The second text is checked only when the first is absent, so the first match sets the
-        ' state.
+        ' version name.
         If UCase(_database.conexion.ConnectionString) _
             .Contains(StringTable.GetString(115)) Then
-            _currentState = StringTable.GetString(156)
+            _versionName = StringTable.GetString(156)
         ElseIf UCase(_database.conexion.ConnectionString) _
                 .Contains(StringTable.GetString(185)) Then
-            _currentState = StringTable.GetString(232)
+            _versionName = StringTable.GetString(232)
         End If
 
         ' The caller's mode arguments replace the defaults read when the fields were initialised.
@@ -102,7 +102,7 @@ Partial Public Class frmDevolucionGastos
         _colorizer = New Redimensionar.Colorear(_database.conexion, "", "")
         _colorizer.ColorearFormulario(Me)
 
-        ' Unlike the other constructor, this one leaves the provider name, the second state check
+        ' Unlike the other constructor, this one leaves the search date format, the second version check
         ' and the mode flags at their defaults.
         If LCase(_database.conexion.ConnectionString) _
             .Contains(StringTable.GetString(34)) Or LCase(_database.conexion.ConnectionString) _
@@ -112,7 +112,7 @@ Partial Public Class frmDevolucionGastos
 
         If UCase(_database.conexion.ConnectionString) _
             .Contains(StringTable.GetString(115)) Then
-            _currentState = StringTable.GetString(156)
+            _versionName = StringTable.GetString(156)
         End If
 
     End Sub

@@ -15,7 +15,7 @@ Partial Public Class frmDevolucionGastos
 
         ' sCriterios is also appended after " from gastos " in both totals queries, so these
         ' fragments must form a valid condition there too.
-        Dim aLinea() = {My.Resources.Resources.msgDevolucion_de, Format(_searchCriteria.desde, _providerName), My.Resources.Resources.msgDevolucion_a, Format(_searchCriteria.hasta, _providerName), My.Resources.Resources.msgDevolucion_comprasDel}
+        Dim aLinea() = {My.Resources.Resources.msgDevolucion_de, Format(_searchCriteria.desde, _searchDateFormat), My.Resources.Resources.msgDevolucion_a, Format(_searchCriteria.hasta, _searchDateFormat), My.Resources.Resources.msgDevolucion_comprasDel}
         Dim sCriterios = String.Concat(aLinea)
         ' A supplier or tax type of zero or less means no filter.
         If _searchCriteria.codProveedor > 0 Then
