@@ -89,9 +89,9 @@ Partial Public Class frmDevolucionGastos
             dtpFechaPago.Value = Fecha_Pago
             Dim Pdte_Pago As Double = 0
 
-            ' The pending amount is rounded to _colorIndex decimals away from zero, so 12.345 with
+            ' The pending amount is rounded to _decimalDigits decimals away from zero, so 12.345 with
             ' two decimals gives 12.35. A result of exactly zero is replaced by the full Importe.
-            Pdte_Pago = Math.Round(GetPendingAmount(_database, gridGastos.Rows(_selectedRowIndex).Cells("IdGastos").Value, 0), _colorIndex, MidpointRounding.AwayFromZero)
+            Pdte_Pago = Math.Round(GetPendingAmount(_database, gridGastos.Rows(_selectedRowIndex).Cells("IdGastos").Value, 0), _decimalDigits, MidpointRounding.AwayFromZero)
             If Pdte_Pago = 0 Then Pdte_Pago = gridGastos.Rows(_selectedRowIndex).Cells("Importe").Value
 
             If _flagThree Then
@@ -99,7 +99,7 @@ Partial Public Class frmDevolucionGastos
 
                 CargarGridDetalles()
             Else
-                lblPendientePago.Text = FormatNumber(Pdte_Pago, _colorIndex, TriState.False, TriState.False, TriState.False)
+                lblPendientePago.Text = FormatNumber(Pdte_Pago, _decimalDigits, TriState.False, TriState.False, TriState.False)
                 CargarGridDetalles()
             End If
             lblPendientePago.Visible = True

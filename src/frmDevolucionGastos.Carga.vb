@@ -97,7 +97,7 @@ Partial Public Class frmDevolucionGastos
         ' Only the first row is used. With no rows, the four fields keep their earlier values.
         If dtRead.Read Then
             ' DBNull becomes 0 or "", so these fields never hold DBNull.
-            _colorIndex = IIf(IsDBNull(dtRead.Item("BD_BancoIncorrecto")), 0, dtRead.Item("BD_BancoIncorrecto"))
+            _decimalDigits = IIf(IsDBNull(dtRead.Item("BD_BancoIncorrecto")), 0, dtRead.Item("BD_BancoIncorrecto"))
             _extraText35 = IIf(IsDBNull(dtRead.Item("N_Incorrecto")), "", dtRead.Item("N_Incorrecto"))
             _extraText34 = IIf(IsDBNull(dtRead.Item("N_Unificado")), "", dtRead.Item("N_Unificado"))
             _extraText33 = IIf(IsDBNull(dtRead.Item("Id_Unificado")), "", dtRead.Item("Id_Unificado"))

@@ -9,7 +9,7 @@ Partial Public Class frmDevolucionGastos
     Dim _forecastMode As Boolean = EmbeddedDataReader.ReadInt32(18860) <> 0
     Dim _versionName$ = StringTable.GetString(5921)
     Dim _flagThree As Boolean = EmbeddedDataReader.ReadInt32(18864) <> 0
-    Dim _colorIndex As Integer = EmbeddedDataReader.ReadInt32(18868)
+    Dim _decimalDigits As Integer = EmbeddedDataReader.ReadInt32(18868)
     Dim _buttonColors() As Color = {Color.Honeydew, Color.LightGreen, Color.MediumSpringGreen, Color.DarkSeaGreen}
     Dim _currentExpenseId As Long = EmbeddedDataReader.ReadInt32(18892)
     Dim _canRefund As Boolean = EmbeddedDataReader.ReadInt32(18896) <> 0

@@ -42,8 +42,8 @@ Partial Public Class frmDevolucionGastos
                 imp1 = baseImp / (1 + prc_Imp1 + prc_Imp2)
                 imp2 = imp1 * prc_Imp1
                 imp1S = imp1 * prc_Imp2
-                imp2 = Math.Round(imp2, _colorIndex, MidpointRounding.AwayFromZero)
-                imp1S = Math.Round(imp1S, _colorIndex, MidpointRounding.AwayFromZero)
+                imp2 = Math.Round(imp2, _decimalDigits, MidpointRounding.AwayFromZero)
+                imp1S = Math.Round(imp1S, _decimalDigits, MidpointRounding.AwayFromZero)
 
                 Dim campos As String = ""
                 campos = "id," & codigo & ","

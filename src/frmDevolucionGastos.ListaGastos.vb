@@ -154,9 +154,9 @@ Partial Public Class frmDevolucionGastos
         If lector.Read Then
 
             ' A sum over no matching rows comes back as DBNull and is shown as 0.
-            txtTotal.Text = FormatNumber(IIf(IsDBNull(lector.Item("total")), 0, lector.Item("total")), _colorIndex)
-            txtTotalImpuesto.Text = FormatNumber(IIf(IsDBNull(lector.Item("totalImpuesto")), 0, lector.Item("totalImpuesto")) + IIf(IsDBNull(lector.Item("totalRecargo")), 0, lector.Item("totalRecargo")), _colorIndex)
-            txtTotalNeto.Text = FormatNumber(IIf(IsDBNull(lector.Item("neto")), 0, lector.Item("neto")), _colorIndex)
+            txtTotal.Text = FormatNumber(IIf(IsDBNull(lector.Item("total")), 0, lector.Item("total")), _decimalDigits)
+            txtTotalImpuesto.Text = FormatNumber(IIf(IsDBNull(lector.Item("totalImpuesto")), 0, lector.Item("totalImpuesto")) + IIf(IsDBNull(lector.Item("totalRecargo")), 0, lector.Item("totalRecargo")), _decimalDigits)
+            txtTotalNeto.Text = FormatNumber(IIf(IsDBNull(lector.Item("neto")), 0, lector.Item("neto")), _decimalDigits)
 
         End If
 
@@ -183,7 +183,7 @@ Partial Public Class frmDevolucionGastos
             If txtTotal.Text.Length > 0 Then
                 total = CDbl(txtTotal.Text)
             End If
-            txtTotalPendiente.Text = FormatNumber(total - subtotal, _colorIndex)
+            txtTotalPendiente.Text = FormatNumber(total - subtotal, _decimalDigits)
         End If
         ' There is no else branch, so other payment states leave the column visibility from the
         ' previous load.

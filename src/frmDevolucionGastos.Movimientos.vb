@@ -37,10 +37,10 @@ Partial Public Class frmDevolucionGastos
             ' (the highest Numero), and that is the id InsertReturnRecord receives below.
             IDMovimiento = CLng(dr(StringTable.msg(13258)))
 
-            ' _colorIndex is the number of decimal places here, so it must stay within 0 to 15 or
+            ' _decimalDigits is the number of decimal places here, so it must stay within 0 to 15 or
             ' Math.Round throws; with 2, a pending 12.345 becomes 12.35 because midpoints round
             ' away from zero.
-            Importe = Math.Round(GetPendingAmount(cnxBD, IdProveedor, IDMovimiento), _colorIndex, MidpointRounding.AwayFromZero)
+            Importe = Math.Round(GetPendingAmount(cnxBD, IdProveedor, IDMovimiento), _decimalDigits, MidpointRounding.AwayFromZero)
 
             ' A negative pending amount leaves the row's column with the value the query returned.
             If Importe >= 0 Then

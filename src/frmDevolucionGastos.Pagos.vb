@@ -102,7 +102,7 @@ Partial Public Class frmDevolucionGastos
     Private Sub OnAmountKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPago.KeyPress, txtImporteMod.KeyPress
         Dim blanco As New Comprobaciones.Comprobaciones()
         ' The typed key is replaced by whatever textoNumerico returns for it.
-        e.KeyChar = blanco.textoNumerico(e.KeyChar, sender, _colorIndex)
+        e.KeyChar = blanco.textoNumerico(e.KeyChar, sender, _decimalDigits)
 
     End Sub
 
