@@ -8,13 +8,13 @@ Partial Public Class frmDevolucionGastos
         ' Nothing happens unless a row is selected and the grid has rows. Every cell read below
         ' uses _selectedRowIndex.
         If _selectedRowIndex > -1 And gridGastos.Rows.Count > 0 Then
-            picCambiaConcepto.Visible = _flagThree
-            picCambiaImporte.Visible = _flagThree
-            picCambiaProveedor.Visible = _flagThree
-            picCambiarFecha.Visible = _flagThree
-            ' When _flagThree is set, the panel shows paid and returned amounts and hides payment
+            picCambiaConcepto.Visible = _editMode
+            picCambiaImporte.Visible = _editMode
+            picCambiaProveedor.Visible = _editMode
+            picCambiarFecha.Visible = _editMode
+            ' When _editMode is set, the panel shows paid and returned amounts and hides payment
             ' entry. Otherwise it shows the pending amount and the fields for a new payment.
-            If _flagThree Then
+            If _editMode Then
                 Label17.Text = "Importe pagado:"
                 Label20.Text = "Importe devuelto:"
 
@@ -94,7 +94,7 @@ Partial Public Class frmDevolucionGastos
             Pdte_Pago = Math.Round(GetPendingAmount(_database, gridGastos.Rows(_selectedRowIndex).Cells("IdGastos").Value, 0), _decimalDigits, MidpointRounding.AwayFromZero)
             If Pdte_Pago = 0 Then Pdte_Pago = gridGastos.Rows(_selectedRowIndex).Cells("Importe").Value
 
-            If _flagThree Then
+            If _editMode Then
                 lblPendientePago.Text = gridGastos.Rows(_selectedRowIndex).Cells("Importe").Value
 
                 CargarGridDetalles()
@@ -119,7 +119,7 @@ Partial Public Class frmDevolucionGastos
 
 
             LoadPaymentHistory()
-            ' When _flagThree hides txtPago, Focus has no effect, because a hidden control cannot
+            ' When _editMode hides txtPago, Focus has no effect, because a hidden control cannot
             ' take focus.
             txtPago.Focus()
         End If
@@ -167,7 +167,7 @@ Partial Public Class frmDevolucionGastos
         If gridImpuesto.Rows.Count > 0 Then
             gridImpuesto.Visible = True
 
-            If _flagThree Then
+            If _editMode Then
                 lblPendientePago.Text = gridImpuesto.Rows(0).Cells("ImportePagado").Value
             Else
                 lblPendientePago.Text = gridImpuesto.Rows(0).Cells("ImportePagado").Value

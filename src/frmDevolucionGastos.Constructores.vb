@@ -8,7 +8,7 @@ Partial Public Class frmDevolucionGastos
     Dim _applyPaymentFilter As Boolean = EmbeddedDataReader.ReadInt32(18856) <> 0
     Dim _forecastMode As Boolean = EmbeddedDataReader.ReadInt32(18860) <> 0
     Dim _versionName$ = StringTable.GetString(5921)
-    Dim _flagThree As Boolean = EmbeddedDataReader.ReadInt32(18864) <> 0
+    Dim _editMode As Boolean = EmbeddedDataReader.ReadInt32(18864) <> 0
     Dim _decimalDigits As Integer = EmbeddedDataReader.ReadInt32(18868)
     Dim _buttonColors() As Color = {Color.Honeydew, Color.LightGreen, Color.MediumSpringGreen, Color.DarkSeaGreen}
     Dim _currentExpenseId As Long = EmbeddedDataReader.ReadInt32(18892)

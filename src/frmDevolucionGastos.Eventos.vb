@@ -125,14 +125,14 @@ Partial Public Class frmDevolucionGastos
 	Private Sub OnToggleStateClick(sender As Object, e As EventArgs) Handles cmdCancelarPago.Click
 		Me.frCambioEstado.Visible = 1
 		' This flag picks the branch taken when the state change is confirmed.
-		Me._flagThree = True
+		Me._editMode = True
 	End Sub
 
 	Private Sub OnConfirmStateChangeClick(sender As Object, e As EventArgs) Handles cmdGuardarPago.Click
 
 		Dim errores As Boolean
 		errores = False
-		If Me._flagThree Then
+		If Me._editMode Then
 			'Comprobación que el proveedor tenga nombre
 			' Si se cambia a pagada 
 			' comprobamos que está puesta la fecha de pago
@@ -160,7 +160,7 @@ Partial Public Class frmDevolucionGastos
 		End If
 		If errores Then
 			Me.frCambioEstado.Visible = 1
-			Me._flagThree = True
+			Me._editMode = True
 			LoadGastosReport(Me._searchCriteria)
 			ResetForm()
 		End If

@@ -220,7 +220,7 @@ Partial Public Class frmDevolucionGastos
     End Sub
 
     Private Sub EnableReturnButton(sender As Object, e As EventArgs) Handles cmdModificar.Click
-        _flagThree = True
+        _editMode = True
         SetMiniImagenBoton(cmdDevolverGasto, My.Resources.grabar)
 
     End Sub
@@ -319,7 +319,7 @@ Partial Public Class frmDevolucionGastos
     ' Mientras el panel de cambio de estado está abierto no se cambian los criterios de la lista.
     Private Sub UpdateChangeStateVisibility(sender As Object, e As EventArgs) Handles frCambioEstado.VisibleChanged
         cmdHistorial.Visible = Not frCambioEstado.Visible
-        PictureBox2.Visible = _flagThree
+        PictureBox2.Visible = _editMode
     End Sub
 
     ' La celda "Eliminar" del histórico borra ese pago del gasto, tras confirmarlo.
