@@ -105,13 +105,13 @@ Partial Public Class frmDevolucionGastos
         dtRead.Close()
         ' Runs only when the connection string contains both markers. It keeps the text before the
         ' first space and removes "interno". For example, "BdFacturacion_interno Data Source=x"
-        ' gives "BdFacturacion_". Otherwise _codeText keeps its earlier value.
+        ' gives "BdFacturacion_". Otherwise _dataSource keeps its earlier value.
         If Me._database.conexion.ConnectionString.Contains("BdFacturacion") Then
             If Me._database.conexion.ConnectionString.Contains("interno") Then
                 Dim Conex As String = Me._database.conexion.ConnectionString
                 Dim Vec() As String = Conex.Split(New Char() {" "c})
-                Me._codeText = Vec(0)
-                _codeText = _codeText.Replace("interno", "")
+                Me._dataSource = Vec(0)
+                _dataSource = _dataSource.Replace("interno", "")
             End If
         End If
 

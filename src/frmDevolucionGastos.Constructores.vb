@@ -17,7 +17,7 @@ Partial Public Class frmDevolucionGastos
     Dim _reasonText$ = ""
     Dim _attachmentName$ = ""
     Dim _attachmentPath$ = ""
-    Dim _codeText$ = ""
+    Dim _dataSource$ = ""
 
     Friend WithEvents frAcciones As GroupBox
     Friend WithEvents cmdDevolverGasto As Button

@@ -20,8 +20,8 @@ Partial Public Class frmDevolucionGastos
                     File.Delete(Application.StartupPath & "\Archivos\" & _attachmentName)
                 End If
                 File.Copy(_attachmentPath, Application.StartupPath & "\Archivos\" & _attachmentName)
-                If _codeText.Length > 0 Then
-                    Dim directorio As String = Path.GetDirectoryName(_codeText)
+                If _dataSource.Length > 0 Then
+                    Dim directorio As String = Path.GetDirectoryName(_dataSource)
                     If Directory.Exists(directorio) Then
                         If File.Exists(directorio & "\Archivos\" & _attachmentName) Then
                             File.Delete(directorio & "\Archivos\" & _attachmentName)
