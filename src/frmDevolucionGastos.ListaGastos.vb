@@ -88,7 +88,7 @@ Partial Public Class frmDevolucionGastos
             ' dates leave both cells as they are.
             If Not IsDBNull(oRow.Cells("fechaVenc").Value) Then
                 If oRow.Cells("fechaVenc").Value > Now.Date Then
-                    oRow.Cells("colVencimiento").Value = LoadExpenseInfo(CLng(oRow.Cells("idFPago").Value), fecha)
+                    oRow.Cells("colVencimiento").Value = GetCashMovementName(CLng(oRow.Cells("idFPago").Value), fecha)
                     oRow.Cells("fechaOrden").Value = fecha
                 End If
             End If

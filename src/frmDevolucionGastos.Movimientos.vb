@@ -103,7 +103,7 @@ Partial Public Class frmDevolucionGastos
     ''' <param name="IDMovimiento"></param>
     ''' <returns></returns>
     Friend Function GetPendingAmount(cnxBD As ConexionBD.ConexionBD, IdProveedor As Long, IDMovimiento As Long) As Double
-        Dim Devueltos As Double = 0
+        Dim Pendiente As Double = 0
         Dim SQL As String = StringTable.msg(28601) & IdProveedor
         ' An id of 0 or less leaves out the movement filter, so the query covers the whole
         ' supplier.
@@ -124,13 +124,13 @@ Partial Public Class frmDevolucionGastos
             Dim Devuelto As Double = IIf(IsDBNull(tblRegistro(StringTable.msg(29135))), 0, tblRegistro(StringTable.msg(29135)))
             ' Pending is billed minus returned; for example, 100 billed and 30 returned gives 70.
             ' Null columns count as 0.
-            Devueltos = Facturado - Devuelto
+            Pendiente = Facturado - Devuelto
             ' With nothing billed the result is 0, even if returns exist.
-            If Facturado = 0 Then Devueltos = 0
+            If Facturado = 0 Then Pendiente = 0
         End If
 
         ' When no row comes back, this returns 0.
-        Return Devueltos
+        Return Pendiente
     End Function
 
     ''' <summary>

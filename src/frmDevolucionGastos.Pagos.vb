@@ -128,23 +128,23 @@ Partial Public Class frmDevolucionGastos
     End Sub
 
 
-    Private Function LoadExpenseInfo(idFPago As Long, ByRef fecha As Date) As String
+    Private Function GetCashMovementName(idFPago As Long, ByRef fecha As Date) As String
         ' 1/1/0001 and an empty name mean no cash movement was found. Only the first matching row
         ' is used.
         fecha = New Date(1, 1, 1)
-        Dim idMvto = ""
+        Dim nombreMvto = ""
         Dim comprobarDatos = "select nombre,fecha from movCaja where idFPago=" & idFPago & ""
 
 
         Dim lectorMvto = _database.ConsultaBD_DataTableReader(comprobarDatos)
         If lectorMvto.Read() Then
-            idMvto = IIf(IsDBNull(lectorMvto.Item("nombre")), "", lectorMvto.Item("nombre"))
+            nombreMvto = IIf(IsDBNull(lectorMvto.Item("nombre")), "", lectorMvto.Item("nombre"))
             fecha = IIf(IsDBNull(lectorMvto.Item("fecha")), New Date(1, 1, 1), lectorMvto.Item("fecha"))
 
         End If
         lectorMvto.Close()
 
-        Return idMvto
+        Return nombreMvto
     End Function
 
     Private Sub ShowSelectedExpense(sender As Object, e As EventArgs) Handles cmdEliminarGasto.Click
