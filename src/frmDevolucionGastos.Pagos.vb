@@ -46,7 +46,6 @@ Partial Public Class frmDevolucionGastos
         reader = _database.ConsultaBD_DataTableReader(ordenFPagos)
         Dim i As Integer = 0
         While reader.Read()
-            objpanel_FPago = New PanelTactil.ObjetoPanel()
             ' Button colours repeat every four buttons, so _buttonColors must hold at least four
             ' entries or indexing fails.
             objpanel_FPago = CrearObjetoPanel(reader.Item("nombre"), reader.Item("idFPago"), 14, _buttonColors(i Mod 4))
@@ -61,8 +60,7 @@ Partial Public Class frmDevolucionGastos
 
     End Sub
     Private Sub OnPaymentButtonClick(ByVal sender As Object, ByVal e As Object)
-        Dim objeto As New PanelTactil.ObjetoPanel
-        objeto = e
+        Dim objeto As PanelTactil.ObjetoPanel = e
         ' A button without a value leaves the previously chosen payment method in place.
         If objeto.Valor Is Nothing Then
             Exit Sub
@@ -75,7 +73,6 @@ Partial Public Class frmDevolucionGastos
     End Sub
     Public Function CrearObjetoPanel(nombre As String, codigo As Long, tamLetra As Integer, colorBoton As Color) As PanelTactil.ObjetoPanel
         Dim objPanel = New PanelTactil.ObjetoPanel()
-        objPanel = New PanelTactil.ObjetoPanel()
         objPanel.MostrarImagen = False
         objPanel.VisibleLabel = False
         objPanel.AlineacionTextoLabel = ContentAlignment.MiddleCenter
@@ -93,8 +90,7 @@ Partial Public Class frmDevolucionGastos
     End Function
     Private Sub HighlightControlYellow(sender As Object, e As EventArgs) Handles txtPago.GotFocus, txtImporteMod.GotFocus, txtConceptoMod.GotFocus, cbProveedoresMod.GotFocus
 
-        Dim caller = sender
-        caller.BackColor = Color.Yellow
+        sender.BackColor = Color.Yellow
         sender.SelectAll()
 
     End Sub
