@@ -46,7 +46,7 @@ Partial Public Class frmDevolucionGastos
 
             ' Fallback when the row has no supplier name. IdProveedor is read only together with a
             ' non-null name.
-            Dim Proveedor As String = "Varios"
+            Dim Proveedor As String = FunAuxiliares.NOMBRE_DB_EMPRESAS
             Dim IdProveedor As Long = 3
 
             If IsDBNull(gridGastos.Rows(_selectedRowIndex).Cells("Proveedor").Value) = False Then
@@ -114,7 +114,7 @@ Partial Public Class frmDevolucionGastos
             txtPago.Text = ""
             dtpFecha.Value = Date.Now
             lblNomFPago.Text = ""
-            lblNomFPago.Tag = 0
+            lblNomFPago.Tag = FORMAPAGO_POR_DEFECTO
             frCambioEstado.Visible = True
 
 
