@@ -186,12 +186,6 @@ Partial Public Class frmDevolucionGastos
     Private Sub Cargarmovimientoscuentas()
         Label31.Text = "Movimiento de la cuenta Nº" & lblNumero.Text
 
-        Dim SaldoCuenta As Double = 0
-        Dim ImporteArreglo As Double = 0
-        Dim ImporteGasto As Double = 0
-        Dim ImportePago As Double = 0
-        Dim ImporteIngreso As Double = 0
-
 
         LoadExpenseRows(_database, _currentExpenseId, gridPagos)
 

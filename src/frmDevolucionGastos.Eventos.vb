@@ -154,8 +154,7 @@ Partial Public Class frmDevolucionGastos
 					errores = False
 				End If
 			Else
-				Dim con As MsgBoxResult
-				con = MsgBox(CONFIRMAR_CAMBIO_ESTADO, vbOKCancel, TITULO_CONFIRMACION)
+				MsgBox(CONFIRMAR_CAMBIO_ESTADO, vbOKCancel, TITULO_CONFIRMACION)
 			End If
 		End If
 		If errores Then

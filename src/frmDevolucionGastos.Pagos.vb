@@ -163,7 +163,7 @@ Partial Public Class frmDevolucionGastos
         If path.Length > 0 Then
             If System.IO.File.Exists(Application.StartupPath & "\" & path) Then
                 ' Opens the file with the program the system associates with its type.
-                Dim imagen As Process = Process.Start(Application.StartupPath & "\" & path)
+                Process.Start(Application.StartupPath & "\" & path)
             Else
                 MsgBox("La imágen ""<" & path & ">"" no existe en el directorio " & Application.StartupPath & ".", MsgBoxStyle.Exclamation, "Gastos")
             End If
