@@ -267,7 +267,7 @@ Public Class FrmAltaGastosTests
     End Sub
 
     'Falla mientras el valor con que se compara la respuesta del límite
-    '(EmbeddedDataReader.ReadInt32(8984), frmAltaGastos.4) salga en blanco: con «límite alcanzado»
+    '(EmbeddedDataReader.ReadInt32(8984), frmAltaGastos.Guardar) salga en blanco: con «límite alcanzado»
     '(0) la comparación 0 = 0 deja guardar, que corre hasta leer la rejilla por un nombre de columna
     'oculto (.Cells(StringTable.GetString(8891))) y falla
     <Fact(Skip:="valor oculto en blanco: EmbeddedDataReader.ReadInt32(8984)")>
