@@ -21,8 +21,8 @@ Partial Public Class frmAltaGastos
         ' focus or highlights its field. The result stays False unless every check passes.
         Dim retorno As Boolean = False
         If optFactura.Checked = True Or optTicket.Checked = True Then
-            ' A _minimumAmount of -1 or less is treated as no supplier selected.
-            If _minimumAmount > -1 Then
+            ' A _supplierId of -1 or less is treated as no supplier selected.
+            If _supplierId > -1 Then
                 If cbConceptos.Text.Length > 0 Then
                     ' Once the amounts are in the tax grid (adding a line clears these boxes), the grid
                     ' stands for them.
@@ -30,10 +30,10 @@ Partial Public Class frmAltaGastos
                         If txtTipoImpuesto.Text.Length > 0 Or gridImpuesto.RowCount > 0 Then
                             If txtTipoRecargoEquiv.Text.Length > 0 Or gridImpuesto.RowCount > 0 Then
                                 If optPagado.Checked = True Or optPendiente.Checked = True Then
-                                    ' Paid needs at least one installment, and pending needs
-                                    ' nothing more. Paid with zero installments reaches the Else
+                                    ' Paid needs a chosen payment method, and pending needs
+                                    ' nothing more. Paid with no payment method reaches the Else
                                     ' branch and highlights the payment panel.
-                                    If optPagado.Checked = True And _installmentCount > 0 Then
+                                    If optPagado.Checked = True And _paymentMethodId > 0 Then
                                         retorno = True
                                     ElseIf optPendiente.Checked = True Then
                                         retorno = True

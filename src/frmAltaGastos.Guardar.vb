@@ -19,7 +19,7 @@ Partial Public Class frmAltaGastos
             If IsFormValid() Then
 
                 If _isInvoice Then
-                    _minimumAmount = EmbeddedDataReader.ReadInt32(8988)
+                    _supplierId = EmbeddedDataReader.ReadInt32(8988)
                 End If
 
                 If _backupFileName.Length > EmbeddedDataReader.ReadInt32(8992) Then
@@ -70,13 +70,13 @@ Partial Public Class frmAltaGastos
 
                 cad = cad & StringTable.GetString(4370) & IdH_Facturas_Pendientes & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9674) & DocumentNumberBox.Text & StringTable.GetString(4068)
-                cad = cad & StringTable.GetString(4047) & _minimumAmount & StringTable.GetString(4068)
+                cad = cad & StringTable.GetString(4047) & _supplierId & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4071) & cbConceptos.Text & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4090) & TotalIVA & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4107) & Total & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4126) & EmbeddedDataReader.ReadInt32(9028) & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4357) & dtpFecha.Value.ToString(DateFormat) & StringTable.GetString(4068)
-                cad = cad & StringTable.GetString(9707) & _installmentCount & StringTable.GetString(4068)
+                cad = cad & StringTable.GetString(9707) & _paymentMethodId & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9728) & _backupFileName & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9745) & IIf(optFactura.Checked, StringTable.GetString(7512), StringTable.GetString(7478)) & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9766) & optPagado.Checked & StringTable.GetString(4068)
@@ -115,7 +115,7 @@ Partial Public Class frmAltaGastos
                     cad = StringTable.GetString(4402) & IdH_Facturas_Pendientes & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4421) & AppHelpers.GetClientAmount(_database, IdH_Facturas_Pendientes) & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4357) & dtpFechaPago.Value.ToString(DateFormat) & StringTable.GetString(4068)
-                    cad = cad & StringTable.GetString(9707) & _installmentCount & StringTable.GetString(4068)
+                    cad = cad & StringTable.GetString(9707) & _paymentMethodId & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4090) & TotalIVA & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4552) & AppHelpers.ResourceText & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4571)

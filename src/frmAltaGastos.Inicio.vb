@@ -61,8 +61,8 @@ Partial Public Class frmAltaGastos
         Call LoadConceptos()
 
         lblNomProveedor.Text = ""
-        _minimumAmount = -1
-        _installmentCount = -1
+        _supplierId = -1
+        _paymentMethodId = -1
 
         lblNomFPago.Text = ""
         ' LoadConceptos must leave at least one item in cbConceptos, or setting index 0 throws

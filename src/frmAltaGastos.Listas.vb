@@ -50,7 +50,7 @@ Partial Public Class frmAltaGastos
         ' An empty Valor would make CLng throw, so the click is ignored and the previous selection
         ' stays.
         If Objeto.Valor = "" Then Exit Sub
-        _minimumAmount = CLng(Objeto.Valor)
+        _supplierId = CLng(Objeto.Valor)
         lblNomProveedor.Text = Objeto.TextoBoton
         cmdHistorial.Text = "Historial " & lblNomProveedor.Text
         ' The history button is shown only when the ObligarProveedores setting is nonzero.
@@ -129,7 +129,7 @@ Partial Public Class frmAltaGastos
         Objeto = CType(objetoPanel, PanelTactil.ObjetoPanel)
 
         If Objeto.Valor = "" Then Exit Sub
-        _installmentCount = CLng(Objeto.Valor)
+        _paymentMethodId = CLng(Objeto.Valor)
         lblNomFPago.Text = Objeto.TextoBoton
     End Sub
 

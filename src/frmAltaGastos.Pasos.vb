@@ -230,7 +230,7 @@ Partial Public Class frmAltaGastos
         SecondPanel.Visible = False
         _isInvoice = False
         optFactura.Checked = True
-        _minimumAmount = 0
+        _supplierId = 0
         FirstPanel.Visible = True
         cmdAnterior.Visible = False
         DocumentNumberBox.Focus()

@@ -137,8 +137,8 @@ Partial Public Class frmAltaGastos
     ''' <summary>
     ''' Long is 64-bit and starts at zero until set, as does the next field.
     ''' </summary>
-    Private _minimumAmount As Long
-    Private _installmentCount As Long
+    Private _supplierId As Long
+    Private _paymentMethodId As Long
     Private _backupFileName As String
     Private _attachmentPath As String
     Private _dataSource As String
