@@ -163,9 +163,9 @@ Partial Public Class frmAltaGastos
             ' ConfigNumber is the value FilterNumericKeyPress passes to textoNumericoNegativo.
             EmbeddedResources.AppHelpers.ConfigNumber = IIf(IsDBNull(dataReaderP.Item("tipoImpuesto")), 0, dataReaderP.Item("tipoImpuesto"))
             If IsDBNull(dataReaderP.Item("idGasto")) = False Then
-                ' _lastStatusText is set only when a row exists and idGasto is not null. Otherwise
+                ' _hideSurcharge is set only when a row exists and idGasto is not null. Otherwise
                 ' it keeps its previous value.
-                _lastStatusText = dataReaderP.Item("idGasto")
+                _hideSurcharge = dataReaderP.Item("idGasto")
             End If
         End If
 
@@ -188,7 +188,7 @@ Partial Public Class frmAltaGastos
 
         ' Only the text "si" in any letter case hides the surcharge labels and field and shows the
         ' tipoImpuesto grid column. Any other value leaves the current visibility unchanged.
-        If LCase(_lastStatusText) = "si" Then
+        If LCase(_hideSurcharge) = "si" Then
             Label33.Visible = False
             Label34.Visible = False
             Label35.Visible = False

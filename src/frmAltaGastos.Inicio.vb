@@ -29,11 +29,11 @@ Partial Public Class frmAltaGastos
         Call LoadProveedores("")
         Call LoadFormasPago()
         cmdYoutube.Location = cmdAyuda.Location
-        If _attachmentName = "Español" Then
+        If _language = "Español" Then
             cmdAyuda.Visible = True
             cmdYoutube.Visible = True
         End If
-        If _attachmentName = "English" Then
+        If _language = "English" Then
             cmdAyuda.Visible = True
             cmdYoutube.Visible = True
         End If

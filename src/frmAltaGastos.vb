@@ -12,7 +12,7 @@ Partial Public Class frmAltaGastos
     ''' </summary>
     Private DateFormat As String
     Private _utilities As Utilidades1 ' Objeto para foco de los datos a teclado
-    Private _attachmentName As String
+    Private _language As String
     Private ColorPalette As Colorear
 
     ''' <summary>
@@ -143,7 +143,7 @@ Partial Public Class frmAltaGastos
     Private _attachmentPath As String
     Private _dataSource As String
     Private _isInvoice As Boolean
-    Private _lastStatusText As String
+    Private _hideSurcharge As String
 
     Public Sub New(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1)
         _database = _bd
