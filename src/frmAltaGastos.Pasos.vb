@@ -6,11 +6,11 @@ Partial Public Class frmAltaGastos
     '@@@@@@@@@@@
 
     Private Sub RecalculateAmounts(sender As Object, e As EventArgs) Handles txtTipoImpuesto.TextChanged, txtNeto.TextChanged
-        ' _isDirty guards against re-entry: writing txtImporte, txtNeto or the surcharge box below
+        ' _recalculating guards against re-entry: writing txtImporte, txtNeto or the surcharge box below
         ' raises their own TextChanged, and any handler that checks the flag skips while it is
         ' True.
-        If _isDirty = False Then
-            _isDirty = True
+        If _recalculating = False Then
+            _recalculating = True
 
             Dim neto As Double = 0
             Dim importe As Double = 0
@@ -52,7 +52,7 @@ Partial Public Class frmAltaGastos
             ' FormatNumber is called without digit grouping so this text converts back with CDbl
             ' when a row is added.
             lblValorImpuesto.Text = FormatNumber(valImpuesto, 2, TriState.False, TriState.False, TriState.False)
-            _isDirty = False
+            _recalculating = False
         End If
     End Sub
 
@@ -237,7 +237,7 @@ Partial Public Class frmAltaGastos
     End Sub
 
     Private Sub ApplySurcharge(sender As Object, e As EventArgs)
-        If _isDirty = False Then
+        If _recalculating = False Then
             Dim ok As Boolean
 
             ok = True
@@ -251,7 +251,7 @@ Partial Public Class frmAltaGastos
             If ok Then
                 ' The flag is raised before writing txtImporte so the recalculation that write
                 ' triggers is skipped.
-                _isDirty = True
+                _recalculating = True
                 Dim importe1 As Double = 0
                 Dim recargoEquiv1 As Double = 0
                 If txtTipoRecargoEquiv.Text.Length > 0 Then
@@ -264,7 +264,7 @@ Partial Public Class frmAltaGastos
                     importe1 = importe1 + recargoEquiv1
                     txtImporte.Text = FormatNumber(importe1, 2, TriState.False, TriState.False, TriState.False)
                 End If
-                _isDirty = False
+                _recalculating = False
             End If
         End If
     End Sub

@@ -3,9 +3,9 @@ Partial Public Class frmAltaGastos
 
     ' cambia el valor del campo de texto al cambiar el tipo de Recargo de Equivalencia
     Private Sub RecalculateAmounts2(sender As System.Object, e As System.EventArgs) Handles txtTipoRecargoEquiv.TextChanged
-        '_isDirty evita que entre en un bucle entre estos TextBox: al cambiar los TipoImpuesto actualiza los Importe y viceversa
-        If _isDirty = False Then
-            _isDirty = True
+        '_recalculating evita que entre en un bucle entre estos TextBox: al cambiar los TipoImpuesto actualiza los Importe y viceversa
+        If _recalculating = False Then
+            _recalculating = True
             'inicializo Base e Importe. Los Impuestos estan puestos a 0 y se asignaran según los casos
             Dim Base As Double = 0 ' base seria el precio neto antes de añadirle los impuestos y RE
             ' Without a tax rate the tax is 0, so the net and the gross are the same amount. The net
@@ -63,7 +63,7 @@ Partial Public Class frmAltaGastos
             ' When a rate is empty, its label shows 0.00.
             lblValorImpuesto.Text = FormatNumber(ImporteImpuesto, 2, TriState.True, TriState.UseDefault, TriState.True)
             lblRecargoEquivalencia.Text = FormatNumber(ImporteRecargo, 2, TriState.True, TriState.UseDefault, TriState.True)
-            _isDirty = False
+            _recalculating = False
         End If
     End Sub
 End Class

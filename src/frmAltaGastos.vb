@@ -119,7 +119,7 @@ Partial Public Class frmAltaGastos
     ''' <summary>
     ''' Starts as False when the form is constructed.
     ''' </summary>
-    Private _isDirty As Boolean
+    Private _recalculating As Boolean
     Private _database As ConexionBD.ConexionBD
 
     ''' <summary>
