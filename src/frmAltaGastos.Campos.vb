@@ -113,10 +113,10 @@ Partial Public Class frmAltaGastos
                 Dim ruta As String = dlgAbrir.FileName
                 If ruta.Length > 0 Then
                     ' The full path is kept for the attachment, while only the file name is shown
-                    ' and stored in _backupFileName.
+                    ' and stored in _attachmentFileName.
                     _attachmentPath = ruta
-                    _backupFileName = Path.GetFileName(ruta)
-                    lblNomAdjunto.Text = _backupFileName
+                    _attachmentFileName = Path.GetFileName(ruta)
+                    lblNomAdjunto.Text = _attachmentFileName
                     lblNomAdjunto.Visible = True
                 End If
             Catch ex As Exception

@@ -22,19 +22,19 @@ Partial Public Class frmAltaGastos
                     _supplierId = EmbeddedDataReader.ReadInt32(8988)
                 End If
 
-                If _backupFileName.Length > EmbeddedDataReader.ReadInt32(8992) Then
-                    If System.IO.File.Exists(Application.StartupPath + StringTable.GetString(9210) + _backupFileName) Then
-                        System.IO.File.Delete(Application.StartupPath + StringTable.GetString(9210) + _backupFileName)
+                If _attachmentFileName.Length > EmbeddedDataReader.ReadInt32(8992) Then
+                    If System.IO.File.Exists(Application.StartupPath + StringTable.GetString(9210) + _attachmentFileName) Then
+                        System.IO.File.Delete(Application.StartupPath + StringTable.GetString(9210) + _attachmentFileName)
                     End If
-                    System.IO.File.Copy(_attachmentPath, Application.StartupPath + StringTable.GetString(9210) + _backupFileName)
+                    System.IO.File.Copy(_attachmentPath, Application.StartupPath + StringTable.GetString(9210) + _attachmentFileName)
                     If _dataSource.Length > EmbeddedDataReader.ReadInt32(8996) Then
                         Dim file As String = Path.GetDirectoryName(_dataSource)
 
                         If Directory.Exists(file) Then
-                            If System.IO.File.Exists(file + StringTable.GetString(9210) + _backupFileName) Then
-                                System.IO.File.Delete(file + StringTable.GetString(9210) + _backupFileName)
+                            If System.IO.File.Exists(file + StringTable.GetString(9210) + _attachmentFileName) Then
+                                System.IO.File.Delete(file + StringTable.GetString(9210) + _attachmentFileName)
                             End If
-                            System.IO.File.Copy(_attachmentPath, file + StringTable.GetString(9210) + _backupFileName, CBool(EmbeddedDataReader.ReadInt32(9000)))
+                            System.IO.File.Copy(_attachmentPath, file + StringTable.GetString(9210) + _attachmentFileName, CBool(EmbeddedDataReader.ReadInt32(9000)))
                         End If
                     End If
 
@@ -77,7 +77,7 @@ Partial Public Class frmAltaGastos
                 cad = cad & StringTable.GetString(4126) & EmbeddedDataReader.ReadInt32(9028) & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4357) & dtpFecha.Value.ToString(DateFormat) & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9707) & _paymentMethodId & StringTable.GetString(4068)
-                cad = cad & StringTable.GetString(9728) & _backupFileName & StringTable.GetString(4068)
+                cad = cad & StringTable.GetString(9728) & _attachmentFileName & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9745) & IIf(optFactura.Checked, StringTable.GetString(7512), StringTable.GetString(7478)) & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9766) & optPagado.Checked & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4257) & AppHelpers.CurrentPermissions.codigo & StringTable.GetString(4068)

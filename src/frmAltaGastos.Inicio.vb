@@ -81,7 +81,7 @@ Partial Public Class frmAltaGastos
         lblRecargoEquivalencia.Text = "0"
 
         DocumentNumberBox.Text = ""
-        _backupFileName = ""
+        _attachmentFileName = ""
 
         _attachmentPath = ""
         lblNomAdjunto.Visible = False

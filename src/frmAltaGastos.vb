@@ -139,7 +139,7 @@ Partial Public Class frmAltaGastos
     ''' </summary>
     Private _supplierId As Long
     Private _paymentMethodId As Long
-    Private _backupFileName As String
+    Private _attachmentFileName As String
     Private _attachmentPath As String
     Private _dataSource As String
     Private _isInvoice As Boolean
