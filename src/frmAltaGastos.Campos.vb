@@ -205,7 +205,7 @@ Partial Public Class frmAltaGastos
     'PRIVADO
     'Ocultamos el label de informacion
     '-----------------------------------------------------
-    Private Sub ShowSavedInfo(sender As Object, e As EventArgs) Handles tmrInfoGuardado.Tick
+    Private Sub HideSavedInfo(sender As Object, e As EventArgs) Handles tmrInfoGuardado.Tick
         ' The first tick after a save hides the notice and stops the timer.
         lblInfoGuardado.Visible = False
         tmrInfoGuardado.Enabled = False
@@ -239,7 +239,7 @@ Partial Public Class frmAltaGastos
 
     End Sub
 
-    Private Sub ToggleHistoryVisibility(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub ShowHistory(sender As Object, e As EventArgs) Handles Button1.Click
         ' This only shows the history panels and never hides them.
         frHistorico.Visible = True
         Panel5.Visible = True

@@ -60,7 +60,7 @@ Partial Public Class frmAltaGastos
         Process.Start("www.youtube.com/user/exampleChannel")
     End Sub
 
-    Private Sub OnSearchClick(sender As Object, e As EventArgs) Handles txtBuscaNombre.TextChanged
+    Private Sub OnSearchTextChanged(sender As Object, e As EventArgs) Handles txtBuscaNombre.TextChanged
         LoadProveedores(txtBuscaNombre.Text)
     End Sub
 
@@ -216,14 +216,14 @@ Partial Public Class frmAltaGastos
         End If
     End Sub
 
-    Private Sub ResetToFirstPanel(sender As Object, e As EventArgs) Handles cmdGastoFiscal.Click
+    Private Sub OnFiscalExpenseClick(sender As Object, e As EventArgs) Handles cmdGastoFiscal.Click
         cmdSiguiente.Visible = True
         cmdNuevoGasto.Visible = True
         frTipoGasto.Visible = True
         FirstPanel.Visible = True
     End Sub
 
-    Private Sub ResetToSecondPanel(sender As Object, e As EventArgs) Handles cmdGastoLaboral.Click
+    Private Sub OnLaborExpenseClick(sender As Object, e As EventArgs) Handles cmdGastoLaboral.Click
         cmdSiguiente.Visible = True
         cmdNuevoGasto.Visible = True
         frTipoGasto.Visible = True

@@ -2,7 +2,7 @@ Partial Public Class frmAltaGastos
     Inherits System.Windows.Forms.Form
 
     ' cambia el valor del campo de texto al cambiar el tipo de Recargo de Equivalencia
-    Private Sub RecalculateAmounts2(sender As System.Object, e As System.EventArgs) Handles txtTipoRecargoEquiv.TextChanged
+    Private Sub RecalculateWithSurcharge(sender As System.Object, e As System.EventArgs) Handles txtTipoRecargoEquiv.TextChanged
         '_recalculating evita que entre en un bucle entre estos TextBox: al cambiar los TipoImpuesto actualiza los Importe y viceversa
         If _recalculating = False Then
             _recalculating = True
