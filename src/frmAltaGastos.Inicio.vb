@@ -14,7 +14,7 @@ Partial Public Class frmAltaGastos
     End Sub
 
     Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles Me.Load
-        lblInfoGuardado.BackColor = ColorPalette.ObtenerColor_Foco
+        lblInfoGuardado.BackColor = _colorizer.ObtenerColor_Foco
         Call ApplyTaxVisibility()
         Call ApplyPanelLayout()
         ' The new-expense handler runs with Nothing as its event args, so it must not read e. It
@@ -49,9 +49,9 @@ Partial Public Class frmAltaGastos
         frTipoGasto.Location = FirstPanel.Location
         SecondPanel.Location = FirstPanel.Location
         frTres.Location = FirstPanel.Location
-        FirstPanel.BackColor = ColorPalette.ObtenerColor_Barras
-        SecondPanel.BackColor = ColorPalette.ObtenerColor_Barras
-        frTres.BackColor = ColorPalette.ObtenerColor_Barras
+        FirstPanel.BackColor = _colorizer.ObtenerColor_Barras
+        SecondPanel.BackColor = _colorizer.ObtenerColor_Barras
+        frTres.BackColor = _colorizer.ObtenerColor_Barras
         ' The save button takes the Next button's place. ClearForm hides it until it is needed.
         cmdGuardar.Location = cmdSiguiente.Location
     End Sub

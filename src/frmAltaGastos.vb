@@ -13,7 +13,7 @@ Partial Public Class frmAltaGastos
     Private DateFormat As String
     Private _utilities As Utilidades1 ' Objeto para foco de los datos a teclado
     Private _language As String
-    Private ColorPalette As Colorear
+    Private _colorizer As Colorear
 
     ''' <summary>
     ''' Shared, so one value is held for the type and seen by every instance of the form. It stays
@@ -153,8 +153,8 @@ Partial Public Class frmAltaGastos
         Dim objetoRedimensionar As New Redimensionar.Redimensionar()
         objetoRedimensionar.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
 
-        ColorPalette = New Colorear(_database.conexion, _utilities.disco_num, _utilities.proc)
-        ColorPalette.ColorearFormulario(Me)
+        _colorizer = New Colorear(_database.conexion, _utilities.disco_num, _utilities.proc)
+        _colorizer.ColorearFormulario(Me)
         'Lista de Colores para los paneles
         _panelColors = EmbeddedResources.AppHelpers.PanelPalette
     End Sub
