@@ -42,31 +42,31 @@ Partial Public Class frmAltaGastos
                                         frFPago.BackColor = Color.Yellow
                                     End If
                                 Else
-                                    Dim lanzar As MsgBoxResult = MsgBox("Debe indicar si el gasto está o no pagado", MsgBoxStyle.Exclamation, "Aviso")
+                                    MsgBox("Debe indicar si el gasto está o no pagado", MsgBoxStyle.Exclamation, "Aviso")
                                 End If
                             Else
-                                Dim lanzar As MsgBoxResult = MsgBox("Debe indicar el porcentaje de recargo de equivalencia", MsgBoxStyle.Exclamation, "Aviso")
+                                MsgBox("Debe indicar el porcentaje de recargo de equivalencia", MsgBoxStyle.Exclamation, "Aviso")
                                 txtTipoRecargoEquiv.Focus()
                             End If
                         Else
-                            Dim lanzar As MsgBoxResult = MsgBox("Debe indicar el tipo de impuesto aplicado", MsgBoxStyle.Exclamation, "Aviso")
+                            MsgBox("Debe indicar el tipo de impuesto aplicado", MsgBoxStyle.Exclamation, "Aviso")
                             txtTipoImpuesto.Focus()
                         End If
                     Else
-                        Dim lanzar As MsgBoxResult = MsgBox("No se ha indicado el importe", MsgBoxStyle.Exclamation, "Aviso")
+                        MsgBox("No se ha indicado el importe", MsgBoxStyle.Exclamation, "Aviso")
                         txtImporte.Focus()
                     End If
                 Else
-                    Dim lanzar As MsgBoxResult = MsgBox("No ha seleccionado un concepto de gasto", MsgBoxStyle.Exclamation, "Aviso")
+                    MsgBox("No ha seleccionado un concepto de gasto", MsgBoxStyle.Exclamation, "Aviso")
                     cbConceptos.Focus()
                 End If
             Else
-                Dim lanzar As MsgBoxResult = MsgBox("Debe seleccionar un proveedor", MsgBoxStyle.Exclamation, "Aviso")
+                MsgBox("Debe seleccionar un proveedor", MsgBoxStyle.Exclamation, "Aviso")
                 frProveedores.BackColor = Color.Yellow
             End If
 
         Else
-            Dim lanzar As MsgBoxResult = MsgBox("Debe completar los campos obligatorios, para poder guardar el gasto", MsgBoxStyle.Exclamation, "Aviso")
+            MsgBox("Debe completar los campos obligatorios, para poder guardar el gasto", MsgBoxStyle.Exclamation, "Aviso")
         End If
         Return retorno
     End Function
@@ -120,7 +120,7 @@ Partial Public Class frmAltaGastos
                     lblNomAdjunto.Visible = True
                 End If
             Catch ex As Exception
-                Dim lanzar As DialogResult = MessageBox.Show("Error al leer archivo ->" + ex.Message)
+                MessageBox.Show("Error al leer archivo ->" + ex.Message)
             End Try
         End If
     End Sub

@@ -65,7 +65,7 @@ Partial Public Class frmAltaGastos
                         cadFila = cadFila & StringTable.GetString(9532) & .Cells(StringTable.GetString(9227)).Value & StringTable.GetString(4068)
                         cadFila = cadFila & StringTable.GetString(9567) & .Cells(StringTable.GetString(9612)).Value & StringTable.GetString(4068)
                     End With
-                    Dim rowResult As Integer = _database.Insert_BD_Local(StringTable.GetString(9645), cadFila, "")
+                    _database.Insert_BD_Local(StringTable.GetString(9645), cadFila, "")
                 Next
 
                 cad = cad & StringTable.GetString(4370) & IdH_Facturas_Pendientes & StringTable.GetString(4068)
@@ -92,7 +92,7 @@ Partial Public Class frmAltaGastos
                 Else
                     cad = cad & StringTable.GetString(9910)
                 End If
-                Dim headerResult As Integer = _database.Insert_BD_Local(StringTable.GetString(4389), cad, "")
+                _database.Insert_BD_Local(StringTable.GetString(4389), cad, "")
 
                 cadHistorico = StringTable.GetString(4357) & System.DateTime.Now.ToString(DateFormat) & StringTable.GetString(4068)
                 cadHistorico = cadHistorico & StringTable.GetString(4647) & System.DateTime.Now.ToShortTimeString & StringTable.GetString(4068)
@@ -109,7 +109,7 @@ Partial Public Class frmAltaGastos
                 cad = cad & StringTable.GetString(4515)
                 cad = cad & StringTable.GetString(4552) & AppHelpers.ResourceText & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4571)
-                Dim summaryResult As Integer = _database.Insert_BD_Local(StringTable.GetString(4598), cad, "")
+                _database.Insert_BD_Local(StringTable.GetString(4598), cad, "")
 
                 If optPagado.Checked Then
                     cad = StringTable.GetString(4402) & IdH_Facturas_Pendientes & StringTable.GetString(4068)

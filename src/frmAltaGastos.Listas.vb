@@ -55,7 +55,7 @@ Partial Public Class frmAltaGastos
         cmdHistorial.Text = "Historial " & lblNomProveedor.Text
         ' The history button is shown only when the ObligarProveedores setting is nonzero.
         cmdHistorial.Visible = (_utilities.DevuelveConfiguracion("ObligarProveedores") <> 0)
-        Dim miret As Boolean = DocumentNumberBox.Focus
+        DocumentNumberBox.Focus()
         txtBuscaNombre.Text = ""
     End Sub
 

@@ -169,7 +169,7 @@ Partial Public Class frmAltaGastos
             End If
         Else
             If gridImpuesto.RowCount = 0 Then
-                Dim result = MsgBox("¿Completa todos los datos?", MsgBoxStyle.OkOnly)
+                MsgBox("¿Completa todos los datos?", MsgBoxStyle.OkOnly)
             End If
         End If
     End Sub
