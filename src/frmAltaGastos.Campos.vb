@@ -176,8 +176,7 @@ Partial Public Class frmAltaGastos
         'Ruta de la BBDD asignada al usuario
         If _database.conexion.ConnectionString.Contains("data source=") = True Then
             If _database.conexion.ConnectionString.Contains(";password=") = True Then
-                Dim [const] = _database.conexion.ConnectionString
-                Dim fin = [const].Split(";"c)
+                Dim fin = _database.conexion.ConnectionString.Split(";"c)
                 ' This takes the second ';'-separated segment. For example, "provider=x;data
                 ' source=C:\db.mdb;password=y" gives "C:\db.mdb". Both Contains checks are
                 ' case-sensitive.
