@@ -29,7 +29,6 @@ Partial Public Class frmAltaGastos
 
         Dim i As Int32 = 0
         Do While lrdDatos.Read
-            objpanel_Proveedor = New PanelTactil.ObjetoPanel
             ' Colours cycle by row index through AppHelpers.PanelPalette, not through _panelColors
             ' as the payment-method buttons do.
             objpanel_Proveedor = AppHelpers.CreatePanelObject(CStr(lrdDatos("Nombre")), CLng(lrdDatos("IdProveedor")), 10, AppHelpers.PanelPalette(i Mod AppHelpers.PanelPalette.Length))
@@ -44,8 +43,7 @@ Partial Public Class frmAltaGastos
     ''' La selección de un Proveedor lo deja puesto en el formulario
     ''' </summary>
     Private Sub OnProveedorClicked(ByVal obj As Object, ByVal objetoPanel As Object)
-        Dim Objeto As New PanelTactil.ObjetoPanel
-        Objeto = CType(objetoPanel, PanelTactil.ObjetoPanel)
+        Dim Objeto As PanelTactil.ObjetoPanel = CType(objetoPanel, PanelTactil.ObjetoPanel)
 
         ' An empty Valor would make CLng throw, so the click is ignored and the previous selection
         ' stays.
@@ -110,7 +108,6 @@ Partial Public Class frmAltaGastos
 
         Dim i As Int32 = 0
         Do While lrdDatos.Read
-            objpanel_FPago = New PanelTactil.ObjetoPanel
             ' _panelColors must be non-empty, or the Mod throws. Colours repeat by row: with 4
             ' colours, row 5 gets colour 1.
             objpanel_FPago = AppHelpers.CreatePanelObject(CStr(lrdDatos("Nombre")), CLng(lrdDatos("IdProveedor")), 10, _panelColors(i Mod _panelColors.Length))
@@ -125,8 +122,7 @@ Partial Public Class frmAltaGastos
     ''' La selección de una Forma de Pago la deja puesta en el formulario
     ''' </summary>
     Private Sub OnFormaPagoClicked(ByVal obj As Object, ByVal objetoPanel As Object)
-        Dim Objeto As New PanelTactil.ObjetoPanel
-        Objeto = CType(objetoPanel, PanelTactil.ObjetoPanel)
+        Dim Objeto As PanelTactil.ObjetoPanel = CType(objetoPanel, PanelTactil.ObjetoPanel)
 
         If Objeto.Valor = "" Then Exit Sub
         _paymentMethodId = CLng(Objeto.Valor)
