@@ -13,7 +13,7 @@ Partial Public Class frmAltaGastoFijo
                 ' The selected frequency is used as a day multiplier for every date below.
                 Dim _frecuencia As Integer = Me.cbFrecuencia.SelectedValue
                 linea += ""
-                linea += "idProveedor=" & _firstLimit & ","
+                linea += "idProveedor=" & _supplierId & ","
                 linea += "concepto=" & txtConcepto.Text & ","
                 linea += "importe=" & txtImporte.Text & ","
                 linea += "valorImpuesto=" & lblValorImpuesto.Text & ","
@@ -85,9 +85,9 @@ Partial Public Class frmAltaGastoFijo
 
     Private Function ValidateForm() As Boolean
         Dim _valor As Boolean = False
-        ' _firstLimit holds the supplier chosen on the panel or in SelectProvider and must be above
+        ' _supplierId holds the supplier chosen on the panel or in SelectProvider and must be above
         ' -1. The checks run in order, and the first failure shows its message and returns False.
-        If _firstLimit > -1 Then
+        If _supplierId > -1 Then
             ' Length > 3 means the concept needs four or more characters.
             If txtConcepto.Text.Length > 3 Then
                 If Me.txtImporte.Text.Length > 0 Then
@@ -144,7 +144,7 @@ Partial Public Class frmAltaGastoFijo
         Dim frm As New Proveedores.frmBuscar(_connection, _utilities)
         Dim res As DialogResult = frm.ShowDialog()
         If res = DialogResult.OK Then
-            _firstLimit = frm.provSeleccionado
+            _supplierId = frm.provSeleccionado
             lblNomProveedor.Text = frm.nomProvSeleccionado
             Me.frProveedores.BackColor = panelProveedor.BackColor
         End If

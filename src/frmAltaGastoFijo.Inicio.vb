@@ -102,7 +102,7 @@ Partial Public Class frmAltaGastoFijo
         objpanel = e
         ' Buttons carrying ObjectSlot.Value leave the current supplier unchanged.
         If objpanel.Valor Is ObjectSlot.Value Then Exit Sub
-        _firstLimit = objpanel.Valor
+        _supplierId = objpanel.Valor
         lblNomProveedor.Text = objpanel.TextoBoton
         ' Replaces the yellow set on activation, showing that a supplier has been chosen.
         frProveedores.BackColor = panelProveedor.BackColor

@@ -34,7 +34,7 @@ Partial Public Class frmAltaGastoFijo
                 lblConcepto.Text = gridGastos.Rows(e.RowIndex).Cells("CONCEPTO").Value
                 ' This ID is the one DeleteExpense removes. It stays 0 until a row has been
                 ' chosen.
-                _secondLimit = gridGastos.Rows(e.RowIndex).Cells("ID").Value
+                _expenseToDeleteId = gridGastos.Rows(e.RowIndex).Cells("ID").Value
                 frEliminarGasto.Visible = True
             End If
         End If
@@ -45,7 +45,7 @@ Partial Public Class frmAltaGastoFijo
     End Sub
 
     Private Sub DeleteExpense(sender As Object, e As EventArgs) Handles cmdEliminar.Click
-        _connection.Delete_BD_Local("gastos_fijos", "id=" & _secondLimit)
+        _connection.Delete_BD_Local("gastos_fijos", "id=" & _expenseToDeleteId)
         ' The grid is reloaded so the deleted row disappears before the panel closes.
         LoadExpenses()
         frEliminarGasto.Visible = False
@@ -57,8 +57,8 @@ Partial Public Class frmAltaGastoFijo
     Private Sub RecalculateTaxFromNet(sender As Object, e As EventArgs) Handles txtNeto.TextChanged
         ' The flag stops re-entry: each handler writes the other boxes, whose TextChanged would
         ' otherwise call back into these handlers and recurse.
-        If _featureEnabled = False Then
-            _featureEnabled = True
+        If _recalculating = False Then
+            _recalculating = True
             Dim netoSinImpuestos As Double = 0
             Dim tipoImpuesto As Double = 0
             Dim finalGasto As Double = 0
@@ -78,13 +78,13 @@ Partial Public Class frmAltaGastoFijo
             Me.lblValorImpuesto.Text = FormatNumber(valorImpuesto, 2, TriState.True, TriState.False, TriState.True)
 
             txtImporte.Text = FormatNumber(finalGasto, 2, TriState.True, TriState.False, TriState.True)
-            _featureEnabled = False
+            _recalculating = False
         End If
     End Sub
 
     Private Sub RecalculateNetFromGross(sender As Object, e As EventArgs) Handles txtImporte.TextChanged
-        If _featureEnabled = False Then
-            _featureEnabled = True
+        If _recalculating = False Then
+            _recalculating = True
             Dim netoSinImpuestos As Double = 0
             Dim tipoImpuesto As Double = 0
             Dim finalGasto As Double = 0
@@ -104,13 +104,13 @@ Partial Public Class frmAltaGastoFijo
             End If
 
             Me.lblValorImpuesto.Text = FormatNumber(valorImpuesto, 2, TriState.True, TriState.False, TriState.True)
-            _featureEnabled = False
+            _recalculating = False
         End If
     End Sub
 
     Private Sub RecalculateTotals(sender As Object, e As EventArgs) Handles txtTipoImpuesto.TextChanged
-        If _featureEnabled = False Then
-            _featureEnabled = True
+        If _recalculating = False Then
+            _recalculating = True
             Dim netoSinImpuestos As Double = 0
             Dim tipoImpuesto As Double = 0
             Dim finalGasto As Double = 0
@@ -135,7 +135,7 @@ Partial Public Class frmAltaGastoFijo
                 txtNeto.Text = FormatNumber(netoSinImpuestos, 2, TriState.True, TriState.False, TriState.True)
             End If
             Me.lblValorImpuesto.Text = FormatNumber(valorImpuesto, 2, TriState.True, TriState.False, TriState.True)
-            _featureEnabled = False
+            _recalculating = False
         End If
     End Sub
 

@@ -4,7 +4,7 @@ Partial Public Class frmAltaGastoFijo
     Inherits System.Windows.Forms.Form
 
     Dim _dateFormat As String = "Temas\Azul\"
-    Dim _currentFilter As String = "Azul"
+    Dim _themeColor As String = "Azul"
     Private _utilities As Utilidades.Utilidades1
     Private Shared _instance As frmAltaGastoFijo
     Private _components As System.ComponentModel.IContainer
@@ -28,10 +28,10 @@ Partial Public Class frmAltaGastoFijo
     ''' These three values are read once per form instance, at field initialisation, which runs
     ''' before the constructor body.
     ''' </summary>
-    Dim _featureEnabled As Boolean = EmbeddedResources.EmbeddedDataReader.ReadInt32(3788) <> 0
+    Dim _recalculating As Boolean = EmbeddedResources.EmbeddedDataReader.ReadInt32(3788) <> 0
     Private _connection As ConexionBD.ConexionBD
-    Dim _firstLimit As Long = EmbeddedResources.EmbeddedDataReader.ReadInt32(3792)
-    Dim _secondLimit As Long = EmbeddedResources.EmbeddedDataReader.ReadInt32(3796)
+    Dim _supplierId As Long = EmbeddedResources.EmbeddedDataReader.ReadInt32(3792)
+    Dim _expenseToDeleteId As Long = EmbeddedResources.EmbeddedDataReader.ReadInt32(3796)
     Friend WithEvents objpanel_Proveedor As PanelTactil.ObjetoPanel
     ' Edition-limit item checked before saving, and the tables the save writes to.
     Private Const LimiteACE As String = "GASTOS"
@@ -93,9 +93,9 @@ Partial Public Class frmAltaGastoFijo
         ' SQLEXPRESS is tested first, so a string containing both markers gets "Plata". If neither
         ' marker is present, the "Azul" default from the field stays.
         If UCase(_connection.conexion.ConnectionString).Contains("SQLEXPRESS") Then
-            _currentFilter = "Plata"
+            _themeColor = "Plata"
         ElseIf UCase(_connection.conexion.ConnectionString).Contains("CUBE") Then
-            _currentFilter = "Granate"
+            _themeColor = "Granate"
         End If
 
     End Sub

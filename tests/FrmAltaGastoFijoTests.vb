@@ -137,7 +137,7 @@ Public Class FrmAltaGastoFijoTests
         Assert.Equal(0, Filas("gastosPeriodicos"))
     End Sub
 
-    'Falla mientras el proveedor inicial (_firstLimit, EmbeddedDataReader.ReadInt32(3792)) salga en blanco: 0 pasa la comprobación > -1
+    'Falla mientras el proveedor inicial (_supplierId, EmbeddedDataReader.ReadInt32(3792)) salga en blanco: 0 pasa la comprobación > -1
     <Fact(Skip:="valor oculto en blanco: EmbeddedDataReader.ReadInt32(3792)")>
     Public Sub GuardarSinProveedorAvisaYNoGuarda()
         Utilidades.Utilidades1.LimiteDisponible = True
