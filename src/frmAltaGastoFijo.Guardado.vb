@@ -125,12 +125,12 @@ Partial Public Class frmAltaGastoFijo
         _instance = Nothing
     End Sub
 
-    Private Sub HighlightProviderPanel(sender As Object, e As EventArgs) Handles txtConcepto.GotFocus
+    Private Sub HighlightConceptBox(sender As Object, e As EventArgs) Handles txtConcepto.GotFocus
         txtConcepto.BackColor = Color.Yellow
         txtConcepto.SelectAll()
     End Sub
 
-    Private Sub ResetProviderPanelColor(sender As Object, e As EventArgs) Handles txtConcepto.LostFocus
+    Private Sub ResetConceptBoxColor(sender As Object, e As EventArgs) Handles txtConcepto.LostFocus
         txtConcepto.BackColor = Color.White
     End Sub
 

@@ -7,7 +7,7 @@ Partial Public Class frmAltaGastoFijo
 
     Dim conn As ConexionBD.ConexionBD
     Dim idProveedor As Long
-    Private Sub ComponentesFormulario_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmAltaGastoFijo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         CogerDefectoIVA()
         ConfigurarInicio()
         LoadExpenses()
@@ -109,7 +109,7 @@ Partial Public Class frmAltaGastoFijo
         txtConcepto.Focus()
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSalir.Click
+    Private Sub cmdSalir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSalir.Click
         Close()
     End Sub
 
@@ -130,7 +130,7 @@ Partial Public Class frmAltaGastoFijo
         End If
     End Sub
 
-    Private Sub frmAltaCliente_Activated(sender As Object, e As EventArgs)
+    Private Sub frmAltaGastoFijo_Activated(sender As Object, e As EventArgs)
         Panel5.Enabled = True
         cmdNuevoGasto.Visible = True
         cmdGuardar.Visible = True

@@ -149,7 +149,7 @@ Partial Public Class frmAltaGastoFijo
         System.Diagnostics.Process.Start("https://youtu.be/IrVVy1IFmWo")
     End Sub
 
-    Private Sub OnSearchClick(sender As Object, e As EventArgs) Handles txtBuscaNombre.TextChanged
+    Private Sub OnSearchTextChanged(sender As Object, e As EventArgs) Handles txtBuscaNombre.TextChanged
         CargarProveedoresPanelTactil(txtBuscaNombre.Text)
     End Sub
 End Class
