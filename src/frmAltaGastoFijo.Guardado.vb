@@ -41,12 +41,12 @@ Partial Public Class frmAltaGastoFijo
                     lineaGasto += "fecha=" & _fecha.ToString(_dateFormat) & ","
                     ' The same id becomes the expense's idApunte and the movement's idGasto, which
                     ' links each expense to its TblMovimientos row.
-                    Dim prov As Long = AppHelpers.UpsertLocalRecord(_connection)
-                    lineaGasto += "idApunte=" & prov & ","
+                    Dim idApunte As Long = AppHelpers.UpsertLocalRecord(_connection)
+                    lineaGasto += "idApunte=" & idApunte & ","
                     _connection.Insert_BD_Local(TablaGastos, lineaGasto, "")
                     Dim lineaCaja As String = ""
-                    lineaCaja = "idGasto=" & prov & ","
-                    lineaCaja += "cantidad=" & AppHelpers.GetClientAmount(_connection, prov) & ","
+                    lineaCaja = "idGasto=" & idApunte & ","
+                    lineaCaja += "cantidad=" & AppHelpers.GetClientAmount(_connection, idApunte) & ","
                     lineaCaja += "fecha=" & _fecha.ToString(_dateFormat) & ","
                     lineaCaja += "tipo=1,"
                     lineaCaja += "estado=0,"
@@ -61,11 +61,11 @@ Partial Public Class frmAltaGastoFijo
                 Dim _hora As String = "fecha=" & DateTime.Now.ToString(_dateFormat) & ","
                 _hora += "hora=" & DateTime.Now.ToShortTimeString & ","
                 Dim _info As String() = {_hora, "texto= Insertar Gasto Fijo : Concepto: ", txtConcepto.Text, " // Importe: ", txtImporte.Text, ","}
-                Dim LineaTeorica As String
-                LineaTeorica = String.Concat(_info)
-                LineaTeorica += "ambito=" & AppHelpers.CurrentPermissions.codigo & ","
+                Dim lineaLog As String
+                lineaLog = String.Concat(_info)
+                lineaLog += "ambito=" & AppHelpers.CurrentPermissions.codigo & ","
 
-                _connection.Insert_BD_Local(TablaLogSistema, LineaTeorica, "")
+                _connection.Insert_BD_Local(TablaLogSistema, lineaLog, "")
 
                 ResetInputs()
                 LoadExpenses()
