@@ -8,8 +8,8 @@ Imports EmbeddedResources.EmbeddedDataReader
 ''' </summary>
 Public Class frmPrevision
     Dim bd As ConexionBD.ConexionBD
-    Dim IDcopiaSeguridad As String = TextoModulo(5900)
-    Dim PermisosAcceso As String = TextoModulo(5921)
+    Dim formatoFecha As String = TextoModulo(5900)
+    Dim colorTema As String = TextoModulo(5921)
     Dim formatoFechaMotor As String = TextoModulo(30298)
 
     Dim boolMostrarProveedor As Boolean = ReadInt32(32044) <> 0
@@ -54,14 +54,14 @@ Public Class frmPrevision
         ' listarGastos formats every date it sends to the database with formatoFechaMotor, so this
         ' switch changes how dates are written into the query.
         If LCase(bd.conexion.ConnectionString).Contains(TextoModulo(34)) Or LCase(bd.conexion.ConnectionString).Contains(TextoModulo(43)) Then
-            IDcopiaSeguridad = TextoModulo(98)
-            formatoFechaMotor = IDcopiaSeguridad
+            formatoFecha = TextoModulo(98)
+            formatoFechaMotor = formatoFecha
         End If
 
         If UCase(bd.conexion.ConnectionString).Contains(TextoModulo(115)) Then
-            PermisosAcceso = TextoModulo(156)
+            colorTema = TextoModulo(156)
         ElseIf UCase(bd.conexion.ConnectionString).Contains(TextoModulo(185)) Then
-            PermisosAcceso = TextoModulo(232)
+            colorTema = TextoModulo(232)
         End If
 
     End Sub
@@ -87,11 +87,11 @@ Public Class frmPrevision
         listarGastos()
 
         cmdYoutube.Location = cmdAyuda.Location
-        If PermisosAcceso = TextoModulo(156) Then
+        If colorTema = TextoModulo(156) Then
             cmdAyuda.Visible = ReadInt32(31632) <> 0
             cmdYoutube.Visible = ReadInt32(31636) <> 0
         End If
-        If PermisosAcceso = TextoModulo(3534) Then
+        If colorTema = TextoModulo(3534) Then
             cmdAyuda.Visible = ReadInt32(31648) <> 0
             cmdYoutube.Visible = ReadInt32(31652) <> 0
         End If
@@ -312,17 +312,17 @@ Public Class frmPrevision
         If gridGastos.SelectedRows.Count = ReadInt32(32016) Then
 
             Dim idDocumento As Long = gridGastos.SelectedRows(ReadInt32(32020)).Cells(TextoModulo(1113)).Value
-            Dim gastoNeto As Double = gridGastos.SelectedRows(ReadInt32(32024)).Cells(TextoModulo(1054)).Value
+            Dim gastoBruto As Double = gridGastos.SelectedRows(ReadInt32(32024)).Cells(TextoModulo(1054)).Value
             Dim gastoImpuesto As Double
             Dim porcentajeImpuesto As Double = gridGastos.SelectedRows(ReadInt32(32028)).Cells(TextoModulo(8728)).Value
-            Dim f As New frmModificarGastoFijo(gastoNeto, porcentajeImpuesto)
+            Dim f As New frmModificarGastoFijo(gastoBruto, porcentajeImpuesto)
             If f.ShowDialog() = CType(ReadInt32(32032), DialogResult) Then
-                gastoNeto = CDbl(f.txtImporte.Text)
+                gastoBruto = CDbl(f.txtImporte.Text)
                 ' The tax amount is gross minus net. For example, 121 and 100 give 21.
-                gastoImpuesto = gastoNeto - CDbl(f.txtNeto.Text)
+                gastoImpuesto = gastoBruto - CDbl(f.txtNeto.Text)
                 porcentajeImpuesto = CDbl(f.txtTipoImpuesto.Text)
                 ' The amounts are written with a decimal point whatever the culture.
-                Dim camposActualizar As String = TextoModulo(4090) & gastoNeto.ToString(Globalization.CultureInfo.InvariantCulture) & TextoModulo(4068)
+                Dim camposActualizar As String = TextoModulo(4090) & gastoBruto.ToString(Globalization.CultureInfo.InvariantCulture) & TextoModulo(4068)
                 camposActualizar &= TextoModulo(36257) & porcentajeImpuesto.ToString(Globalization.CultureInfo.InvariantCulture) & TextoModulo(4068)
                 camposActualizar &= TextoModulo(36286) & gastoImpuesto.ToString(Globalization.CultureInfo.InvariantCulture) & TextoModulo(4068)
                 bd.Update_BD_Local(TextoModulo(4389), camposActualizar, TextoModulo(29791) & idDocumento)
