@@ -206,7 +206,7 @@ Public Class frmPrevision
                     If fechaBucle < dtpDesde.Value Then
 
                     Else
-                        Dim index = gridGastos.Rows.Add()
+                        gridGastos.Rows.Add()
                         With gridGastos.Rows(gridGastos.Rows.Count - ReadInt32(31864))
                             'crear lista
                             .Cells(TextoModulo(1113)).Value = dr(TextoModulo(1113))
@@ -274,10 +274,10 @@ Public Class frmPrevision
         ' The help file name comes from the title text, with a substring removed and the rest
         ' lowercased. If the file is missing, a message is shown instead.
         If System.IO.File.Exists(Application.StartupPath + TextoModulo(3816) + LCase(Replace(lblTitulo.Text, TextoModulo(3833), "")) + TextoModulo(3836)) Then
-            Dim p As Process = System.Diagnostics.Process.Start(Application.StartupPath + TextoModulo(3816) + LCase(Replace(lblTitulo.Text, TextoModulo(3833), "")) + TextoModulo(3836))
+            System.Diagnostics.Process.Start(Application.StartupPath + TextoModulo(3816) + LCase(Replace(lblTitulo.Text, TextoModulo(3833), "")) + TextoModulo(3836))
         Else
             Dim s As String = TextoModulo(3847) & LCase(Replace(lblTitulo.Text, TextoModulo(3833), "")) & TextoModulo(3882) & Application.StartupPath & TextoModulo(3923)
-            Dim r As MsgBoxResult = MsgBox(s, CType(ReadInt32(31968), MsgBoxStyle), TextoModulo(3938))
+            MsgBox(s, CType(ReadInt32(31968), MsgBoxStyle), TextoModulo(3938))
         End If
 
     End Sub
@@ -333,7 +333,7 @@ Public Class frmPrevision
     End Sub
 
     Private Sub cmdYoutube_Click(sender As Object, e As EventArgs) Handles cmdYoutube.Click
-        Dim Unidad As System.Diagnostics.Process = System.Diagnostics.Process.Start(TextoModulo(36305))
+        System.Diagnostics.Process.Start(TextoModulo(36305))
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
@@ -343,7 +343,7 @@ Public Class frmPrevision
     Private Sub cmdEliminar_Click(sender As Object, e As EventArgs) Handles cmdEliminar.Click
         ' After deleting, the list is reloaded before the panel is hidden, so the removed expense
         ' no longer appears.
-        Dim resp As Integer = bd.Delete_BD_Local(TextoModulo(4389), TextoModulo(21994) & txtNumero.Tag)
+        bd.Delete_BD_Local(TextoModulo(4389), TextoModulo(21994) & txtNumero.Tag)
         listarGastos()
         frEliminarGasto.Visible = ReadInt32(32040) <> 0
     End Sub
