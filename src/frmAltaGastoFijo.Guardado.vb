@@ -12,7 +12,6 @@ Partial Public Class frmAltaGastoFijo
 
                 ' The selected frequency is used as a day multiplier for every date below.
                 Dim _frecuencia As Integer = Me.cbFrecuencia.SelectedValue
-                linea += ""
                 linea += "idProveedor=" & _supplierId & ","
                 linea += "concepto=" & txtConcepto.Text & ","
                 linea += "importe=" & txtImporte.Text & ","
@@ -54,7 +53,7 @@ Partial Public Class frmAltaGastoFijo
                     lineaCaja += "pendiente=0,"
                     lineaCaja += "usuario=" & AppHelpers.CurrentPermissions.codigo & ","
                     lineaCaja += "borrado=0,"
-                    Dim resultado As Integer = _connection.Insert_BD_Local("TblMovimientos", lineaCaja, "")
+                    _connection.Insert_BD_Local("TblMovimientos", lineaCaja, "")
                 Next
 
                 ' Log rows use the same comma-terminated name=value format as the inserts above.
@@ -95,19 +94,16 @@ Partial Public Class frmAltaGastoFijo
 
                         _valor = True
                     Else
-                        Dim res As MsgBoxResult
-                        res = MsgBox("Es necesario indicar la frecuencia del pago", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Faltan datos")
+                        MsgBox("Es necesario indicar la frecuencia del pago", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Faltan datos")
                         Me.cbFrecuencia.Focus()
                     End If
                 Else
-                    Dim res As MsgBoxResult
-                    res = MsgBox("Es necesario indicar el importe", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Faltan datos")
+                    MsgBox("Es necesario indicar el importe", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Faltan datos")
                     Me.txtImporte.Focus()
 
                 End If
             Else
-                Dim res As MsgBoxResult
-                res = MsgBox("Es necesario indicar al menos 3 letras en el concepto", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Faltan datos")
+                MsgBox("Es necesario indicar al menos 3 letras en el concepto", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Faltan datos")
                 Me.txtConcepto.Focus()
             End If
         Else

@@ -85,7 +85,6 @@ Partial Public Class frmAltaGastoFijo
         Dim drDatos As DataTableReader = conn.ConsultaBD_DataTableReader(CSQL)
         Dim cont As Integer = 0
         While drDatos.Read()
-            objpanel_Proveedor = New PanelTactil.ObjetoPanel()
             ' Colours cycle through the palette entries, so with four the sixth supplier (cont 5)
             ' uses entry 1.
             objpanel_Proveedor = CreatePanelObject(drDatos("ProveedorGasto"), drDatos("idProveedorGasto"), 10, PanelPalette(cont Mod PanelPalette.Length))
@@ -98,8 +97,7 @@ Partial Public Class frmAltaGastoFijo
 
     End Sub
     Private Sub objpanel_Proveedor_ClickBoton(sender As Object, e As Object)
-        Dim objpanel As PanelTactil.ObjetoPanel = New PanelTactil.ObjetoPanel()
-        objpanel = e
+        Dim objpanel As PanelTactil.ObjetoPanel = e
         ' Buttons carrying ObjectSlot.Value leave the current supplier unchanged.
         If objpanel.Valor Is ObjectSlot.Value Then Exit Sub
         _supplierId = objpanel.Valor
@@ -126,7 +124,7 @@ Partial Public Class frmAltaGastoFijo
             mensaje(2) = ".pdf en la ruta "
             mensaje(3) = Application.StartupPath
             mensaje(4) = "Formularios"
-            Dim Ok As MsgBoxResult = MsgBox(String.Concat(mensaje), MsgBoxStyle.OkOnly, "AVISO")
+            MsgBox(String.Concat(mensaje), MsgBoxStyle.OkOnly, "AVISO")
         End If
     End Sub
 

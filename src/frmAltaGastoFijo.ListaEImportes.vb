@@ -3,19 +3,18 @@ Partial Public Class frmAltaGastoFijo
 
     Private Sub LoadFrequencies()
         Dim dt As DataTable = New DataTable()
-        Dim colId As DataColumn = dt.Columns.Add("id")
+        dt.Columns.Add("id")
         dt.Columns.Add("valor")
-        Dim dr As DataRowCollection = dt.Rows
         ' Id 0 shows as an empty first entry.
-        dr.Add(New Object() {0, ""})
-        Dim row As DataRow = dt.Rows.Add(New Object() {1, "Diario"})
+        dt.Rows.Add(New Object() {0, ""})
+        dt.Rows.Add(New Object() {1, "Diario"})
         dt.Rows.Add(New Object() {2, "Semanal"})
-        Dim row3 As DataRow = dt.Rows.Add(New Object() {3, "Quincenal"})
-        Dim row4 As DataRow = dt.Rows.Add(New Object() {4, "Mensual"})
-        Dim row5 As DataRow = dt.Rows.Add(New Object() {5, "2 Meses"})
+        dt.Rows.Add(New Object() {3, "Quincenal"})
+        dt.Rows.Add(New Object() {4, "Mensual"})
+        dt.Rows.Add(New Object() {5, "2 Meses"})
         dt.Rows.Add(New Object() {6, "Trimestral"})
-        Dim row7 As DataRow = dt.Rows.Add(New Object() {7, "Semestral"})
-        Dim row8 As DataRow = dt.Rows.Add(New Object() {8, "Anual"})
+        dt.Rows.Add(New Object() {7, "Semestral"})
+        dt.Rows.Add(New Object() {8, "Anual"})
         cbFrecuencia.DataSource = dt
         cbFrecuencia.DisplayMember = "valor"
         ' With ValueMember set, SelectedValue yields the id, not the displayed text.
