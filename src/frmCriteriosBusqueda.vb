@@ -70,7 +70,7 @@ Public Class frmCriteriosBusqueda
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmCriteriosBusqueda_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         'En le evento load del formulario...
         'situamos verticalmente el formulario dentro de la pantalla
         Me.Top = _
@@ -91,8 +91,8 @@ Public Class frmCriteriosBusqueda
 
         'Cargo Proveedores panel tactil
         cargarProveedores()
-        Cargar_cmbCriterio_Fpago()
-        ' This must run after Cargar_cmbCriterio_Fpago so that index 0 exists. Setting it raises
+        CargarTiposImpuesto()
+        ' This must run after CargarTiposImpuesto so that index 0 exists. Setting it raises
         ' SelectedIndexChanged.
         cbTipoImpuesto.SelectedIndex = 0
     End Sub
@@ -171,9 +171,9 @@ Public Class frmCriteriosBusqueda
     End Sub
 #End Region
 
-#Region "FORMAS DE PAGO"
+#Region "TIPOS DE IMPUESTO"
 
-    Private Sub Cargar_cmbCriterio_Fpago()
+    Private Sub CargarTiposImpuesto()
 
         Dim query As String = StringTable.GetString(34538)
 
@@ -188,7 +188,7 @@ Public Class frmCriteriosBusqueda
         Dim dtr As DataTableReader = bd.ConsultaBD_DataTableReader(query)
 
         cbTipoImpuesto.Items.Clear()
-        ' This entry sits at index 0 ahead of the queried values, and Form1_Load selects it by
+        ' This entry sits at index 0 ahead of the queried values, and frmCriteriosBusqueda_Load selects it by
         ' default.
         cbTipoImpuesto.Items.Add(StringTable.GetString(33984))
 
@@ -199,11 +199,11 @@ Public Class frmCriteriosBusqueda
     End Sub
 #End Region
 
-    Private Sub Dtp_NrgHasta_ValueChanged(sender As Object, e As EventArgs) Handles dtpDesde.ValueChanged
+    Private Sub dtpDesde_ValueChanged(sender As Object, e As EventArgs) Handles dtpDesde.ValueChanged
         _criterios.desde = dtpDesde.Value
     End Sub
 
-    Private Sub Dtp_NrgDesde_ValueChanged(sender As Object, e As EventArgs) Handles dtpHasta.ValueChanged
+    Private Sub dtpHasta_ValueChanged(sender As Object, e As EventArgs) Handles dtpHasta.ValueChanged
         _criterios.hasta = dtpHasta.Value
     End Sub
 
@@ -211,7 +211,7 @@ Public Class frmCriteriosBusqueda
 
     End Sub
 
-    Private Sub Rdo_NrgTodos_CheckedChanged(sender As Object, e As EventArgs) Handles optAmbos.CheckedChanged, optTickets.CheckedChanged, optFacturas.CheckedChanged
+    Private Sub optTipoGasto_CheckedChanged(sender As Object, e As EventArgs) Handles optAmbos.CheckedChanged, optTickets.CheckedChanged, optFacturas.CheckedChanged
         ' Both starts from empty, so the both option leaves no tipoGasto filter.
         _criterios.tipoGasto = ""
         If optFacturas.Checked = True Then
@@ -234,7 +234,7 @@ Public Class frmCriteriosBusqueda
     ''' CheckedChanged fires on both the cleared and the newly checked button. Each call rebuilds
     ''' estadoPago from the current state, so the order of the two calls does not matter.
     ''' </summary>
-    Private Sub rdo_Pagados_CheckedChanged(sender As Object, e As EventArgs) Handles optTodos.CheckedChanged, optPagados.CheckedChanged, optPendientes.CheckedChanged
+    Private Sub optEstado_CheckedChanged(sender As Object, e As EventArgs) Handles optTodos.CheckedChanged, optPagados.CheckedChanged, optPendientes.CheckedChanged
         _criterios.estadoPago = ""
         If optPendientes.Checked = True Then
             _criterios.estadoPago = Constantes.cadPendiente
