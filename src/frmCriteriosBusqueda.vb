@@ -130,7 +130,6 @@ Public Class frmCriteriosBusqueda
 
         Dim cont As Integer = 0
         While (DtR.Read())
-            objpanel_Proveedor = New ObjetoPanel 'LIMPIO VARIABLE
             ' Colours cycle through the palette entries: with 4 entries the 5th supplier (cont 4)
             ' reuses colour 0.
             objpanel_Proveedor = AppHelpers.CreatePanelObject(CStr(DtR("nombre_proveedor")), CType(DtR("cod_proveedor"), Long), 3, AppHelpers.PanelPalette(cont Mod AppHelpers.PanelPalette.Length))
@@ -149,8 +148,7 @@ Public Class frmCriteriosBusqueda
 #Region "Seleccion proveedor"
 
     Private Sub objButtonProveedor_ClickBoton(ByVal sender As Object, ByVal e2 As Object)
-        Dim obj As New ObjetoPanel
-        obj = DirectCast(e2, ObjetoPanel)
+        Dim obj As ObjetoPanel = DirectCast(e2, ObjetoPanel)
 
         ' Buttons whose Valor is ObjectSlot.Value are ignored, so the supplier chosen before stays
         ' in the criteria.
