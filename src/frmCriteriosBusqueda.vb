@@ -11,7 +11,7 @@ Public Class frmCriteriosBusqueda
 
     Dim _PosicionIzquierda As Single  'Almacenaremos la posición del formulario
     Dim bd As ConexionBD.ConexionBD
-    Dim codProveedorCmb As Long = EmbeddedDataReader.ReadInt32(28800)
+    Dim codProveedorElegido As Long = EmbeddedDataReader.ReadInt32(28800)
 
     Public Sub New(ByVal _bd As ConexionBD.ConexionBD, Optional CriterioEstadoVisible As Boolean = True)
         bd = _bd
@@ -156,11 +156,11 @@ Public Class frmCriteriosBusqueda
             Exit Sub
         End If
 
-        codProveedorCmb = CType(obj.Valor, Long)
+        codProveedorElegido = CType(obj.Valor, Long)
 
         lblNomProveedor.Text = obj.TextoBoton
 
-        _criterios.codProveedor = codProveedorCmb
+        _criterios.codProveedor = codProveedorElegido
 
         ' Clearing a non-empty search box raises TextChanged, which reloads the full supplier list
         ' without a filter.
