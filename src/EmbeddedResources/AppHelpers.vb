@@ -33,7 +33,6 @@ Friend Module AppHelpers
     'función que crea un objeto panel detallado para que lo implemente el panel táctil
     Friend Function CreatePanelObject(texto As String, id As Long, tamañoFuente As Integer, colorFondo As Color) As PanelTactil.ObjetoPanel
         Dim readObjPanel As New PanelTactil.ObjetoPanel()
-        readObjPanel = New PanelTactil.ObjetoPanel()
         readObjPanel.MostrarImagen = EmbeddedDataReader.ReadInt32(34988) <> 0
         readObjPanel.VisibleLabel = EmbeddedDataReader.ReadInt32(34992) <> 0
         readObjPanel.AlineacionTextoLabel = ContentAlignment.MiddleCenter
@@ -58,7 +57,7 @@ Friend Module AppHelpers
         If lector.Read() Then
             'si el campo vuelve nulo, es que no está informado
             valor = CLng(IIf(IsDBNull(lector(StringTable.GetString(38946))), EmbeddedDataReader.ReadInt32(35036), lector(StringTable.GetString(38946))))
-            Dim filasActualizadas As Integer = conexion.Update_BD_Local(StringTable.GetString(37030), StringTable.GetString(38957) & CStr(valor + EmbeddedDataReader.ReadInt32(35040)) & StringTable.GetString(4068), StringTable.GetString(38970))
+            conexion.Update_BD_Local(StringTable.GetString(37030), StringTable.GetString(38957) & CStr(valor + EmbeddedDataReader.ReadInt32(35040)) & StringTable.GetString(4068), StringTable.GetString(38970))
         Else
             conexion.Insert_BD_Local(StringTable.GetString(37030), StringTable.GetString(39005), "")
         End If
@@ -83,7 +82,7 @@ Friend Module AppHelpers
             End Get
         End Property
         'devolver id
-        Public ReadOnly Property Amount() As Long
+        Public ReadOnly Property Id() As Long
             Get
                 Return _id
             End Get
