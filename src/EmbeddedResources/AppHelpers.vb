@@ -32,22 +32,22 @@ Friend Module AppHelpers
     End Function
     'función que crea un objeto panel detallado para que lo implemente el panel táctil
     Friend Function CreatePanelObject(texto As String, id As Long, tamañoFuente As Integer, colorFondo As Color) As PanelTactil.ObjetoPanel
-        Dim readObjPanel As New PanelTactil.ObjetoPanel()
-        readObjPanel.MostrarImagen = EmbeddedDataReader.ReadInt32(34988) <> 0
-        readObjPanel.VisibleLabel = EmbeddedDataReader.ReadInt32(34992) <> 0
-        readObjPanel.AlineacionTextoLabel = ContentAlignment.MiddleCenter
-        readObjPanel.ColorLetraLabel = Color.Black
-        readObjPanel.ModoTamañoImagenPictureBox = PictureBoxSizeMode.StretchImage
-        readObjPanel.FuenteTextoBoton = New Font(StringTable.GetString(287), tamañoFuente, FontStyle.Bold)
-        readObjPanel.ColorMarcoBoton = Color.Silver
-        readObjPanel.VisibleLabel = EmbeddedDataReader.ReadInt32(35008) <> 0
-        readObjPanel.TextoBoton = texto
-        readObjPanel.ColorBoton = colorFondo
-        readObjPanel.Anchor = CType(EmbeddedDataReader.ReadInt32(35012), AnchorStyles)
-        readObjPanel.Padding = New System.Windows.Forms.Padding(0)
-        readObjPanel.Valor = id
+        Dim objPanel As New PanelTactil.ObjetoPanel()
+        objPanel.MostrarImagen = EmbeddedDataReader.ReadInt32(34988) <> 0
+        objPanel.VisibleLabel = EmbeddedDataReader.ReadInt32(34992) <> 0
+        objPanel.AlineacionTextoLabel = ContentAlignment.MiddleCenter
+        objPanel.ColorLetraLabel = Color.Black
+        objPanel.ModoTamañoImagenPictureBox = PictureBoxSizeMode.StretchImage
+        objPanel.FuenteTextoBoton = New Font(StringTable.GetString(287), tamañoFuente, FontStyle.Bold)
+        objPanel.ColorMarcoBoton = Color.Silver
+        objPanel.VisibleLabel = EmbeddedDataReader.ReadInt32(35008) <> 0
+        objPanel.TextoBoton = texto
+        objPanel.ColorBoton = colorFondo
+        objPanel.Anchor = CType(EmbeddedDataReader.ReadInt32(35012), AnchorStyles)
+        objPanel.Padding = New System.Windows.Forms.Padding(0)
+        objPanel.Valor = id
 
-        Return readObjPanel
+        Return objPanel
     End Function
     Friend Function UpsertLocalRecord(conexion As ConexionBD.ConexionBD) As Long
         Dim valor As Long = EmbeddedDataReader.ReadInt32(35032)
