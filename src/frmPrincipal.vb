@@ -36,7 +36,7 @@ Public Class frmPrincipal
     Public Sub New()
 
         bd = ConexionBD.ConexionBD.AbrirConexion() 'Abrimos conexión BBDD
-        AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado(CStr(333), "")
+        AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado("333", "")
         ut = New Utilidades1(bd.conexion, "333", Configuration.ConfigurationManager.AppSettings("ClaveUsuario"), "", Application.StartupPath)
         AppHelpers.ResourceText = ut.terminal
 
@@ -297,7 +297,7 @@ Public Class frmPrincipal
     Private Sub cmdCuadroGastos_Click(sender As Object, e As EventArgs) Handles cmdCuadroGastos.Click
         ' If the executable is missing, the click does nothing and shows no message.
         If System.IO.File.Exists(Application.StartupPath & "\Cuadro.exe") Then
-            Dim protest As Process = Process.Start(Application.StartupPath & "\Cuadro.exe")
+            Process.Start(Application.StartupPath & "\Cuadro.exe")
         End If
     End Sub
 
