@@ -1,9 +1,9 @@
 Imports Gastos
 Namespace Global.EmbeddedResources
 Friend Module AppHelpers
-	'ruta del fichero de favoritos
+	'terminal del puesto (ut.terminal, lo fija frmPrincipal); se guarda en la columna Terminal
     Friend ResourceText As String = "C:\MELLERIX\Favoritos.cfg"
-    Friend ConfigNumber As Integer = 10 'altura por defecto de los objetos paneldet
+    Friend ConfigNumber As Integer = 10 'tipo de impuesto del último gasto leído; los filtros de teclas de los importes lo pasan como decimales
     'objeto de permisos del empleado logeado
     Friend CurrentPermissions As PermisosEmpleado.PermisosEmpleado
     Friend PanelPalette() As Color = {Color.PowderBlue, Color.LightBlue, Color.SkyBlue, Color.LightSlateGray}

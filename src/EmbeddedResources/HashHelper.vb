@@ -2,7 +2,7 @@ Imports Gastos
 Namespace Global.EmbeddedResources
 Friend NotInheritable Class HashHelper
 #Region "Funciones genéricas"
-    'funcion que devuelve un string en codigo hash para no insertar en bd datos en texto plano
+    'funcion que devuelve el codigo hash de un string para no insertar en bd datos en texto plano
     Friend Shared Function ComputeHash(ByVal cadena As String) As UInteger
         Dim hash As UInteger = CUInt(EmbeddedDataReader.ReadInt32(35068) And &HFFFFFFFFL)
         If Not cadena Is Nothing Then
