@@ -9,7 +9,7 @@ Imports EmbeddedResources.EmbeddedDataReader
 Public Class frmPrevision
     Dim bd As ConexionBD.ConexionBD
     Dim formatoFecha As String = TextoModulo(5900)
-    Dim colorTema As String = TextoModulo(5921)
+    Dim nombreVersion As String = TextoModulo(5921)
     Dim formatoFechaMotor As String = TextoModulo(30298)
 
     Dim boolMostrarProveedor As Boolean = ReadInt32(32044) <> 0
@@ -59,9 +59,9 @@ Public Class frmPrevision
         End If
 
         If UCase(bd.conexion.ConnectionString).Contains(TextoModulo(115)) Then
-            colorTema = TextoModulo(156)
+            nombreVersion = TextoModulo(156)
         ElseIf UCase(bd.conexion.ConnectionString).Contains(TextoModulo(185)) Then
-            colorTema = TextoModulo(232)
+            nombreVersion = TextoModulo(232)
         End If
 
     End Sub
@@ -87,11 +87,11 @@ Public Class frmPrevision
         listarGastos()
 
         cmdYoutube.Location = cmdAyuda.Location
-        If colorTema = TextoModulo(156) Then
+        If nombreVersion = TextoModulo(156) Then
             cmdAyuda.Visible = ReadInt32(31632) <> 0
             cmdYoutube.Visible = ReadInt32(31636) <> 0
         End If
-        If colorTema = TextoModulo(3534) Then
+        If nombreVersion = TextoModulo(3534) Then
             cmdAyuda.Visible = ReadInt32(31648) <> 0
             cmdYoutube.Visible = ReadInt32(31652) <> 0
         End If
