@@ -133,7 +133,7 @@ Partial Public Class frmAltaGastoFijo
     Private Sub FilterNumericInput(sender As Object, e As KeyPressEventArgs)
 
         Dim cNumeros As New Comprobaciones.Comprobaciones
-        e.KeyChar = cNumeros.textoNumerico(e.KeyChar, sender, AppHelpers.ConfigNumber)
+        e.KeyChar = cNumeros.textoNumerico(e.KeyChar, sender, AppHelpers.TaxRate)
     End Sub
 
     Private Sub SelectProvider(sender As Object, e As EventArgs) Handles cmdBuscarProveedor.Click

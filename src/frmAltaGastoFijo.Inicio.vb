@@ -24,10 +24,10 @@ Partial Public Class frmAltaGastoFijo
         End If
 
         Dim drDatos As DataTableReader = conn.ConsultaBD_DataTableReader(CSQL)
-        ' A null IVA falls back to 22. If no row comes back, ConfigNumber keeps its previous
+        ' A null IVA falls back to 22. If no row comes back, TaxRate keeps its previous
         ' value.
-        If drDatos.Read Then ConfigNumber = IIf(IsDBNull(drDatos("IVA")), 22, drDatos("IVA"))
-        txtTipoImpuesto.Text = ConfigNumber
+        If drDatos.Read Then TaxRate = IIf(IsDBNull(drDatos("IVA")), 22, drDatos("IVA"))
+        txtTipoImpuesto.Text = TaxRate
         drDatos.Close()
     End Sub
 

@@ -128,7 +128,7 @@ Partial Public Class frmAltaGastos
     Private Sub FilterNumericKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtImporte.KeyPress, txtTipoImpuesto.KeyPress, txtNeto.KeyPress, txtTipoRecargoEquiv.KeyPress
         Dim com As New Comprobaciones.Comprobaciones
         ' The typed character is replaced by whatever textoNumericoNegativo returns for this box.
-        e.KeyChar = com.textoNumericoNegativo(e.KeyChar, sender, EmbeddedResources.AppHelpers.ConfigNumber)
+        e.KeyChar = com.textoNumericoNegativo(e.KeyChar, sender, EmbeddedResources.AppHelpers.TaxRate)
     End Sub
 
 
@@ -160,8 +160,8 @@ Partial Public Class frmAltaGastos
 
         If dataReaderP.Read() = True Then
             ' Only the first matching row is read. A null tipoImpuesto becomes 0. This shared
-            ' ConfigNumber is the value FilterNumericKeyPress passes to textoNumericoNegativo.
-            EmbeddedResources.AppHelpers.ConfigNumber = IIf(IsDBNull(dataReaderP.Item("tipoImpuesto")), 0, dataReaderP.Item("tipoImpuesto"))
+            ' TaxRate is the value FilterNumericKeyPress passes to textoNumericoNegativo.
+            EmbeddedResources.AppHelpers.TaxRate = IIf(IsDBNull(dataReaderP.Item("tipoImpuesto")), 0, dataReaderP.Item("tipoImpuesto"))
             If IsDBNull(dataReaderP.Item("idGasto")) = False Then
                 ' _hideSurcharge is set only when a row exists and idGasto is not null. Otherwise
                 ' it keeps its previous value.

@@ -107,7 +107,7 @@ Partial Public Class frmAltaGastos
                 cad = cad & StringTable.GetString(4467)
                 cad = cad & StringTable.GetString(4488) & TotalIVA & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4515)
-                cad = cad & StringTable.GetString(4552) & AppHelpers.ResourceText & StringTable.GetString(4068)
+                cad = cad & StringTable.GetString(4552) & AppHelpers.Terminal & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4571)
                 _database.Insert_BD_Local(StringTable.GetString(4598), cad, "")
 
@@ -117,7 +117,7 @@ Partial Public Class frmAltaGastos
                     cad = cad & StringTable.GetString(4357) & dtpFechaPago.Value.ToString(DateFormat) & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(9707) & _paymentMethodId & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4090) & TotalIVA & StringTable.GetString(4068)
-                    cad = cad & StringTable.GetString(4552) & AppHelpers.ResourceText & StringTable.GetString(4068)
+                    cad = cad & StringTable.GetString(4552) & AppHelpers.Terminal & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4571)
                     _database.Insert_BD_Local(StringTable.GetString(4598), cad, "")
                 End If

@@ -84,7 +84,7 @@ Partial Public Class frmDevolucionGastos
                 campos &= "id_FPago," & lblNomFPago.Tag & ","
                 campos &= "Precio," & -CDbl(dblPrecioG) & ","
                 campos &= "Campo_Empleado," & AppHelpers.CurrentPermissions.codigo & ","
-                campos &= "Terminal," & AppHelpers.ResourceText & ","
+                campos &= "Terminal," & AppHelpers.Terminal & ","
                 campos &= "Tipo,1,"
                 _database.Insert_BD_Local("caja", campos, "")
             Else
@@ -115,7 +115,7 @@ Partial Public Class frmDevolucionGastos
                 campos &= "id_FPago," & lblNomFPago.Tag & ","
                 campos &= "Precio," & -CDbl(dblPrecioG) & ","
                 campos &= "Campo_Empleado," & AppHelpers.CurrentPermissions.codigo & ","
-                campos &= "Terminal," & AppHelpers.ResourceText & ","
+                campos &= "Terminal," & AppHelpers.Terminal & ","
                 campos &= "Tipo,1,"
                 _database.Insert_BD_Local("caja", campos, "")
             End If

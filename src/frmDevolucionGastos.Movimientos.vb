@@ -85,7 +85,7 @@ Partial Public Class frmDevolucionGastos
             ' A null value is written as 0, and a number always with a decimal point.
             SqlCosteGastos &= StringTable.msg(28470) & Convert.ToString(IIf(IsDBNull(tblRegistro.Item(StringTable.msg(28489))), 0, tblRegistro.Item(StringTable.msg(28489))), Globalization.CultureInfo.InvariantCulture) & StringTable.msg(4068)
             SqlCosteGastos &= StringTable.msg(28506)
-            SqlCosteGastos &= StringTable.msg(28533) & AppHelpers.ResourceText & StringTable.msg(4068)
+            SqlCosteGastos &= StringTable.msg(28533) & AppHelpers.Terminal & StringTable.msg(4068)
             SqlCosteGastos &= StringTable.msg(4571)
             Dim resultado As Integer
             resultado = cnxBD.Insert_BD_Local(StringTable.msg(28552), SqlCosteGastos, "")
@@ -190,7 +190,7 @@ Partial Public Class frmDevolucionGastos
         SQL &= StringTable.msg(4467)
         SQL &= StringTable.msg(4488) & Importe & StringTable.msg(4068)
         SQL &= StringTable.msg(4515)
-        SQL &= StringTable.msg(4552) & AppHelpers.ResourceText & StringTable.msg(4068)
+        SQL &= StringTable.msg(4552) & AppHelpers.Terminal & StringTable.msg(4068)
         SQL &= StringTable.msg(4571)
 
         _database.Insert_BD_Local(StringTable.msg(4598), SQL, "")

@@ -38,7 +38,7 @@ Partial Public Class frmHistoricoGastos
         senSql = senSql & StringTable.GetString(4467)
         senSql = senSql & StringTable.GetString(4488) & CStr(importe_pasado) & StringTable.GetString(4068)
         senSql = senSql & StringTable.GetString(4515)
-        senSql = senSql & StringTable.GetString(4552) & AppHelpers.ResourceText & StringTable.GetString(4068)
+        senSql = senSql & StringTable.GetString(4552) & AppHelpers.Terminal & StringTable.GetString(4068)
         senSql = senSql & StringTable.GetString(4571)
 
         ' The line row is written after the header, so the header row with this id always exists

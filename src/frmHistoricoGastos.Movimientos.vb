@@ -107,7 +107,7 @@ Partial Public Class frmHistoricoGastos
             takeSQL &= StringTable.GetString(4515)
             takeSQL = takeSQL & StringTable.GetString(28470) & Convert.ToString(IIf(IsDBNull(tr.Item(StringTable.GetString(28489))), EmbeddedDataReader.ReadInt32(26836), tr.Item(StringTable.GetString(28489))), Globalization.CultureInfo.InvariantCulture) & StringTable.GetString(4068)
             takeSQL &= StringTable.GetString(28506)
-            takeSQL = takeSQL & StringTable.GetString(28533) & AppHelpers.ResourceText & StringTable.GetString(4068)
+            takeSQL = takeSQL & StringTable.GetString(28533) & AppHelpers.Terminal & StringTable.GetString(4068)
             takeSQL &= StringTable.GetString(4571)
             Dim newID As Integer = tsCon.Insert_BD_Local(StringTable.GetString(28552), takeSQL, "")
             Return newID > 0

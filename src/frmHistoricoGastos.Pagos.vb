@@ -133,7 +133,7 @@ Partial Public Class frmHistoricoGastos
         cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso3_sin_cambiar & lblNomFPago.Tag & separadorBD_Local
         cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso3 & cantidadPagar & separadorBD_Local
         cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso4 & AppHelpers.CurrentPermissions.codigo & separadorBD_Local
-        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso5 & AppHelpers.ResourceText & separadorBD_Local
+        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso5 & AppHelpers.Terminal & separadorBD_Local
 
         cadenaInsert &= CRM_APP_ORIGIN_PAGOS_Avanzados_Insert & CrmAppOriginManual & "')"
 

@@ -16,7 +16,7 @@ Public Class frmPrincipal
 
         bd = _bd
         ut = _ut
-        AppHelpers.ResourceText = ut.terminal
+        AppHelpers.Terminal = ut.terminal
         AppHelpers.CurrentPermissions = _empleadoAcceso
         InitializeComponent()
         ' This reads bd.conexion, so bd must already be assigned.
@@ -38,7 +38,7 @@ Public Class frmPrincipal
         bd = ConexionBD.ConexionBD.AbrirConexion() 'Abrimos conexión BBDD
         AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado("333", "")
         ut = New Utilidades1(bd.conexion, "333", Configuration.ConfigurationManager.AppSettings("ClaveUsuario"), "", Application.StartupPath)
-        AppHelpers.ResourceText = ut.terminal
+        AppHelpers.Terminal = ut.terminal
 
         InitializeComponent()
         nombreBD = obtenerNombreBD()

@@ -179,7 +179,7 @@ Namespace ConexionBD
             End While
         End Sub
 
-        ' "name,value," pairs (src/frmDevolucionGastos.6.vb): the name is always followed by one
+        ' "name,value," pairs (src/frmDevolucionGastos.Devolucion.vb): the name is always followed by one
         ' value piece; further pieces belong to that value until one is a column of the table.
         Private Sub PartirPorComas(tabla As String, campos As String, nombres As List(Of String), valores As List(Of String))
             Dim columnas As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)

@@ -56,7 +56,7 @@ Namespace PanelTactil
     End Class
 
     ' One button of the panel. Valor carries the id of what the button stands for, as text:
-    ' callers store a Long in it and test it with Valor = "" (src/frmAltaGastos.3.vb), which
+    ' callers store a Long in it and test it with Valor = "" (src/frmAltaGastos.Listas.vb), which
     ' only works on a String.
     Public Class ObjetoPanel
         Inherits UserControl

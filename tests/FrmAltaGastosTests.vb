@@ -22,7 +22,7 @@ Public Class FrmAltaGastosTests
         bd.Insert_BD_Local("Proveedores", "Nombre=Baja SL,Estado=B,", "")
         bd.Insert_BD_Local("Conceptos", "Nombre=Dietas,", "")
         EmbeddedResources.AppHelpers.CurrentPermissions = New PermisosEmpleado.PermisosEmpleado("333", "")
-        EmbeddedResources.AppHelpers.ConfigNumber = 0
+        EmbeddedResources.AppHelpers.TaxRate = 0
         f = frmAltaGastos.Instance(bd, NuevasUtilidades(bd))
         f.Show()
     End Sub
@@ -71,7 +71,7 @@ Public Class FrmAltaGastosTests
         Assert.True(f.frFPago.Visible)
         Assert.Equal({"General", "Dietas"}, f.cbConceptos.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("Nombre"))).ToArray())
         'El tipo del impuesto general de la base (21) da los decimales de las cajas de importe
-        Assert.Equal(21, EmbeddedResources.AppHelpers.ConfigNumber)
+        Assert.Equal(21, EmbeddedResources.AppHelpers.TaxRate)
         Assert.True(f.cmdGastoFiscal.Visible)
         Assert.True(f.cmdGastoLaboral.Visible)
         Assert.False(f.FirstPanel.Visible Or f.SecondPanel.Visible Or f.frTres.Visible)

@@ -2,8 +2,8 @@ Imports Gastos
 Namespace Global.EmbeddedResources
 Friend Module AppHelpers
 	'terminal del puesto (ut.terminal, lo fija frmPrincipal); se guarda en la columna Terminal
-    Friend ResourceText As String = "C:\MELLERIX\Favoritos.cfg"
-    Friend ConfigNumber As Integer = 10 'tipo de impuesto del último gasto leído; los filtros de teclas de los importes lo pasan como decimales
+    Friend Terminal As String = "C:\MELLERIX\Favoritos.cfg"
+    Friend TaxRate As Integer = 10 'tipo de impuesto del último gasto leído; los filtros de teclas de los importes lo pasan como decimales
     'objeto de permisos del empleado logeado
     Friend CurrentPermissions As PermisosEmpleado.PermisosEmpleado
     Friend PanelPalette() As Color = {Color.PowderBlue, Color.LightBlue, Color.SkyBlue, Color.LightSlateGray}
