@@ -3,7 +3,7 @@ Imports EmbeddedResources
 Partial Public Class frmAltaGastoFijo
     Inherits System.Windows.Forms.Form
 
-    Dim ProgramaBajoPulsaciones As String
+    Dim nombrePrograma As String
 
     Dim conn As ConexionBD.ConexionBD
     Dim idProveedor As Long
@@ -42,11 +42,11 @@ Partial Public Class frmAltaGastoFijo
         InicializaComponentes()
         cmdYoutube.Location = cmdAyuda.Location
         ' The help and video buttons are hidden only when running under this executable name.
-        If ProgramaBajoPulsaciones <> "SISCONT.exe" Then
+        If nombrePrograma <> "SISCONT.exe" Then
             cmdAyuda.Visible = True
             cmdYoutube.Visible = True
         End If
-        If ProgramaBajoPulsaciones = "SISCONT.exe" Then
+        If nombrePrograma = "SISCONT.exe" Then
             cmdAyuda.Visible = False
             cmdYoutube.Visible = False
 

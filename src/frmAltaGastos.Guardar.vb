@@ -60,7 +60,7 @@ Partial Public Class frmAltaGastos
                         cadFila = cadFila & StringTable.GetString(9395) & .Cells(StringTable.GetString(8891)).Value & StringTable.GetString(4068)
                         cadFila = cadFila & StringTable.GetString(9420) & .Cells(StringTable.GetString(8790)).Value & StringTable.GetString(4068)
                         cadFila = cadFila & StringTable.GetString(9447) & .Cells(StringTable.GetString(8753)).Value & StringTable.GetString(4068)
-                        cadFila = cadFila & StringTable.GetString(9484) & dtpFecha.Value.ToString(DateFormat) & StringTable.GetString(4068)
+                        cadFila = cadFila & StringTable.GetString(9484) & dtpFecha.Value.ToString(_dateFormat) & StringTable.GetString(4068)
                         cadFila = cadFila & StringTable.GetString(9505) & AppHelpers.CurrentPermissions.codigo & StringTable.GetString(4068)
                         cadFila = cadFila & StringTable.GetString(9532) & .Cells(StringTable.GetString(9227)).Value & StringTable.GetString(4068)
                         cadFila = cadFila & StringTable.GetString(9567) & .Cells(StringTable.GetString(9612)).Value & StringTable.GetString(4068)
@@ -75,7 +75,7 @@ Partial Public Class frmAltaGastos
                 cad = cad & StringTable.GetString(4090) & TotalIVA & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4107) & Total & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4126) & EmbeddedDataReader.ReadInt32(9028) & StringTable.GetString(4068)
-                cad = cad & StringTable.GetString(4357) & dtpFecha.Value.ToString(DateFormat) & StringTable.GetString(4068)
+                cad = cad & StringTable.GetString(4357) & dtpFecha.Value.ToString(_dateFormat) & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9707) & _paymentMethodId & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9728) & _attachmentFileName & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9745) & IIf(optFactura.Checked, StringTable.GetString(7512), StringTable.GetString(7478)) & StringTable.GetString(4068)
@@ -85,7 +85,7 @@ Partial Public Class frmAltaGastos
                 cad = cad & StringTable.GetString(9806) & txtObs.Text & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(9831) & BaseImponible & StringTable.GetString(4068)
                 If optPendiente.Checked Then
-                    cad = cad & StringTable.GetString(9858) & dtpFechaPago.Value.ToString(DateFormat) & StringTable.GetString(4068)
+                    cad = cad & StringTable.GetString(9858) & dtpFechaPago.Value.ToString(_dateFormat) & StringTable.GetString(4068)
                 End If
                 If _isInvoice Then
                     cad = cad & StringTable.GetString(9879)
@@ -94,7 +94,7 @@ Partial Public Class frmAltaGastos
                 End If
                 _database.Insert_BD_Local(StringTable.GetString(4389), cad, "")
 
-                cadHistorico = StringTable.GetString(4357) & System.DateTime.Now.ToString(DateFormat) & StringTable.GetString(4068)
+                cadHistorico = StringTable.GetString(4357) & System.DateTime.Now.ToString(_dateFormat) & StringTable.GetString(4068)
                 cadHistorico = cadHistorico & StringTable.GetString(4647) & System.DateTime.Now.ToShortTimeString & StringTable.GetString(4068)
                 cadHistorico = cadHistorico & StringTable.GetString(9941) & cbConceptos.Text & StringTable.GetString(4719) & TotalIVA & StringTable.GetString(4068)
                 cadHistorico = cadHistorico & StringTable.GetString(4257) & AppHelpers.CurrentPermissions.codigo & StringTable.GetString(4068)
@@ -102,7 +102,7 @@ Partial Public Class frmAltaGastos
 
                 cad = StringTable.GetString(4402) & IdH_Facturas_Pendientes & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4421) & AppHelpers.GetClientAmount(_database, IdH_Facturas_Pendientes) & StringTable.GetString(4068)
-                cad = cad & StringTable.GetString(4357) & dtpFecha.Value.ToString(DateFormat) & StringTable.GetString(4068)
+                cad = cad & StringTable.GetString(4357) & dtpFecha.Value.ToString(_dateFormat) & StringTable.GetString(4068)
                 cad = cad & StringTable.GetString(4440)
                 cad = cad & StringTable.GetString(4467)
                 cad = cad & StringTable.GetString(4488) & TotalIVA & StringTable.GetString(4068)
@@ -114,7 +114,7 @@ Partial Public Class frmAltaGastos
                 If optPagado.Checked Then
                     cad = StringTable.GetString(4402) & IdH_Facturas_Pendientes & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4421) & AppHelpers.GetClientAmount(_database, IdH_Facturas_Pendientes) & StringTable.GetString(4068)
-                    cad = cad & StringTable.GetString(4357) & dtpFechaPago.Value.ToString(DateFormat) & StringTable.GetString(4068)
+                    cad = cad & StringTable.GetString(4357) & dtpFechaPago.Value.ToString(_dateFormat) & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(9707) & _paymentMethodId & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4090) & TotalIVA & StringTable.GetString(4068)
                     cad = cad & StringTable.GetString(4552) & AppHelpers.Terminal & StringTable.GetString(4068)

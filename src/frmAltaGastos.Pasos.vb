@@ -180,7 +180,7 @@ Partial Public Class frmAltaGastos
         With gridImpuesto.Rows(fila)
             .Cells("clmConcepto").Value = cbConceptos.Text
             .Cells("clmNumDoc").Value = DocumentNumberBox.Text
-            .Cells("clmFecha").Value = dtpFecha.Value.ToString(DateFormat)
+            .Cells("clmFecha").Value = dtpFecha.Value.ToString(_dateFormat)
             ' Every converted field must hold numeric text here, because CDbl throws on empty or
             ' non-numeric input.
             .Cells("clmNeto").Value = CDbl(txtNeto.Text)

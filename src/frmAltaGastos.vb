@@ -10,7 +10,7 @@ Partial Public Class frmAltaGastos
     ''' <summary>
     ''' Like the other String fields in this class, this starts as Nothing until assigned.
     ''' </summary>
-    Private DateFormat As String
+    Private _dateFormat As String
     Private _utilities As Utilidades1 ' Objeto para foco de los datos a teclado
     Private _language As String
     Private _colorizer As Colorear

@@ -103,26 +103,26 @@ Partial Public Class frmHistoricoGastos
     ''' warns if the file is in neither, or if no file name is stored.
     ''' </summary>
     Private Sub OpenDocumentoAdjunto(sender As Object, e As EventArgs) Handles cmdVerFactura.Click, btnVerFotoGasto.Click
-        Dim Str1 As String = Convert.ToString(gridGastos.Rows(_currentRow).Cells(cnNomArchivo).Value)
-        If Str1.Length > 0 Then
+        Dim nombreArchivo As String = Convert.ToString(gridGastos.Rows(_currentRow).Cells(cnNomArchivo).Value)
+        If nombreArchivo.Length > 0 Then
             Dim AbrirAplicacionDefecto As Boolean = True
 
             If _databasePath.Length > 0 Then
                 Dim RutaCarpeta As String
 
                 RutaCarpeta = IO.Path.GetDirectoryName(_databasePath)
-                If System.IO.File.Exists(RutaCarpeta & "\" & Str1) Then
+                If System.IO.File.Exists(RutaCarpeta & "\" & nombreArchivo) Then
                     AbrirAplicacionDefecto = False
-                    System.Diagnostics.Process.Start(RutaCarpeta & "\" & Str1)
+                    System.Diagnostics.Process.Start(RutaCarpeta & "\" & nombreArchivo)
                 End If
             End If
 
             'Si en la ruta establecida en la BD no se encuentra la imagen miramos en la carpeta donde se encuentra el programa
             If AbrirAplicacionDefecto Then
-                If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\" & Str1) Then
-                    System.Diagnostics.Process.Start(System.Windows.Forms.Application.StartupPath & "\" & Str1)
+                If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\" & nombreArchivo) Then
+                    System.Diagnostics.Process.Start(System.Windows.Forms.Application.StartupPath & "\" & nombreArchivo)
                 Else
-                    MsgBox("No se encuentra la imagen adjunta: " & Str1 & " en la carpeta " & System.Windows.Forms.Application.StartupPath & ".", vbExclamation, "Ver imagen")
+                    MsgBox("No se encuentra la imagen adjunta: " & nombreArchivo & " en la carpeta " & System.Windows.Forms.Application.StartupPath & ".", vbExclamation, "Ver imagen")
                 End If
             End If
         Else

@@ -121,11 +121,11 @@ Partial Public Class frmHistoricoGastos
                 ' Computed before Base1 is overwritten below, so this uses the original Base1.
                 ' With Neto 100, baseNeto 10 and Base1 20 it gives 70.
                 Dim Importe As Double = CDbl(row.Cells("Neto").Value) - CDbl(row.Cells("baseNeto").Value) - CDbl(row.Cells("Base1").Value)
-                Dim a19 As Double = CDbl(row.Cells("Base1").Value)
+                Dim base1 As Double = CDbl(row.Cells("Base1").Value)
 
                 ' Base1 now holds the scaled value, and the Impuesto sum on the next line
                 ' depends on it. With Base1 20 this stores 3.8.
-                row.Cells("Base1").Value = a19 * 0.19
+                row.Cells("Base1").Value = base1 * 0.19
 
 
                 Dim Impuesto As Double = CDbl(row.Cells("Base1").Value) + CDbl(row.Cells("baseNeto").Value)

@@ -3,7 +3,7 @@ Imports EmbeddedResources
 Partial Public Class frmHistoricoGastos
     Inherits System.Windows.Forms.Form
 
-    Private Sub Insertar_en_SolicitudMOD(id_conexioniBD_pasada As Long, CODEMPORIG As String, importe_pasado As Double)
+    Private Sub Insertar_en_SolicitudMOD(numGasto_pasado As Long, concepto_pasado As String, importe_pasado As Double)
 
         Dim senSql As String = ""
 
@@ -13,9 +13,9 @@ Partial Public Class frmHistoricoGastos
 
         senSql = senSql & StringTable.GetString(4370) & CStr(_currentExpenseId) & StringTable.GetString(4068)
         senSql = senSql & StringTable.GetString(4012)
-        senSql = senSql & StringTable.GetString(4047) & CStr(id_conexioniBD_pasada) & StringTable.GetString(4068)
+        senSql = senSql & StringTable.GetString(4047) & CStr(numGasto_pasado) & StringTable.GetString(4068)
         ' Single quotes are doubled because this value ends up inside a quoted SQL literal.
-        senSql = senSql & StringTable.GetString(4071) & Replace(CODEMPORIG, "'", "''") & StringTable.GetString(4068)
+        senSql = senSql & StringTable.GetString(4071) & Replace(concepto_pasado, "'", "''") & StringTable.GetString(4068)
         senSql = senSql & StringTable.GetString(4090) & CStr(importe_pasado) & StringTable.GetString(4068)
         senSql = senSql & StringTable.GetString(29158)
         senSql = senSql & StringTable.GetString(29181)

@@ -128,12 +128,12 @@ Partial Public Class frmHistoricoGastos
         End If
 
         Dim cadenaInsert As String = Cons_gastosPagados_BD_Local_Insert & _currentExpenseId & separadorBD_Local
-        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso1 & AppHelpers.GetClientAmount(_database, _currentExpenseId) & separadorBD_Local
+        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_saldo & AppHelpers.GetClientAmount(_database, _currentExpenseId) & separadorBD_Local
         cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_fecha & fecha & separadorBD_Local
-        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso3_sin_cambiar & lblNomFPago.Tag & separadorBD_Local
-        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso3 & cantidadPagar & separadorBD_Local
-        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso4 & AppHelpers.CurrentPermissions.codigo & separadorBD_Local
-        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_paso5 & AppHelpers.Terminal & separadorBD_Local
+        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_idFormaPago & lblNomFPago.Tag & separadorBD_Local
+        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_importe & cantidadPagar & separadorBD_Local
+        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_codEmpleado & AppHelpers.CurrentPermissions.codigo & separadorBD_Local
+        cadenaInsert = cadenaInsert & Cons_gastosPagados_BD_Local_Insert_terminal & AppHelpers.Terminal & separadorBD_Local
 
         cadenaInsert &= CRM_APP_ORIGIN_PAGOS_Avanzados_Insert & CrmAppOriginManual & "')"
 
@@ -158,7 +158,7 @@ Partial Public Class frmHistoricoGastos
 
             Dim cadenaUpdate As String = Cons_gastosPagados_BD_Local_Update_estado_pago
 
-            cadenaUpdate = cadenaUpdate & Cons_gastosPagados_BD_Local_Insert_paso3_sin_cambiar & lblNomFPago.Tag & separadorBD_Local
+            cadenaUpdate = cadenaUpdate & Cons_gastosPagados_BD_Local_Insert_idFormaPago & lblNomFPago.Tag & separadorBD_Local
 
             _database.Update_BD_Local(Cons_gastosPagados_BD_Local_Tabla, cadenaUpdate, Cons_gastosPagados_BD_Local_Where & _currentExpenseId)
 
