@@ -86,7 +86,7 @@ Partial Public Class frmDevolucionGastos
         ' the query has no filter and takes whatever row comes first.
         If Me._database.idCliente > 0 Then
             consulta = consulta & " WHERE IdCliente=" & Me._database.idCliente
-            If Me._database.tienda > 0 Then
+            If Me._database.tienda > TODAS_TIENDAS Then
                 consulta = consulta & " AND Tienda=" & Me._database.tienda
             End If
         End If

@@ -41,7 +41,7 @@ Partial Public Class frmDevolucionGastos
         ' The shop filter is added only inside the client filter, never by itself.
         If _database.idCliente > 0 Then
             sClienteDevoluciones = String.Concat(New String() {sClienteDevoluciones, " and cliente=", CStr(_database.idCliente), " and nombreCliente=(select (case when presSoloNombre='0' then rtrim(nombre)+' '+rtrim(ape1)+' '+rtrim(ape2) else rtrim(nombre) end) from clientes where codigo=", CStr(_database.idCliente)})
-            If _database.tienda > 0 Then
+            If _database.tienda > TODAS_TIENDAS Then
                 sClienteDevoluciones = String.Concat(New String() {sClienteDevoluciones, " and tienda=", CStr(_database.tienda)})
             End If
             sClienteDevoluciones &= ")"
@@ -145,7 +145,7 @@ Partial Public Class frmDevolucionGastos
         ' The totals repeat the client and shop filter without the name subquery.
         If _database.idCliente > 0 Then
             sSelect = sSelect & " and cliente=" & CStr(_database.idCliente)
-            If _database.tienda > 0 Then
+            If _database.tienda > TODAS_TIENDAS Then
                 sSelect = sSelect & " and tienda=" & CStr(_database.tienda)
             End If
         End If
@@ -167,7 +167,7 @@ Partial Public Class frmDevolucionGastos
                   " from gastos " & sCriterios
         If _database.idCliente > 0 Then
             sSelect = sSelect & " and cliente=" & CStr(_database.idCliente)
-            If _database.tienda > 0 Then
+            If _database.tienda > TODAS_TIENDAS Then
                 sSelect = sSelect & " and tienda=" & CStr(_database.tienda)
             End If
         End If

@@ -21,7 +21,7 @@ Partial Public Class frmDevolucionGastos
         ' when idCliente is 0.
         If cnxBD.idCliente > 0 Then
             SQL &= StringTable.msg(27934) & "" & CStr(cnxBD.idCliente)
-            If cnxBD.tienda > 0 Then
+            If cnxBD.tienda > TODAS_TIENDAS Then
                 SQL &= StringTable.msg(28068) & CStr(cnxBD.tienda)
             End If
         End If
@@ -111,7 +111,7 @@ Partial Public Class frmDevolucionGastos
 
         If cnxBD.idCliente > 0 Then
             SQL &= StringTable.msg(28946) & "" & cnxBD.idCliente
-            If cnxBD.tienda > 0 Then
+            If cnxBD.tienda > TODAS_TIENDAS Then
                 SQL &= StringTable.msg(29029) & CStr(cnxBD.tienda)
             End If
         End If
@@ -231,7 +231,7 @@ Partial Public Class frmDevolucionGastos
         If _database.idCliente > 0 Then
             ' As with the other queries, the store condition applies only when a client is set.
             SQLP &= StringTable.msg(3445) & "" & _database.idCliente
-            If _database.tienda > 0 Then
+            If _database.tienda > TODAS_TIENDAS Then
                 SQLP &= StringTable.msg(3482) & CStr(_database.tienda)
             End If
         End If

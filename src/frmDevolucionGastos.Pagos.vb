@@ -35,7 +35,7 @@ Partial Public Class frmDevolucionGastos
         ordenFPagos = "SELECT  TOP 20 nombre,idFPago,count(*) as ventas FROM formasPago"
         If _database.idCliente > 0 Then
             ordenFPagos = ordenFPagos & " WHERE idCliente = " & _database.idCliente
-            If _database.tienda > 0 Then
+            If _database.tienda > TODAS_TIENDAS Then
                 ordenFPagos = ordenFPagos & " and (idTienda = " & _database.tienda & ")"
             End If
         End If
