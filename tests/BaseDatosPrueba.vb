@@ -38,18 +38,18 @@ Friend Module BaseDatosPrueba
     End Sub
 
     ''' <summary>
-    ''' Ejecuta una acción que abre un diálogo modal de tipo T y lo cierra en cuanto aparece, o le
-    ''' pasa el diálogo a responder, que lo cierra. Devuelve el diálogo que se mostró, o Nothing.
+    ''' Ejecuta una acción que abre una ventana modal y, en cuanto aparece la primera que cumple
+    ''' buscar, se la pasa a responder, que la cierra. Devuelve la ventana que se mostró, o Nothing.
     ''' </summary>
-    Friend Function CerrarDialogo(Of T As Form)(accion As Action, Optional responder As Action(Of T) = Nothing) As T
-        Dim visto As T = Nothing
+    Friend Function AlAparecer(accion As Action, buscar As Func(Of Form, Boolean), responder As Action(Of Form)) As Form
+        Dim visto As Form = Nothing
         Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler reloj.Tick, Sub()
-                                   Dim d = Abiertas(Of T)().FirstOrDefault()
+                                   Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(buscar)
                                    If d IsNot Nothing Then
                                        visto = d
                                        reloj.Stop()
-                                       If responder Is Nothing Then d.Close() Else responder(d)
+                                       responder(d)
                                    End If
                                End Sub
         reloj.Start()
@@ -60,6 +60,17 @@ Friend Module BaseDatosPrueba
             reloj.Dispose()
         End Try
         Return visto
+    End Function
+
+    ''' <summary>
+    ''' Ejecuta una acción que abre un diálogo modal de tipo T y lo cierra en cuanto aparece, o le
+    ''' pasa el diálogo a responder, que lo cierra. Devuelve el diálogo que se mostró, o Nothing.
+    ''' </summary>
+    Friend Function CerrarDialogo(Of T As Form)(accion As Action, Optional responder As Action(Of T) = Nothing) As T
+        Return CType(AlAparecer(accion, Function(x) TypeOf x Is T,
+                                Sub(d)
+                                    If responder Is Nothing Then d.Close() Else responder(CType(d, T))
+                                End Sub), T)
     End Function
 
     'Da de alta un proveedor en el mantenimiento de proveedores que abre la acción
@@ -91,20 +102,11 @@ Friend Module BaseDatosPrueba
     'Ejecuta la acción y responde al MsgBox que muestre con el botón dado; devuelve su texto, o Nothing
     Friend Function Mensaje(accion As Action, Optional respuesta As DialogResult = DialogResult.OK) As String
         Dim texto As String = Nothing
-        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
-                                   If d Is Nothing Then Exit Sub
-                                   texto = CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
-                                   reloj.Stop()
-                                   d.GetType().GetMethod(respuesta.ToString() & "Click", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).Invoke(d, {Nothing, EventArgs.Empty})
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
+        AlAparecer(accion, Function(x) x.GetType().Name = "MessageBoxForm",
+                   Sub(d)
+                       texto = CStr(d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d))
+                       d.GetType().GetMethod(respuesta.ToString() & "Click", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).Invoke(d, {Nothing, EventArgs.Empty})
+                   End Sub)
         Return texto
     End Function
 End Module

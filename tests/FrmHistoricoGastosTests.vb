@@ -74,21 +74,12 @@ Public Class FrmHistoricoGastosTests
 
     'Elige el archivo en el diálogo de "modificar imagen" en cuanto aparece
     Private Sub ElegirArchivo(accion As Action, ruta As String)
-        Dim reloj As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Text = "Archivo de picture")
-                                   If d Is Nothing Then Exit Sub
-                                   reloj.Stop()
-                                   Dim todos = Descendientes(d)
-                                   todos.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
-                                   todos.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
+        AlAparecer(accion, Function(x) x.Text = "Archivo de picture",
+                   Sub(d)
+                       Dim todos = Descendientes(d)
+                       todos.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
+                       todos.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                   End Sub)
     End Sub
 
     Private Function Descendientes(c As Control) As List(Of Control)
